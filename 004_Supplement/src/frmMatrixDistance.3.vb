@@ -1,0 +1,5 @@
+Partial Public Class frmMatrixDistance
+
+    Inherits System.Windows.Forms.Form
+
+End Class

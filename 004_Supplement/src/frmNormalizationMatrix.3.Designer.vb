@@ -1,0 +1,4 @@
+Partial Class frmNormalizationMatrix
+    Inherits System.Windows.Forms.Form
+
+End Class
