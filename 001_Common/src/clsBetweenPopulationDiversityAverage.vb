@@ -588,7 +588,6 @@ Public Class clsBetweenPopulationDiversityAverage
             Dim strFileCodeLinesTo() As String = Split(.getDataCode(mvarFilePropertyTo), vbNewLine, , vbBinaryCompare)
             Dim strFileMatrixLines() As String = Split(.getDataMatrix(mvarFileProperty), vbNewLine, , vbBinaryCompare)
             Dim strFileMatrixLinesTo() As String = Split(.getDataMatrix(mvarFilePropertyTo), vbNewLine, , vbBinaryCompare)
-        End With
 
         ' There is one resample per matrix line. The second population's matrix is read at the
         ' same indices, so it must have at least as many lines.
@@ -840,6 +839,7 @@ Public Class clsBetweenPopulationDiversityAverage
         mvarDifAssigmentProblem_JaccardSD = Math.Sqrt(mvarDifAssigmentProblem_JaccardSD / (lTotalcFilePropertyCount * (lTotalcFilePropertyCount - 1)))
         mvarDifAssigmentProblem_DiceSD = Math.Sqrt(mvarDifAssigmentProblem_DiceSD / (lTotalcFilePropertyCount * (lTotalcFilePropertyCount - 1)))
 
+        End With
     End Sub
 
     ''' <summary>

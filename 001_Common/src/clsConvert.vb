@@ -194,13 +194,7 @@ Public Class clsConvert
                 iResult += iBase ^ (Len(Source) - i)
             End If
         Next
-        ' When bit 15 is set, only the low 16 bits are returned; otherwise the full value is
-        ' kept.
-        If iResult And &H8000& Then
-            Return (iResult And &H7FFF&) Or &H8000&
-        Else
-            Return iResult
-        End If
+        Return iResult
     End Function
 
     ''' <summary>

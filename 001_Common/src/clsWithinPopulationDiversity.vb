@@ -305,9 +305,8 @@ Public Class clsWithinPopulationDiversity
 
         'Prepare expectation with & withoput replacement for Muler's Diversities
         dNeiDiversity /= i
-        ' Evaluates left to right as ((2*N)/i)*(N-1)*sum. For N=4, i=2, sum=0.375: 4*3*0.375 =
-        ' 4.5.
-        dMulerDiversity = 2 * lNumberOfIndividuals / i * (lNumberOfIndividuals - 1) * dMulerDiversity
+        ' N/(N-1) times Nei's diversity: 2*N/(i*(N-1))*sum.
+        dMulerDiversity = 2 * lNumberOfIndividuals / (i * (lNumberOfIndividuals - 1)) * dMulerDiversity
         dObdefenDiversity /= i
 
         Dim iter As IDictionaryEnumerator = ht.GetEnumerator()
