@@ -98,3 +98,17 @@ Public Class CommonTests
         Assert.Equal(New Integer() {0, 2, 1}, o.arrC)
     End Sub
 End Class
+
+Public Class CommonExcelTests
+    <Fact>
+    Public Sub ArrayToExcelIsSaved()
+        Dim oBefore = SavedWorkbooks.Existing()
+        Dim arrData(,) As String = {{"a", "b"}, {"1", "2"}}
+        Call New clsExcel().setDataGridToExcel(arrData, 3, 2)
+        Using oBook = SavedWorkbooks.OpenNew(oBefore)
+            Assert.Equal(3, oBook.Worksheets.Count)
+            Assert.Equal("a", oBook.Worksheet(1).Cell(3, 2).GetString())
+            Assert.Equal("2", oBook.Worksheet(1).Cell(4, 3).GetString())
+        End Using
+    End Sub
+End Class

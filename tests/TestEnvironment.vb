@@ -59,3 +59,26 @@ Public Module TestEnvironment
         oParent.AppendChild(oNode)
     End Sub
 End Module
+
+''' <summary>
+''' The workbooks the Excel stand-in saves into the folder Excel under the working directory.
+''' </summary>
+Public Module SavedWorkbooks
+    Private Function Folder() As String
+        Return IO.Path.Combine(Environment.CurrentDirectory, "Excel")
+    End Function
+
+    Public Function Existing() As HashSet(Of String)
+        IO.Directory.CreateDirectory(Folder)
+        Return New HashSet(Of String)(IO.Directory.GetFiles(Folder))
+    End Function
+
+    ''' <summary>
+    ''' The one workbook saved since Existing() was taken.
+    ''' </summary>
+    Public Function OpenNew(ByVal oBefore As HashSet(Of String)) As ClosedXML.Excel.XLWorkbook
+        Dim arrNew = IO.Directory.GetFiles(Folder, "*.xlsx").Where(Function(s) Not oBefore.Contains(s)).ToArray
+        Assert.Single(arrNew)
+        Return New ClosedXML.Excel.XLWorkbook(arrNew(0))
+    End Function
+End Module
