@@ -193,13 +193,13 @@ Partial Public Class clsExcel
                     .Value = sFilesName
                     ' Only the Jaccard sheet centres row 2 and draws a border around it. The other
                     ' two sheets keep Excel's default alignment and borders for that row.
-                    .HorizontalAlignment = oExcel.Constants.xlCenter
+                    .HorizontalAlignment = -4108 ' xlCenter
                     With .Font
                         .Name = "Aerial"
                         .Bold = True
                         .Size = 10
                     End With
-                    .BorderAround(oExcel.XlLineStyle.xlContinuous)
+                    .BorderAround(1) ' xlContinuous
                 End With
 
                 With .Range(.Cells(3, 3), .Cells(3, 15))

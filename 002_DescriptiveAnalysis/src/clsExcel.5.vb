@@ -57,21 +57,21 @@ Partial Public Class clsExcel
             With .Range(.Cells(1, 3), .Cells(1, 15))
                 .Merge()
                 .Value = sChartSheetName
-                .HorizontalAlignment = oApp.Constants.xlCenter
+                .HorizontalAlignment = -4108 ' xlCenter
                 .Font.Name = "Aerial"
                 .Font.Bold = True
                 .Font.Size = 10
-                .BorderAround(oApp.XlLineStyle.xlContinuous)
+                .BorderAround(1) ' xlContinuous
             End With
 
             With .Range(.Cells(3, 3), .Cells(3, 15))
                 .Merge()
                 .Value = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115825", "M115825")
-                .HorizontalAlignment = oApp.Constants.xlCenter
+                .HorizontalAlignment = -4108 ' xlCenter
                 .Font.Name = "Aerial"
                 .Font.Bold = True
                 .Font.Size = 10
-                .BorderAround(oApp.XlLineStyle.xlContinuous)
+                .BorderAround(1) ' xlContinuous
             End With
         End With
 
@@ -113,7 +113,7 @@ Partial Public Class clsExcel
         ''_______________________________________________________________________________________________________________
         chChart = oPlotSheet.ChartObjects.Add(Left:=100, Width:=700, Top:=100, Height:=250)
         With chChart.Chart
-            .ChartType = oApp.XlChartType.xlColumnClustered
+            .ChartType = 51 ' xlColumnClustered
             ' After the loops the counters are one past the last index, so this ends at the last
             ' written cell. A 3 x 4 array fills B4:E6, and Cells(3 + 3, 4 + 1) is E6.
             .SetSourceData(Source:=oChartSheetData.Range(oChartSheetData.Cells(4, 2), oChartSheetData.Cells(lCounterRow + 3, lCounterColumn + 1)))
@@ -124,18 +124,18 @@ Partial Public Class clsExcel
 
             ''Set the X Axis Title
             ''--------------------
-            With .Axes(xlChart.xlSeriesAxis.xlCategory)
+            With .Axes(1) ' xlCategory
                 .HasTitle = True
                 .AxisTitle.Caption = "Phenotypes"
-                .AxisTitle.Orientation = xlAxis.xlHorizontal
+                .AxisTitle.Orientation = -4128 ' xlHorizontal
 
             End With
             ''Set the Y Axis Title
             ''--------------------
-            With .Axes(xlChart.xlValue)
+            With .Axes(2) ' xlValue
                 .HasTitle = True
                 .AxisTitle.Caption = "Frequency"
-                .AxisTitle.Orientation = xlAxis.xlVertical
+                .AxisTitle.Orientation = -4166 ' xlVertical
 
             End With
         End With

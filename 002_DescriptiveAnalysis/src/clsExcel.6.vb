@@ -58,19 +58,19 @@ Partial Public Class clsExcel
         xlcharrt = xlFirstSheet.ChartObjects.Add(Left:=100, Width:=700, Top:=100, Height:=250)
 
         With xlcharrt.Chart
-            .ChartType = xlApp.XlChartType.xlColumnClustered
+            .ChartType = 51 ' xlColumnClustered
             .SetSourceData(Source:=xlDataSheet.Range(xlDataSheet.Cells(4, 2),
                             xlDataSheet.Cells(I + 3, II + 1)))
             .HasTitle = True
             .ChartTitle.Caption = "Comparison of virulence frequencies."
             .ChartTitle.Font.Size = 14
 
-            With .Axes(xlColAxeType.xlSeriesAxis.xlCategory)
+            With .Axes(1) ' xlCategory
                 .HasTitle = True
                 .AxisTitle.Caption = "rhrthrfh"
                 .AxisTitle.Orientation = xlRowAxeType.xlHorizontal
             End With
-            With .Axes(xlColAxeType.xlValue)
+            With .Axes(2) ' xlValue
                 .HasTitle = True
                 .AxisTitle.Caption = "value"
                 .AxisTitle.Orientation = xlRowAxeType.xlVertical
@@ -104,7 +104,7 @@ Partial Public Class clsExcel
             End If
 
             With xlcharrt.Chart
-                .ChartType = xlApp.XlChartType.xlColumnClustered
+                .ChartType = 51 ' xlColumnClustered
                 ' Plots block column I+2, which holds grid row I-1.
                 .SetSourceData(Source:=xlDataSheet.Range(xlDataSheet.Cells(4, I + 2),
                             xlDataSheet.Cells(4 + intYForDataGridInOneColumn - 1, I + 2)))
@@ -112,12 +112,12 @@ Partial Public Class clsExcel
                 .ChartTitle.Caption = "Comparison of virulence frequencies."
                 .ChartTitle.Font.Size = 14
 
-                With .Axes(xlColAxeType.xlSeriesAxis.xlCategory)
+                With .Axes(1) ' xlCategory
                     .HasTitle = True
                     .AxisTitle.Caption = "rhrthrfh"
                     .AxisTitle.Orientation = xlRowAxeType.xlHorizontal
                 End With
-                With .Axes(xlColAxeType.xlValue)
+                With .Axes(2) ' xlValue
                     .HasTitle = True
                     .AxisTitle.Caption = "value"
                     .AxisTitle.Orientation = xlRowAxeType.xlVertical

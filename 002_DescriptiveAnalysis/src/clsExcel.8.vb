@@ -21,7 +21,7 @@ Partial Public Class clsExcel
     ''' Writes three headings, the distance table and, when arrDataGridSD is given, a standard error
     ''' table onto objSheet. Every sheet member is late-bound, so this relies on Option Strict Off.
     ''' </summary>
-    Public Sub setDistanceParametersBetweenSamples(ByVal arrDataGrid As System.Windows.Forms.DataGrid, ByVal arrDataGridSD As System.Windows.Forms.DataGrid, ByVal objSheet As Object)
+    Public Sub setDistanceParametersBetweenSamples(ByVal arrDataGrid As System.Windows.Forms.DataGrid, Optional ByVal arrDataGridSD As System.Windows.Forms.DataGrid = Nothing, Optional ByVal objSheet As Object = Nothing)
         ' With no main grid, nothing is written, not even the headings.
         If IsNothing(arrDataGrid) Then
             Exit Sub

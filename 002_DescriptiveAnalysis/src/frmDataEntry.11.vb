@@ -334,7 +334,7 @@ Partial Public Class frmDataEntry
             chartobject = objSheet2.ChartObjects.Add(Left:=100, Width:=400, Top:=100, Height:=250)
 
             'add chart into sheet2
-            chartobject.Chart.ChartType = objApp.XlChartType.xlRadar
+            chartobject.Chart.ChartType = -4151 ' xlRadar
             chartobject.Chart.SetSourceData(Source:=.Range(.Cells(1, 1), .Cells(i, i)))
         End With
 

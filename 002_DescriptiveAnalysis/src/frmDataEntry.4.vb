@@ -131,14 +131,16 @@ Partial Public Class frmDataEntry
 					oIOFiles.Xml = .ToString
 					oIOFiles.AppendToFile()
 				End With
+				' Each checked index of this population, as the run stored it.
+				Dim oIndividuals As clsComparisonOfIndividualsData = hComparisonOfIndividualsData(oFileProperty.FileName)
 				If ChkSimple.CheckState = CheckState.Checked Then
-					Call writeToFileValuesFromDataGrid(DataMatrixDissimilarity, "Simple Mismatch")
+					Call ComparisonOfPhenotypes(oIndividuals.arrSimpleMismatch, "Simple Mismatch")
 				End If
 				If ChkJaccard.CheckState = CheckState.Checked Then
-					Call writeToFileValuesFromDataGrid(DataMatrixDissimilarity, "Jaccard Dissimilarity")
+					Call ComparisonOfPhenotypes(oIndividuals.arrJaccardDissimilarity, "Jaccard Dissimilarity")
 				End If
 				If ChkDice.CheckState = CheckState.Checked Then
-					Call writeToFileValuesFromDataGrid(DataMatrixDissimilarity, "Dice Dissimilarity")
+					Call ComparisonOfPhenotypes(oIndividuals.arrDiceDissimilarity, "Dice Dissimilarity")
 				End If
 			End If
             Dim oComparisonOfDiff As New clsComparisonOfDiff

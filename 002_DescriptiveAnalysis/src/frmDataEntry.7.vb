@@ -149,7 +149,7 @@ Partial Public Class frmDataEntry
 
                                         ' Indices run from 0 to the file count. Slot k holds file
                                         ' k's frequency.
-                                        ReDim Preserve ArrAux(lstFilesToRun.Items.Count)
+                                        ReDim ArrAux(lstFilesToRun.Items.Count)
 
                                         oClsAccrossAll = New clsAccrossAll
 
@@ -157,7 +157,7 @@ Partial Public Class frmDataEntry
 
                                             .ArrFreqPhenoType = ArrAux
 
-                                            .ArrFreqPhenoType(k - 1) = CStr(arrFrequency(i).FreqPhenoType)
+                                            .ArrFreqPhenoType(j) = CStr(arrFrequency(i).FreqPhenoType)
                                             .ArrFreqPhenoType(k) = CStr(arrFrequencyTo(obj).FreqPhenoType)
 
                                             .PhenoType = arrFrequency(i).PhenoType

@@ -179,7 +179,7 @@ Partial Public Class frmDataEntry
     ' #### END // PHISHERMEN FUNCTIONS AND SUBS ####
 
     ' #### START // HANDLES TO CONTROLS ####
-    Private Sub cmdRunOneFile_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cmdRunOneFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRunOneFile.Click
         Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
         If lstFilesToRun.Items.Count <= 0 Then
             Dim sMessageBox As String

@@ -19,7 +19,7 @@ Partial Public Class frmDataEntry
         ' A blank or whitespace-only configured folder falls back to the Files folder under the
         ' application's startup directory.
         If sFilePath.Trim.Equals("") Then
-            sFilePath = Application.StartupPath & "\Files"
+            sFilePath = Application.StartupPath & "\Files\"
         End If
         txtVatPathFile.Text = sFilePath
         oMessages = Common.clsMessages.getInstance()
