@@ -706,7 +706,7 @@ Public Class clsExcel
         'For creating the chart
         objChartObjectDissimilarity = objWorkSheetDissimilarityMatrix.ChartObjects.Add(Left:=100, Width:=700, Top:=100, Height:=250)
         With objChartObjectDissimilarity.Chart
-            .ChartType = .XlChartType.xlColumnClustered
+            .ChartType = 51 ' xlColumnClustered
 
             'For making chart data for Dissimilarity coefficient
             .SetSourceData(Source:=objWorkSheetDissimilarity.Range(objWorkSheetDissimilarity.Cells(4, 2), objWorkSheetDissimilarity.Cells(i + 3, k + 1)))
@@ -717,17 +717,17 @@ Public Class clsExcel
             .ChartTitle.Font.Size = 14
 
             'xlSeriesAxis
-            With .Axes(xlAxisGroup.xlSeriesAxis.xlCategory)
+            With .Axes(1) ' xlCategory
                 .HasTitle = True
                 .AxisTitle.Caption = "rhrthrfh"
-                .AxisTitle.Orientation = xlOrientation.xlHorizontal
+                .AxisTitle.Orientation = -4128 ' xlHorizontal
             End With
 
             'xlValuesAxis
-            With .Axes(xlAxisGroup.xlValue)
+            With .Axes(2) ' xlValue
                 .HasTitle = True
                 .AxisTitle.Caption = "value"
-                .AxisTitle.Orientation = xlOrientation.xlVertical
+                .AxisTitle.Orientation = -4166 ' xlVertical
             End With
         End With
 
@@ -896,7 +896,7 @@ Public Class clsExcel
             ' The three charts are 250 points high at tops 100, 400 and 700, which leaves a 50
             ' point gap between them.
             With objChartObjectBinaryDecimal.Chart
-                .ChartType = .XlChartType.xlColumnStacked
+                .ChartType = 52 ' xlColumnStacked
 
                 'For making chart data for Binary Decimal
                 .SetSourceData(Source:=objWorkSheetViralence.Range(objWorkSheetViralence.Cells(4, 2), objWorkSheetViralence.Cells(i + 3, k + 1)))
@@ -907,17 +907,17 @@ Public Class clsExcel
                 .ChartTitle.Font.Size = 14
 
                 'xlSeriesAxis
-                With .Axes(xlAxisGroup.xlSeriesAxis.xlCategory)
+                With .Axes(1) ' xlCategory
                     .HasTitle = True
                     .AxisTitle.Caption = "rhrthrfh"
-                    .AxisTitle.Orientation = xlOrientation.xlHorizontal
+                    .AxisTitle.Orientation = -4128 ' xlHorizontal
                 End With
 
                 'xlValuesAxis
-                With .Axes(xlAxisGroup.xlValue)
+                With .Axes(2) ' xlValue
                     .HasTitle = True
                     .AxisTitle.Caption = "value"
-                    .AxisTitle.Orientation = xlOrientation.xlVertical
+                    .AxisTitle.Orientation = -4166 ' xlVertical
                 End With
             End With
         End With
@@ -956,7 +956,7 @@ Public Class clsExcel
             'For creating the chart
             objChartObjectHexaDecimal = objWorkSheetViralenceMatrix.ChartObjects.Add(Left:=100, Width:=400, Top:=400, Height:=250)
             With objChartObjectHexaDecimal.Chart
-                .ChartType = .XlChartType.xlColumnStacked
+                .ChartType = 52 ' xlColumnStacked
 
                 'For making chart data for Hexadecimal
                 .SetSourceData(Source:=objWorkSheetViralence.Range(objWorkSheetViralence.Cells(4, 1 + m), objWorkSheetViralence.Cells(i + 3, k + m)))
@@ -967,17 +967,17 @@ Public Class clsExcel
                 .ChartTitle.Font.Size = 14
 
                 'xlSeriesAxis
-                With .Axes(xlAxisGroup.xlSeriesAxis.xlCategory)
+                With .Axes(1) ' xlCategory
                     .HasTitle = True
                     .AxisTitle.Caption = "rhrthrfh"
-                    .AxisTitle.Orientation = xlOrientation.xlHorizontal
+                    .AxisTitle.Orientation = -4128 ' xlHorizontal
                 End With
 
                 'xlValuesAxis
-                With .Axes(xlAxisGroup.xlValue)
+                With .Axes(2) ' xlValue
                     .HasTitle = True
                     .AxisTitle.Caption = "value"
-                    .AxisTitle.Orientation = xlOrientation.xlVertical
+                    .AxisTitle.Orientation = -4166 ' xlVertical
                 End With
             End With
         End With
@@ -1015,7 +1015,7 @@ Public Class clsExcel
             'For creating the chart
             objChartObjectOctal = objWorkSheetViralenceMatrix.ChartObjects.Add(Left:=100, Width:=400, Top:=700, Height:=250)
             With objChartObjectOctal.Chart
-                .ChartType = .XlChartType.xlColumnStacked
+                .ChartType = 52 ' xlColumnStacked
 
                 'For making chart data for Octal
                 .SetSourceData(Source:=objWorkSheetViralence.Range(objWorkSheetViralence.Cells(4, 1 + m), objWorkSheetViralence.Cells(i + 3, k + m)))
@@ -1026,17 +1026,17 @@ Public Class clsExcel
                 .ChartTitle.Font.Size = 14
 
                 'xlSeriesAxis
-                With .Axes(xlAxisGroup.xlSeriesAxis.xlCategory)
+                With .Axes(1) ' xlCategory
                     .HasTitle = True
                     .AxisTitle.Caption = "rhrthrfh"
-                    .AxisTitle.Orientation = xlOrientation.xlHorizontal
+                    .AxisTitle.Orientation = -4128 ' xlHorizontal
                 End With
 
                 'xlValuesAxis
-                With .Axes(xlAxisGroup.xlValue)
+                With .Axes(2) ' xlValue
                     .HasTitle = True
                     .AxisTitle.Caption = "value"
-                    .AxisTitle.Orientation = xlOrientation.xlVertical
+                    .AxisTitle.Orientation = -4166 ' xlVertical
                 End With
             End With
         End With

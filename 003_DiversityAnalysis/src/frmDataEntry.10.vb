@@ -257,7 +257,7 @@ Partial Public Class frmDataEntry
 #Region "Excel File Comment"
     Private Sub cmdExcelFileComment_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExcelFileComment.Click
 
-        Dim oExcel As New clsExcel
+        Dim oExcel As New Common.clsExcel
         Cursor.Current = Cursors.WaitCursor
         ' Export runs only when the comment grid has a data source. With no data source the click
         ' does nothing and shows no message.

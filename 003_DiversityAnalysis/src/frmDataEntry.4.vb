@@ -113,7 +113,7 @@ Partial Public Class frmDataEntry
                 ' NullReferenceException.
                 objphenoType = hFreqMatrixOneAverage.Item(arrFrequency(j).PhenoType)
                 With sbDataFrequence
-                    .Append(strphen).Append(n).Append(ControlChars.Tab).Append(ControlChars.Tab)
+                    .Append(strphen).Append(n).Append(ControlChars.Tab)
                     .Append(objphenoType.PhenoType).Append(ControlChars.Tab)
                     .Append(objphenoType.Octal).Append(ControlChars.Tab)
                     .Append(objphenoType.ReverseOctal).Append(ControlChars.Tab)
@@ -128,7 +128,7 @@ Partial Public Class frmDataEntry
                 ' The virulence-complexity rows are kept in their own buffer so that the whole
                 ' table can follow the frequency table in this file's section.
                 With sbVirulenceFreguency
-                    .Append(strphen).Append(n).Append(ControlChars.Tab).Append(ControlChars.Tab)
+                    .Append(strphen).Append(n).Append(ControlChars.Tab)
                     .Append(arrFrequency(j).PhenoType).Append(ControlChars.Tab)
                     .Append(Me.OneZeroFormat(arrFrequency(j).VC)).Append(ControlChars.Tab)
                     .Append(Me.OneZeroFormat(arrFrequency(j).RVC)).Append(ControlChars.Tab)

@@ -419,8 +419,8 @@ Partial Public Class frmDataEntry
                 .getIndexs(psbp, ChkSimple.Checked, ChkJaccard.Checked, ChkDice.Checked, callback)
             End If
 
-            DataGridNei1972.Item(iRow, iCol + 1) = IIf(.NAB.Equals("NaN"), "0,000", OneZeroFormat(CType(.NAB, Single)))
-            DataGridNei1973.Item(iRow, iCol + 1) = IIf(.GST.Equals("NaN"), "0.000", OneZeroFormat(CType(.GST, Single)))
+            DataGridNei1972.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.NAB), "0.000", OneZeroFormat(CType(.NAB, Single)))
+            DataGridNei1973.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.GST), "0.000", OneZeroFormat(CType(.GST, Single)))
             DataGridObdefenLeonard.Item(iRow, iCol + 1) = OneZeroFormat(CType(.KL, Single))
             DataGridRogers.Item(iRow, iCol + 1) = OneZeroFormat(CType(.RAB, Single))
 
@@ -449,13 +449,13 @@ Partial Public Class frmDataEntry
                 DataGridDiffAPDice.Item(iRow, iCol + 1) = OneZeroFormat(CType(.DifAssigmentProblem_Dice, Single))
             End If
 
-            DataGridSimpsonDUSD.Item(iRow, iCol + 1) = IIf(.DUsiSD.Equals("NaN"), "0,000", OneZeroFormat(CType(.DUsiSD, Single)))
-            DataGridSimpsonGUSD.Item(iRow, iCol + 1) = IIf(.GUsiSD.Equals("NaN"), "0,000", OneZeroFormat(CType(.GUsiSD, Single)))
-            DataGridShannonDUSD.Item(iRow, iCol + 1) = IIf(.DUshSD.Equals("NaN"), "0,000", OneZeroFormat(CType(.DUshSD, Single)))
-            DataGridShannonGUSD.Item(iRow, iCol + 1) = IIf(.GUshSD.Equals("NaN"), "0,000", OneZeroFormat(CType(.GUshSD, Single)))
+            DataGridSimpsonDUSD.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.DUsiSD), "0.000", OneZeroFormat(CType(.DUsiSD, Single)))
+            DataGridSimpsonGUSD.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.GUsiSD), "0.000", OneZeroFormat(CType(.GUsiSD, Single)))
+            DataGridShannonDUSD.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.DUshSD), "0.000", OneZeroFormat(CType(.DUshSD, Single)))
+            DataGridShannonGUSD.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.GUshSD), "0.000", OneZeroFormat(CType(.GUshSD, Single)))
 
             DataGridNei1972SD.Item(iRow, iCol + 1) = OneZeroFormat(CType(.NABSD, Single))
-            DataGridNei1973SD.Item(iRow, iCol + 1) = IIf(.GSTSD.Equals("NaN"), "0.000", OneZeroFormat(CType(.GSTSD, Single)))
+            DataGridNei1973SD.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.GSTSD), "0.000", OneZeroFormat(CType(.GSTSD, Single)))
 
             DataGridObdefenLeonardSD.Item(iRow, iCol + 1) = OneZeroFormat(CType(.KLSD, Single))
             DataGridRogersSD.Item(iRow, iCol + 1) = OneZeroFormat(CType(.RABSD, Single))
@@ -483,10 +483,10 @@ Partial Public Class frmDataEntry
                 DataGridDiffAPDiceSD.Item(iRow, iCol + 1) = OneZeroFormat(CType(.DifAssigmentProblem_DiceSD, Single))
             End If
 
-            DataGridSimpsonDU.Item(iRow, iCol + 1) = IIf(.DUsi.Equals("NaN"), "0,000", OneZeroFormat(CType(.DUsi, Single)))
-            DataGridSimpsonGU.Item(iRow, iCol + 1) = IIf(.GUsi.Equals("NaN"), "0,000", OneZeroFormat(CType(.GUsi, Single)))
-            DataGridShannonDU.Item(iRow, iCol + 1) = IIf(.DUsh.Equals("NaN"), "0,000", OneZeroFormat(CType(.DUsh, Single)))
-            DataGridShannonGU.Item(iRow, iCol + 1) = IIf(.GUsh.Equals("NaN"), "0,000", OneZeroFormat(CType(.GUsh, Single)))
+            DataGridSimpsonDU.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.DUsi), "0.000", OneZeroFormat(CType(.DUsi, Single)))
+            DataGridSimpsonGU.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.GUsi), "0.000", OneZeroFormat(CType(.GUsi, Single)))
+            DataGridShannonDU.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.DUsh), "0.000", OneZeroFormat(CType(.DUsh, Single)))
+            DataGridShannonGU.Item(iRow, iCol + 1) = IIf(Double.IsNaN(.GUsh), "0.000", OneZeroFormat(CType(.GUsh, Single)))
         End With
     End Sub
 
@@ -538,8 +538,6 @@ Partial Public Class frmDataEntry
                     setValueDataGridsBetweenPopulationDiversity(j, i, callback, startTimeSevice)
                 Next j
             Next i
-            ' This is reached only when every pair finished, because an exception jumps past it.
-            cboListFileView.SelectedIndex = 0
         Catch ex As Exception
             ' The error is only logged and the method then returns normally. Grids filled before
             ' the failure keep their values.

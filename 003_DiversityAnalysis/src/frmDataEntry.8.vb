@@ -532,7 +532,7 @@ Partial Public Class frmDataEntry
 
         ' The directory part keeps its trailing backslash, for example "C:\out\". On cancel sStr
         ' is empty, LastIndexOf gives -1, and Substring(0, 0) stores an empty path.
-        oConfig.FilePathDescriptiveAnalysis = sStr.Substring(0, sStr.LastIndexOf("\") + 1)
+        oConfig.FilePathSaveAs = sStr.Substring(0, sStr.LastIndexOf("\") + 1)
         Return (sStr)
     End Function
 

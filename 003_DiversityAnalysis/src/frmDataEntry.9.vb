@@ -81,7 +81,8 @@ Partial Public Class frmDataEntry
         Try
             ' Cancelling leaves sFolderPath empty. The steps below still run with it, so the
             ' stored path, file list and queue are all reset.
-            If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then sFolderPath = FolderBrowserDialog1.SelectedPath
+            ' Common appends the file names to the folder, so it ends in "\".
+            If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then sFolderPath = FolderBrowserDialog1.SelectedPath & "\"
             If sFolderPath <> "" Then
                 txtVatPathFile.Text = sFolderPath
 
