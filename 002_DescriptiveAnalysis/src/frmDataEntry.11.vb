@@ -170,13 +170,13 @@ Partial Public Class frmDataEntry
             .Append("</HTML>").Append(vbNewLine)
         End With
 
-        ' Every export writes to the same fixed path, so the previous export is deleted first and
-        ' then replaced.
-        If File.Exists("C:\1.xls") Then
-            File.Delete("C:\1.xls")
+        ' Every export writes to 1.xls in the data folder, so the previous export is deleted first
+        ' and then replaced.
+        If File.Exists(sFilePath & "1.xls") Then
+            File.Delete(sFilePath & "1.xls")
         End If
 
-        oText = New cIOFiles.clsIOFiles("C:\1.xls")
+        oText = New cIOFiles.clsIOFiles(sFilePath & "1.xls")
         With oText
             .Xml = strHtmlAll.ToString
             .WriteFile()
@@ -185,7 +185,7 @@ Partial Public Class frmDataEntry
         objApp = CreateObject("Excel.Application")
         ' The third argument opens the workbook read-only, so changes made in Excel are not
         ' written back to the exported file.
-        objApp.Workbooks.Open("C:\1.xls", True, True, True)
+        objApp.Workbooks.Open(sFilePath & "1.xls", True, True, True)
         objApp.Application.Visible = True
 
         ' This only drops the .NET reference; Excel stays running and visible for the user.

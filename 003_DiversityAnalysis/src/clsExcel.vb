@@ -140,67 +140,6 @@ Public Class clsExcel
     End Sub
 
     ''' <summary>
-    ''' Writes into a sheet the caller owns and does not create a workbook. The first grid has its
-    ''' header on row 4 and data from row 5, starting at column 1.
-    ''' </summary>
-    Public Sub setDistanceParametersBetweenSamples(ByVal arrDataGrid As DataGrid, ByVal arrDataGridSD As DataGrid, ByVal objSheet As Object)
-        Dim iDataGridLengthFirst As Integer
-        Dim sMessage As String = "MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/"
-
-        If IsNothing(arrDataGrid) Then Exit Sub
-
-        oMessages = Common.clsMessages.getInstance
-
-        With objSheet
-            With .Range(.Cells(1, 3), .Cells(1, 15))
-                .Merge()
-                .Value = objSheet.Name
-                With .Font
-                    .Name = "Aerial"
-                    .Bold = True
-                    .Size = 10
-                End With
-            End With
-
-            ' Excel normalises the corners of a Range, so this is B3:C3 even though the larger
-            ' column is given first.
-            With .Range(.Cells(3, 3), .Cells(3, 2))
-                .Merge()
-                .Value = objSheet.Name
-                With .Font
-                    .Name = "Aerial"
-                    .Bold = True
-                    .Size = 10
-                End With
-            End With
-        End With
-
-        iDataGridLengthFirst = 5
-        setDataGrid(arrDataGrid, iDataGridLengthFirst, 1, objSheet)
-
-        ' Example: 6 rows give 5 + 6 + 5 = 16. The label goes on row 14, the second grid's header
-        ' on row 15 and its data from row 16, with rows 11 to 13 left blank.
-        iDataGridLengthFirst = iDataGridLengthFirst + arrDataGrid.DataSource.table.rows.count
-        iDataGridLengthFirst = iDataGridLengthFirst + 5
-
-        With objSheet
-            With .Range(.Cells(iDataGridLengthFirst - 2, 3), .Cells(iDataGridLengthFirst - 2, 2))
-                .Merge()
-                .Value = "Standard Error"
-                With .Font
-                    .Name = "Aerial"
-                    .Bold = True
-                    .Size = 10
-                End With
-            End With
-        End With
-
-        ' The SD grid is read without a Nothing check, so callers pass one here whenever
-        ' arrDataGrid is set.
-        setDataGrid(arrDataGridSD, iDataGridLengthFirst, 1, objSheet)
-    End Sub
-
-    ''' <summary>
     ''' Opens a new workbook and writes the grid at the given position. offSetRows must be at least
     ''' 2, because the header goes on row offSetRows - 1 and Excel rows start at 1.
     ''' </summary>

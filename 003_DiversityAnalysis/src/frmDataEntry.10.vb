@@ -27,7 +27,7 @@ Partial Public Class frmDataEntry
     ''' </summary>
     Private Sub cmdExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExcel.Click
         Dim Row As Integer
-        Dim oExcel As New clsExcel
+        Dim oExcel As New Common.clsExcel
         Dim dgGridMatrix() As DataGrid = New DataGrid(0) {}
         Dim dgGridMatrixSD() As DataGrid = New DataGrid(0) {}
         Dim oExcelApp As Object

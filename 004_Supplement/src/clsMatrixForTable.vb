@@ -261,7 +261,7 @@ Public Class clsMatrixForTable
         ' fields with AllColKeyCount 3 gives 7.
         lVectorLength = strRow(0).Split(vbTab).Length - mvarAllColKeyCount
         If mvarMatrixDistanceDebug Then
-            oIODebug = New cIOFiles.clsIOFiles(mvarOutputPath & "MatrixDistanceDebug.txt")
+            oIODebug = New cIOFiles.clsIOFiles(System.IO.Path.Combine(mvarOutputPath, "MatrixDistanceDebug.txt"))
         End If
 
         'k- count > 1 
@@ -396,7 +396,7 @@ Public Class clsMatrixForTable
             'add
             h.Add(k.ToString, arrMatrixDistance)
             If mvarMatrixDistanceDebug Then
-                oIOFiles = New cIOFiles.clsIOFiles(mvarOutputPath & "MatrixDistance" & k & ".txt")
+                oIOFiles = New cIOFiles.clsIOFiles(System.IO.Path.Combine(mvarOutputPath, "MatrixDistance" & k & ".txt"))
                 sbY = New StringBuilder
                 For i = 0 To arrMatrixDistance.GetLength(0) - 1
                     sbY.Append(vbTab).Append(arrStrKeyNotOne(i)).Append(vbTab)
@@ -435,7 +435,7 @@ Public Class clsMatrixForTable
 
 
         ' After the loop k equals lVectorLength + 1, so 7 columns give SumMatrixDistance8.txt.
-        oIOFiles = New cIOFiles.clsIOFiles(mvarOutputPath & "SumMatrixDistance" & k & ".txt")
+        oIOFiles = New cIOFiles.clsIOFiles(System.IO.Path.Combine(mvarOutputPath, "SumMatrixDistance" & k & ".txt"))
         sbY = New StringBuilder
         sbYS = New StringBuilder
         For i = 0 To arrSumMatrixDistance.GetLength(0) - 1
@@ -530,14 +530,23 @@ Public Class clsMatrixForTable
         t = CSng(Math.Abs(X1 - X2) / (Sx1x2 * Math.Sqrt(1 / n1 + 1 / n2)))
 
         df = n1 + n2 - 2
-        ' df up to 30 is looked up by its exact value, so df = 4 uses key "4_" & P.
+        ' df up to 30 is looked up by its exact value, so df = 4 uses key "4_" & P. Above 30 the
+        ' largest tabled df not above it is used: 30, 40, 50, 60, 80, 100 or 120.
         If df <= 30 Then
             strZ = df & "_" & mvarP
-        ElseIf 30 <= df <= 39 Then
+        ElseIf df <= 39 Then
             strZ = "30_" & mvarP
-        ElseIf 40 <= df <= 49 Then
+        ElseIf df <= 49 Then
             strZ = "40_" & mvarP
-        ElseIf 120 <= df Then
+        ElseIf df <= 59 Then
+            strZ = "50_" & mvarP
+        ElseIf df <= 79 Then
+            strZ = "60_" & mvarP
+        ElseIf df <= 99 Then
+            strZ = "80_" & mvarP
+        ElseIf df <= 119 Then
+            strZ = "100_" & mvarP
+        Else
             strZ = "120_" & mvarP
         End If
 

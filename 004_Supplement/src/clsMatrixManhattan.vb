@@ -146,8 +146,7 @@ Public Class clsMatrixManhattan
         End Set
     End Property
     ''' <summary>
-    ''' File names are appended directly to this path, so it must end with a directory separator for
-    ''' the reports to land inside that directory.
+    ''' The folder the reports are written into.
     ''' </summary>
     Private mvarOutputPath As String
     Public Property OutputPath() As String
@@ -828,7 +827,7 @@ Public Class clsMatrixManhattan
 
         ' After the For loop, col equals countColumn1 + 1, so five measurement columns produce
         ' arrMatrixDistance6.txt.
-        oIOFile = New Common.cIOFiles.clsIOFiles(mvarOutputPath + "arrMatrixDistance" + CStr(col) + ".txt")
+        oIOFile = New Common.cIOFiles.clsIOFiles(System.IO.Path.Combine(mvarOutputPath, "arrMatrixDistance" + CStr(col) + ".txt"))
 
         sb = New StringBuilder
         ' Values use format ".0000", so 0.25 is written as ".2500", with no leading zero.
@@ -1047,7 +1046,7 @@ Public Class clsMatrixManhattan
         Next
         ' All six matrices are written whatever the metric flags say. A metric that is switched
         ' off appears as a matrix of zeros.
-        oIOFile = New Common.cIOFiles.clsIOFiles(mvarOutputPath + "arrMatrixDistanceFull.txt")
+        oIOFile = New Common.cIOFiles.clsIOFiles(System.IO.Path.Combine(mvarOutputPath, "arrMatrixDistanceFull.txt"))
         sb = New StringBuilder
         sb.Append(Chr(9)).Append("Manhattan").Append(Chr(13)).Append(Chr(10))
         sb.Append(Chr(9))
@@ -1158,7 +1157,7 @@ Public Class clsMatrixManhattan
             Dim countCol1 As Integer = hTable1.Count - 1
             Dim countRow As Integer = 0
             Dim oKBArrays As New KBArrays
-            oIOFile = New Common.cIOFiles.clsIOFiles(mvarOutputPath + "arrMatrixDistanceKB.txt")
+            oIOFile = New Common.cIOFiles.clsIOFiles(System.IO.Path.Combine(mvarOutputPath, "arrMatrixDistanceKB.txt"))
             ' These allocations are placeholders. getDissimilarity replaces every member with
             ' String matrices before anything reads them.
             oKBArrays.arrMatrixDistanceManhattan = New Double(countCol1, countCol1) {}
@@ -1566,7 +1565,7 @@ Public Class clsMatrixManhattan
 
         ' The report holds only the Manhattan and Euclid DU and GU matrices. The Bray-Curtis and
         ' Jaccard matrices are reachable only through the properties.
-        oIOFile = New Common.cIOFiles.clsIOFiles(mvarOutputPath + "arrMatrixDistanceKW.txt")
+        oIOFile = New Common.cIOFiles.clsIOFiles(System.IO.Path.Combine(mvarOutputPath, "arrMatrixDistanceKW.txt"))
         sb = New StringBuilder
         With sb
             .Append(Chr(9)).Append("Manhattan DU").Append(Chr(13)).Append(Chr(10))
@@ -1635,7 +1634,7 @@ Public Class clsMatrixManhattan
     ''' </summary>
     Private Sub debugPrintFile(ByVal fileName As String, ByVal arrKeys1() As String, ByVal arrEuclidKW As KWArrays)
         Dim row, col As Integer
-        Dim oIOFile As Common.cIOFiles.clsIOFiles = New Common.cIOFiles.clsIOFiles(mvarOutputPath + fileName + ".txt")
+        Dim oIOFile As Common.cIOFiles.clsIOFiles = New Common.cIOFiles.clsIOFiles(System.IO.Path.Combine(mvarOutputPath, fileName + ".txt"))
         Dim sb As StringBuilder = New StringBuilder
         With sb
             .Append(Chr(9)).Append("Manhattan").Append(Chr(13)).Append(Chr(10))

@@ -187,19 +187,25 @@ Public Class clsObdefenMartinov
             getDkm05NN(arrMatrixDistance, arrMatrixDistance)
         End If
         mvararrCounter1 = mvararrCounter1
-        ' The Dkm routines return their results only through the KBMar1/KBMar2 and counter fields.
-        ' These grids show the Max and Average results of the first pass.
-        mvarArrForGrid1 = mvararrMatrixDistanceKBMar1
-        mvarArrForGrid2 = mvararrMatrixDistanceKBMar2
 
         ' The first pass always runs and is reported as iteration 1. The loop below adds passes 2
         ' to Iteration, so an Iteration of 0 or 1 gives one pass.
         p.Append("Iteration number=").Append(1).Append(vbCrLf).Append(vbCrLf)
         p.Append(vbCrLf)
-        p = getAppendToStringbulder(p, mvarArrForGrid1, "Max", arrRowName, arrColumnName)
-        p = getAppendToStringbulder(p, mvararrCounter1, "Counter Max", arrRowName, arrColumnName)
-        p = getAppendToStringbulder(p, mvarArrForGrid2, "Average", arrRowName, arrColumnName)
-        p = getAppendToStringbulder(p, mvararrCounter2, "Counter Average", arrRowName, arrColumnName)
+        If mvarL Then
+            ' The L mode has one result matrix, shown in the first grid.
+            mvarArrForGrid1 = arrMatrixDistanceKBMar
+            p = getAppendToStringbulder(p, arrMatrixDistanceKBMar, 1, arrRowName, arrColumnName)
+        Else
+            ' The Dkm routines return their results only through the KBMar1/KBMar2 and counter
+            ' fields. These grids show the Max and Average results of the first pass.
+            mvarArrForGrid1 = mvararrMatrixDistanceKBMar1
+            mvarArrForGrid2 = mvararrMatrixDistanceKBMar2
+            p = getAppendToStringbulder(p, mvarArrForGrid1, "Max", arrRowName, arrColumnName)
+            p = getAppendToStringbulder(p, mvararrCounter1, "Counter Max", arrRowName, arrColumnName)
+            p = getAppendToStringbulder(p, mvarArrForGrid2, "Average", arrRowName, arrColumnName)
+            p = getAppendToStringbulder(p, mvararrCounter2, "Counter Average", arrRowName, arrColumnName)
+        End If
 
         For K_ = 1 To iteration - 1
             p.Append("Iteration number=").Append(K_ + 1).Append(vbCrLf).Append(vbCrLf)
@@ -238,11 +244,7 @@ Public Class clsObdefenMartinov
         Next K_
         sbExcel.Append("</TABLE>").Append(vbCrLf)
 
-        ' The text report is written before HtmlForExcel is set. If the write throws, HtmlForExcel
-        ' keeps the value from the previous run.
-        Dim cIO As New Common.cIOFiles.clsIOFiles("C:\Obdefen-Martinov.txt")
-        cIO.Xml = p.ToString : cIO.WriteFile()
-
+        ' The screen writes the text report to its output folder.
         mvarHtmlForExcel = sbExcel.ToString
 
         Return p.ToString

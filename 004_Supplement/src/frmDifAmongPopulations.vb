@@ -136,7 +136,8 @@ Public Class frmDifAmongPopulations
         Dim sTitle As String = ""
         Try
             If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                sFolder = FolderBrowserDialog1.SelectedPath()
+                ' Common appends the file names to the folder, so it ends in "\".
+                sFolder = FolderBrowserDialog1.SelectedPath() & "\"
             End If
 
             If sFolder = "" Then
@@ -408,12 +409,14 @@ Public Class frmDifAmongPopulations
         ' both discard.
         arrMerge = myStr.ToString.Trim().Split(ControlChars.Cr)
 
-        ' Logs go to a fixed folder, which is created when it does not exist.
-        If Not System.IO.Directory.Exists("C:\MergeLog\") Then
-            System.IO.Directory.CreateDirectory("C:\MergeLog\")
+        ' Logs go to the folder MergeLog beside the data files, which is created when it does not
+        ' exist.
+        Dim sLogFolder As String = System.IO.Path.Combine(sFilePath, "MergeLog")
+        If Not System.IO.Directory.Exists(sLogFolder) Then
+            System.IO.Directory.CreateDirectory(sLogFolder)
         End If
 
-        cIOFiles = New Common.cIOFiles.clsIOFiles("C:\MergeLog\MergeFile.txt")
+        cIOFiles = New Common.cIOFiles.clsIOFiles(System.IO.Path.Combine(sLogFolder, "MergeFile.txt"))
 
         cIOFiles.Xml = myStr.ToString()
         cIOFiles.WriteFile()
@@ -681,7 +684,7 @@ Public Class frmDifAmongPopulations
                 ' Writes one log per replicate and file, named replicate_fileIndex_fileName.txt,
                 ' so a run writes N × file-count logs besides MergeFile.txt. The same names recur
                 ' on every run.
-                cIOFiles = New Common.cIOFiles.clsIOFiles("C:\MergeLog\" & k & "_" & i & "_" & cFileProperty.FileName & ".txt")
+                cIOFiles = New Common.cIOFiles.clsIOFiles(System.IO.Path.Combine(sLogFolder, k & "_" & i & "_" & cFileProperty.FileName & ".txt"))
                 cIOFiles.Xml = myStr.ToString()
                 cIOFiles.WriteFile()
 
@@ -996,6 +999,20 @@ Public Class frmDifAmongPopulations
         ' Keeps myHT in step with the run list.
         myHT.Remove(xItemFromRun)
 
+        SetListBoxEnabled()
+    End Sub
+
+    Private Sub btnToRunAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToRunAll.Click
+        oCommonFunction.getColomnsAndNameForAllFiles(sFilePath, lstFiles, lstFilesToRun, myHT, "Merge")
+        SetListBoxEnabled()
+    End Sub
+
+    Private Sub btnFromRunAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFromRunAll.Click
+        For Each xItemFromRun As String In lstFilesToRun.Items
+            lstFiles.Items.Add(xItemFromRun)
+        Next
+        lstFilesToRun.Items.Clear()
+        myHT.Clear()
         SetListBoxEnabled()
     End Sub
 

@@ -619,7 +619,7 @@ Public Class frmDiversityAndDistance
         End With
 
         Dim outfilename As String = CInt(Rnd(100) * 100)
-        outfilename = "C:\" & outfilename & ".xls"
+        outfilename = Path.Combine(txtOutputPath.Text, outfilename & ".xls")
         If File.Exists(outfilename) Then File.Delete(outfilename)
         Dim objoutfile As New Common.cIOFiles.clsIOFiles(outfilename)
         With objoutfile

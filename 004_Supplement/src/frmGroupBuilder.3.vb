@@ -43,7 +43,7 @@ Partial Public Class frmGroupBuilder
         ' When the dialog is cancelled s1 stays empty, LastIndexOf returns -1 and Substring(0, 0)
         ' gives an empty folder instead of throwing. For a name ending in \out\run.xml the stored
         ' folder keeps everything up to and including that last backslash.
-        oClsConfig.FilePathDescriptiveAnalysis = s1.Substring(0, s1.LastIndexOf("\") + 1)
+        oClsConfig.FilePathSaveAs = s1.Substring(0, s1.LastIndexOf("\") + 1)
 
         Return s1
     End Function
@@ -355,7 +355,8 @@ Partial Public Class frmGroupBuilder
 
         Try
             If FolderBrowserDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
-                sPath = FolderBrowserDialog1.SelectedPath
+                ' Common appends the file names to the folder, so it ends in "\".
+                sPath = FolderBrowserDialog1.SelectedPath & "\"
             End If
             If sPath <> "" Then
                 txtVatPathFile.Text = sPath
@@ -428,6 +429,28 @@ Partial Public Class frmGroupBuilder
         End With
     End Sub
 
+
+    Private Sub btnToRunAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToRunAll.Click
+        oCommonFunction.getColomnsAndNameForAllFiles(txtVatPathFile.Text, lstFiles, lstFilesToRun, myHT, "")
+    End Sub
+
+    Private Sub btnFromRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFromRun.Click
+        If IsNothing(lstFilesToRun.SelectedItem) Then
+            Exit Sub
+        End If
+        Dim sSelectFile As String = lstFilesToRun.SelectedItem
+        lstFiles.Items.Add(sSelectFile)
+        lstFilesToRun.Items.Remove(sSelectFile)
+        myHT.Remove(sSelectFile)
+    End Sub
+
+    Private Sub btnFromRunAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFromRunAll.Click
+        For Each sFile As String In lstFilesToRun.Items
+            lstFiles.Items.Add(sFile)
+            myHT.Remove(sFile)
+        Next
+        lstFilesToRun.Items.Clear()
+    End Sub
 
     Private Sub cmdAddGroup_Click(ByVal sender As System.Object, _
             ByVal e As System.EventArgs) Handles cmdAddGroup.Click

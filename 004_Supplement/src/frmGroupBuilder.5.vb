@@ -80,8 +80,8 @@ Partial Public Class frmGroupBuilder
                 .getIndexs(psbp, ChkSimple.Checked, ChkJaccard.Checked, ChkDice.Checked, callback)
             End If
 
-            DataGridNei1972.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.NAB.Equals("NaN"), "0,000", OneZeroFormat(CSng(.NAB)))).trim
-            DataGridNei1973.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.GST.Equals("NaN"), "0.000", OneZeroFormat(CSng(.GST)))).trim
+            DataGridNei1972.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.NAB), "0.000", OneZeroFormat(CSng(.NAB)))).trim
+            DataGridNei1973.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.GST), "0.000", OneZeroFormat(CSng(.GST)))).trim
 
             DataGridObdefenLeonard.Item(FileNumberLine, FileNumberColumn + 1) = CStr(OneZeroFormat(CSng(.KL))).trim
             DataGridRogers.Item(FileNumberLine, FileNumberColumn + 1) = CStr(OneZeroFormat(CSng(.RAB))).trim
@@ -113,13 +113,13 @@ Partial Public Class frmGroupBuilder
                 DataGridDiffAPDice.Item(FileNumberLine, FileNumberColumn + 1) = CStr(OneZeroFormat(CSng(.DifAssigmentProblem_Dice))).trim
             End If
 
-            DataGridSimpsonDUSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.DUsiSD.Equals("NaN"), "0,000", OneZeroFormat(CSng(.DUsiSD)))).trim
-            DataGridSimpsonGUSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.GUsiSD.Equals("NaN"), "0,000", OneZeroFormat(CSng(.GUsiSD)))).trim
-            DataGridShannonDUSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.DUshSD.Equals("NaN"), "0,000", OneZeroFormat(CSng(.DUshSD)))).trim
-            DataGridShannonGUSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.GUshSD.Equals("NaN"), "0,000", OneZeroFormat(CSng(.GUshSD)))).trim
+            DataGridSimpsonDUSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.DUsiSD), "0.000", OneZeroFormat(CSng(.DUsiSD)))).trim
+            DataGridSimpsonGUSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.GUsiSD), "0.000", OneZeroFormat(CSng(.GUsiSD)))).trim
+            DataGridShannonDUSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.DUshSD), "0.000", OneZeroFormat(CSng(.DUshSD)))).trim
+            DataGridShannonGUSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.GUshSD), "0.000", OneZeroFormat(CSng(.GUshSD)))).trim
 
             DataGridNei1972SD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(OneZeroFormat(CSng(.NABSD))).trim
-            DataGridNei1973SD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.GSTSD.Equals("NaN"), "0.000", OneZeroFormat(CSng(.GSTSD)))).trim
+            DataGridNei1973SD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.GSTSD), "0.000", OneZeroFormat(CSng(.GSTSD)))).trim
 
 
             DataGridObdefenLeonardSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(OneZeroFormat(CSng(.KLSD))).trim
@@ -152,10 +152,10 @@ Partial Public Class frmGroupBuilder
                 DataGridDiffAPDiceSD.Item(FileNumberLine, FileNumberColumn + 1) = CStr(OneZeroFormat(CSng(.DifAssigmentProblem_DiceSD))).trim
             End If
 
-            DataGridSimpsonDU.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.DUsi.Equals("NaN"), "0,000", OneZeroFormat(CSng(.DUsi)))).trim
-            DataGridSimpsonGU.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.GUsi.Equals("NaN"), "0,000", OneZeroFormat(CSng(.GUsi)))).trim
-            DataGridShannonDU.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.DUsh.Equals("NaN"), "0,000", OneZeroFormat(CSng(.DUsh)))).trim
-            DataGridShannonGU.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(.GUsh.Equals("NaN"), "0,000", OneZeroFormat(CSng(.GUsh)))).trim
+            DataGridSimpsonDU.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.DUsi), "0.000", OneZeroFormat(CSng(.DUsi)))).trim
+            DataGridSimpsonGU.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.GUsi), "0.000", OneZeroFormat(CSng(.GUsi)))).trim
+            DataGridShannonDU.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.DUsh), "0.000", OneZeroFormat(CSng(.DUsh)))).trim
+            DataGridShannonGU.Item(FileNumberLine, FileNumberColumn + 1) = CStr(IIf(Double.IsNaN(.GUsh), "0.000", OneZeroFormat(CSng(.GUsh)))).trim
 
         End With
     End Sub
@@ -201,8 +201,8 @@ Partial Public Class frmGroupBuilder
     End Sub
 
     ''' <summary>
-    ''' Returns the grid as text wrapped in blank lines, one row per line. Only columns 1 to count-2
-    ''' are written, each followed by a comma. With 5 columns, a row reads "a,b,c,".
+    ''' Returns the grid as text wrapped in blank lines, one row per line. Columns 1 to count-1 are
+    ''' written, separated by commas. With 5 columns, a row reads "a,b,c,d".
     ''' </summary>
     Private Function saveToXmlFile(ByVal datagrid As DataGrid) As String
 
@@ -221,8 +221,9 @@ Partial Public Class frmGroupBuilder
                 For i = 0 To datagrid.DataSource.table.rows.count - 1
                     For j = 1 To datagrid.DataSource.table.columns.count - 1
                         cellValue = datagrid.Item(i, j)
+                        .Append(cellValue)
                         If (j < datagrid.DataSource.table.columns.count - 1) Then
-                            .Append(cellValue).Append(",")
+                            .Append(",")
                         End If
                     Next
                     .Append(vbNewLine)

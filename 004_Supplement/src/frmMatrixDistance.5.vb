@@ -159,6 +159,7 @@ Partial Public Class frmMatrixDistance
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
                             ObdefenMartinov.LValue = CSng(txtL.Text)
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrBrayCurtisForNormalizedData, Me.DataGridResultBrayCurtisNorDataKBMarL)
                         End If
 
                         'DKM : .L := FALSE;      
@@ -169,6 +170,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrBrayCurtisForNormalizedData, Me.DataGridResultBrayCurtisNorDataKBMarDkm)
                         End If
 
                         'DKM : .L := FALSE;  AUTO NORMALIZED     
@@ -179,6 +182,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmNN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrBrayCurtisForNormalizedData, Me.DataGridResultBrayCurtisNorDataKBMarDkmN)
                         End If
 
                     End If
@@ -195,6 +200,7 @@ Partial Public Class frmMatrixDistance
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
                             ObdefenMartinov.LValue = CSng(txtL.Text)
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrBrayCurtis, Me.DataGridResultBrayCurtisKBMarL)
                         End If
 
                         'DKM : .L := FALSE;      
@@ -205,6 +211,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrBrayCurtis, Me.DataGridResultBrayCurtisKBMarDkm)
                         End If
 
                         'DKM : .L := FALSE;  AUTO NORMALIZED     
@@ -215,6 +223,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmNN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrBrayCurtis, Me.DataGridResultBrayCurtisKBMarDkmN)
                         End If
 
                     End If
@@ -231,6 +241,7 @@ Partial Public Class frmMatrixDistance
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
                             ObdefenMartinov.LValue = CSng(txtL.Text)
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrGeneralJaccardForNormalizedData, Me.DataGridResultGeneralJaccardNorDataKBMarL)
                         End If
 
                         'DKM : .L := FALSE;      
@@ -241,6 +252,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrGeneralJaccardForNormalizedData, Me.DataGridResultGeneralJaccardNorDataKBMarDkm)
                         End If
 
                         'DKM : .L := FALSE;  AUTO NORMALIZED     
@@ -251,6 +264,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmNN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrGeneralJaccardForNormalizedData, Me.DataGridResultGeneralJaccardNorDataKBMarDkmN)
                         End If
 
                     End If
@@ -267,6 +282,7 @@ Partial Public Class frmMatrixDistance
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
                             ObdefenMartinov.LValue = CSng(txtL.Text)
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrGeneralJaccard, Me.DataGridResultGeneralJaccardKBMarL)
                         End If
 
                         'DKM : .L := FALSE;      
@@ -277,6 +293,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrGeneralJaccard, Me.DataGridResultGeneralJaccardKBMarDkm)
                         End If
 
                         'DKM : .L := FALSE;  AUTO NORMALIZED     
@@ -287,6 +305,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmNN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrGeneralJaccard, Me.DataGridResultGeneralJaccardKBMarDkmN)
                         End If
 
                     End If
@@ -305,6 +325,7 @@ Partial Public Class frmMatrixDistance
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
                             ObdefenMartinov.LValue = CSng(txtL.Text)
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrMatrixDistanceManhattan, Me.DataGridResultManhattanKBMarL)
                         End If
 
                         'DKM : .L := FALSE;      
@@ -315,6 +336,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrMatrixDistanceManhattan, Me.DataGridResultManhattanKBMarDkm)
                         End If
 
                         'DKM : .L := FALSE;  AUTO NORMALIZED     
@@ -325,6 +348,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmNN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrMatrixDistanceManhattan, Me.DataGridResultManhattanKBMarDkmN)
                         End If
 
                     End If
@@ -341,6 +366,7 @@ Partial Public Class frmMatrixDistance
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
                             ObdefenMartinov.LValue = CSng(txtL.Text)
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrMatrixDistanceEuclid, Me.DataGridResultEuclidKBMarL)
                         End If
 
                         'DKM : .L := FALSE;      
@@ -351,6 +377,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrMatrixDistanceEuclid, Me.DataGridResultEuclidKBMarDkm)
                         End If
 
                         'DKM : .L := FALSE;  AUTO NORMALIZED     
@@ -361,6 +389,8 @@ Partial Public Class frmMatrixDistance
                             ObdefenMartinov.FirstColumn = False
 
                             ObdefenMartinov.Iteration = CInt(txtIteration.Text)
+                            ObdefenMartinov.DkmNN = True
+                            setObdefenMartinov(ObdefenMartinov, .ArrKeys, .ArrMatrixDistanceEuclid, Me.DataGridResultEuclidKBMarDkmN)
                         End If
 
                     End If
@@ -499,6 +529,24 @@ Partial Public Class frmMatrixDistance
         Cursor.Current = Cursors.Default
         MsgBox("Ok", MsgBoxStyle.Information)
 
+    End Sub
+
+    ''' <summary>
+    ''' Runs the Obdefen-Martinov correction set up in ObdefenMartinov on a measure's KB matrix,
+    ''' handed over as tab-separated lines without names, and shows the corrected matrix.
+    ''' </summary>
+    Private Sub setObdefenMartinov(ByVal ObdefenMartinov As clsObdefenMartinov, ByVal ArrKeys As Array, ByVal ArrResult As Array, ByVal DataGridResult As DataGrid)
+        Dim i, j As Integer
+        Dim arrLines(ArrResult.GetLength(0) - 1) As String
+        For i = 0 To ArrResult.GetLength(0) - 1
+            Dim arrRow(ArrResult.GetLength(1) - 1) As String
+            For j = 0 To ArrResult.GetLength(1) - 1
+                arrRow(j) = CStr(ArrResult(i, j))
+            Next
+            arrLines(i) = String.Join(vbTab, arrRow)
+        Next
+        ObdefenMartinov.getIndexKbAndMartinov(arrLines)
+        setDataGridTDissimilarity(DataGridResult, ArrKeys, ObdefenMartinov.ArrForGrid1)
     End Sub
 
     Private Sub cmdPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPath.Click

@@ -197,7 +197,8 @@ Public Class frmMergeDistanceMatrix
     Dim sTemp As String = ""
     Try
       If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-        sPosition = FolderBrowserDialog1.SelectedPath
+        ' File names are appended to the folder, so it ends in "\".
+        sPosition = FolderBrowserDialog1.SelectedPath & "\"
       End If
       ' Exit Try jumps past the rest, so a cancelled dialog changes neither the path nor the
       ' lists.
@@ -215,6 +216,83 @@ Public Class frmMergeDistanceMatrix
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, sTemp)
     End Try
+  End Sub
+
+  ''' <summary>
+  ''' Combines the queued dissimilarity matrices: each is read with the delimiters chosen for it in
+  ''' frmImportFile, must have the size of the first one, is scaled by its largest value and
+  ''' weighted by its M in DataGridMy. The weighted sum is shown in DataGridMerge and, when Save To
+  ''' File is checked, written tab separated to lblSaveToFile.Text, which cmdExcel reads.
+  ''' </summary>
+  Private Sub cmdMerge_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Dim i, j, k As Integer
+    Dim iCountRow, iCountColumn As Integer
+    Dim iFirstRow, iFirstColumn As Integer
+    Dim arrTemp() As String
+    Dim arrRow() As String
+    Dim arrNames() As String = Nothing
+    Dim arrMerge(,) As Single = Nothing
+    Dim rMax, rWeight As Single
+    Dim cFileProperty As Common.clsFileProperty
+    Dim cIOFiles As Common.cIOFiles.clsIOFiles
+
+    If lstFilesToRun.Items.Count < 1 Then
+      MsgBox("Choose file !")
+      Exit Sub
+    End If
+    Cursor.Current = Cursors.WaitCursor
+    For k = 0 To lstFilesToRun.Items.Count - 1
+      cFileProperty = myHT(lstFilesToRun.Items(k))
+      cIOFiles = New Common.cIOFiles.clsIOFiles(cFileProperty.FilePath)
+      cIOFiles.ReadFile()
+      arrTemp = Split(cIOFiles.Xml.TrimEnd(ControlChars.Cr, ControlChars.Lf), cFileProperty.RowDelimiter)
+      iFirstRow = IIf(cFileProperty.FirstRowAsHeader, 1, 0)
+      iFirstColumn = IIf(cFileProperty.FirstColumnAsRowName, 1, 0)
+      If k = 0 Then
+        ' The last row and column index of the first matrix, as getCheckRowAndColumn counts them.
+        iCountRow = arrTemp.Length - 1 - iFirstRow
+        iCountColumn = Split(arrTemp(1), cFileProperty.ColumnDelimiter).Length - 1 - iFirstColumn
+        ReDim arrMerge(iCountRow, iCountColumn)
+        If cFileProperty.FirstRowAsHeader Then arrNames = Split(arrTemp(0), cFileProperty.ColumnDelimiter)
+      ElseIf getCheckRowAndColumn(arrTemp, iCountRow, iCountColumn, cFileProperty) Then
+        Cursor.Current = Cursors.Default
+        MsgBox(lstFilesToRun.Items(k) & ": the number of rows or columns differs from the first file.", MsgBoxStyle.Critical)
+        Exit Sub
+      End If
+      rMax = getMaxValue(arrTemp, cFileProperty)
+      rWeight = CSng(DataGridMy.DataSource.Table.Rows(k).Item("M"))
+      For i = 0 To iCountRow
+        arrRow = Split(arrTemp(i + iFirstRow), cFileProperty.ColumnDelimiter)
+        For j = 0 To iCountColumn
+          If rMax <> 0 Then arrMerge(i, j) += rWeight * CSng(arrRow(j + iFirstColumn)) / rMax
+        Next
+      Next
+    Next
+
+    Dim dtMerge As New DataTable
+    Dim sbMerge As New System.Text.StringBuilder
+    dtMerge.Columns.Add(" ")
+    For j = 0 To iCountColumn
+      dtMerge.Columns.Add(If(arrNames Is Nothing, CStr(j + 1), arrNames(j + iFirstColumn)))
+      sbMerge.Append(ControlChars.Tab).Append(dtMerge.Columns(j + 1).ColumnName)
+    Next
+    For i = 0 To iCountRow
+      Dim arrValues(iCountColumn + 1) As Object
+      arrValues(0) = i + 1
+      For j = 0 To iCountColumn
+        arrValues(j + 1) = oCommonFunction.OneZeroFormat(arrMerge(i, j))
+      Next
+      dtMerge.Rows.Add(arrValues)
+      sbMerge.Append(vbCrLf).Append(String.Join(ControlChars.Tab, arrValues))
+    Next
+    DataGridMerge.DataSource = dtMerge.DefaultView
+
+    If ChkSaveToFile.Checked Then
+      cIOFiles = New Common.cIOFiles.clsIOFiles(lblSaveToFile.Text)
+      cIOFiles.Xml = sbMerge.ToString
+      cIOFiles.WriteFile()
+    End If
+    Cursor.Current = Cursors.Default
   End Sub
 
   Private Function getCheckRowAndColumn(ByVal arrTemp() As String,
@@ -330,7 +408,7 @@ Public Class frmMergeDistanceMatrix
     End With
     ' On cancel there is no backslash, so LastIndexOf gives -1 and Substring(0, 0) stores an empty
     ' folder.
-    cConfig.FilePathDescriptiveAnalysis = sFileName.Substring(0, sFileName.LastIndexOf("\") + 1)
+    cConfig.FilePathSaveAs = sFileName.Substring(0, sFileName.LastIndexOf("\") + 1)
     Return sFileName
   End Function
 
@@ -377,6 +455,29 @@ Public Class frmMergeDistanceMatrix
     oCommonFunction.TabPagesRemove(TabFrequ)
   End Sub
 
+  ''' <summary>
+  ''' Queues every listed file as btnToRun does, each with its own import settings; a cancelled
+  ''' import stops the queueing.
+  ''' </summary>
+  Private Sub btnToRunAll_Click(sender As Object, e As EventArgs) Handles btnToRunAll.Click
+    Dim iCount As Integer
+    Do While lstFiles.Items.Count > 0
+      iCount = lstFiles.Items.Count
+      lstFiles.SelectedIndex = 0
+      btnToRun_Click(sender, e)
+      If lstFiles.Items.Count = iCount Then Exit Do
+    Loop
+  End Sub
+
+  Private Sub btnFromRunAll_Click(sender As Object, e As EventArgs) Handles btnFromRunAll.Click
+    For Each fileName As String In lstFilesToRun.Items
+      lstFiles.Items.Add(fileName)
+    Next
+    lstFilesToRun.Items.Clear()
+    myHT.Clear()
+    setDataGridProvideName(0)
+  End Sub
+
   Private Sub cmdExcel_Click(sender As Object, e As EventArgs) Handles cmdExcel.Click
     getHtmlForExcel()
   End Sub
@@ -417,17 +518,18 @@ Public Class frmMergeDistanceMatrix
     sb.Append("</BODY>").Append(vbNewLine)
     sb.Append("</HTML>").Append(vbNewLine)
 
-    ' The fixed export path is cleared first, so each export starts with no file there.
-    If System.IO.File.Exists("C:\1.xls") Then
-      System.IO.File.Delete("C:\1.xls")
+    ' The export file in the data folder is cleared first, so each export starts with no file
+    ' there.
+    If System.IO.File.Exists(sFilePath & "1.xls") Then
+      System.IO.File.Delete(sFilePath & "1.xls")
     End If
 
-    cIOFiles = New Common.cIOFiles.clsIOFiles("C:\1.xls")
+    cIOFiles = New Common.cIOFiles.clsIOFiles(sFilePath & "1.xls")
     cIOFiles.Xml = sb.ToString
     cIOFiles.WriteFile()
 
     myExcel = CreateObject("Excel.Application")
-    myExcel.Workbooks.Open("C:\1.xls")
+    myExcel.Workbooks.Open(sFilePath & "1.xls")
     myExcel.Application.Visible = True
     myExcel = Nothing
     Return ""

@@ -250,15 +250,18 @@ Public Class frmMergeOfFiles
 
     Dim nFileRow As Integer = 0
     Dim sb As New StringBuilder()
+    ' The 0/1 rows the analyses read: DATAENTRY for binary data, DATADECODE for coded types.
+    Dim sbDecode As New StringBuilder()
     For i = 0 To Me.lstFilesToRun.Items.Count - 1
       oFileProperty = myHT.Item(lstFilesToRun.Items(i))
       nFileRow = nFileRow + oCommonFunction.getRowsCount(oFileProperty.FilePath)
       sb.Append(oCommonFunction.getDataEntry(oFileProperty.FilePath)).Append(vbCrLf)
+      sbDecode.Append(oCommonFunction.getDataCode(oFileProperty.FilePath)).Append(vbCrLf)
     Next i
 
     With oCommonFunction
       .setXmlNode("DATA/DATAENTRY", sb.ToString(), sMergeFile)
-      .setXmlNode("DATA/DATADECODE", sb.ToString(), sMergeFile)
+      .setXmlNode("DATA/DATADECODE", sbDecode.ToString(), sMergeFile)
       ' Only the row count changes in row mode. Column names and counts stay those of the first
       ' file, so files must share columns. That check is made when each file is queued.
       .setXmlNode("DATA/PARAMETRS/ROWS", nFileRow.ToString(), sMergeFile)
@@ -378,7 +381,8 @@ Public Class frmMergeOfFiles
 
     Try
       If FolderBrowserDialog1.ShowDialog() = DialogResult.OK Then
-        sPath = FolderBrowserDialog1.SelectedPath
+        ' Common appends the file names to the folder, so it ends in "\".
+        sPath = FolderBrowserDialog1.SelectedPath & "\"
       End If
 
       If sPath <> "" Then
@@ -484,6 +488,11 @@ Public Class frmMergeOfFiles
   End Sub
 
 
+  Private Sub btnToRunAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnToRunAll.Click
+    oCommonFunction.getColomnsAndNameForAllFiles(Me.sFilePath, lstFiles, lstFilesToRun, myHT, "Merge")
+    SetListBoxEnabled()
+  End Sub
+
   Private Sub btnFromRunAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFromRunAll.Click
     Dim i As Integer
 
@@ -495,6 +504,25 @@ Public Class frmMergeOfFiles
     myHT.Clear()
     SetListBoxEnabled()
   End Sub
+#End Region
+
+#Region " Excel "
+
+  ''' <summary>
+  ''' The merged data as the grid shows it, in a new workbook.
+  ''' </summary>
+  Private Sub cmdExcelComparisonOfIndividuals_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdExcelComparisonOfIndividuals.Click
+    Dim oExcel As New Common.clsExcel
+    If IsNothing(Me.DataGridMerge.DataSource) Then Exit Sub
+    Cursor.Current = Cursors.WaitCursor
+    Dim MyExcel As Object = CreateObject("Excel.Application")
+    Dim WorkBook As Object = MyExcel.Workbooks.Add
+    oExcel.setDataGridToExcel(Me.DataGridMerge, 5, 1, WorkBook.Worksheets(1), lblMergeResult.Text)
+    MyExcel.Visible = True
+    MyExcel = Nothing
+    Cursor.Current = Cursors.Default
+  End Sub
+
 #End Region
 
 End Class

@@ -103,7 +103,7 @@ Partial Public Class frmNormalizationMatrix
         setControls()
     End Sub
 
-    Private Sub cboColumnDelmiter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboColumnDelmiter_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboColumnDelmiter.SelectedIndexChanged
         Dim strColumnDelimiter As String
         Dim combo As New Common.clsCombo("", "")
 
@@ -214,12 +214,12 @@ Partial Public Class frmNormalizationMatrix
         Dim valueItemString As String
         Dim rowValueItem() As String
 
-        ' This scan is outside the Try and starts from 0. Every cell, including a "Rows Name"
-        ' cell, goes through CDbl, so a non-numeric cell throws to the caller.
+        ' This scan is outside the Try and starts from 0. Every cell but a "Rows Name" cell goes
+        ' through CDbl, so a non-numeric cell throws to the caller.
         For Each rowDisimelerity In DataGridDisimelerity.DataSource.table.rows
             arrayValueDisimelerity = rowDisimelerity.ItemArray
 
-            For valueItem = 0 To arrayValueDisimelerity.Length - 1
+            For valueItem = IIf(chcFirstColumn.Checked, 1, 0) To arrayValueDisimelerity.Length - 1
                 valueItemString = CStr(arrayValueDisimelerity(valueItem))
                 If CDbl(valueItemString) > floatMaxValue Then
                     floatMaxValue = CSng(valueItemString)
@@ -267,7 +267,11 @@ Partial Public Class frmNormalizationMatrix
                         For Each valueItemString In arrayValueDisimelerity
                             ' If the maximum stays 0, this division yields infinity or NaN text
                             ' rather than an exception.
-                            rowValueItem(i) = VB.Format(CDbl(valueItemString) / floatMaxValue, "0.000")
+                            If i = 0 And chcFirstColumn.Checked Then
+                                rowValueItem(i) = valueItemString
+                            Else
+                                rowValueItem(i) = VB.Format(CDbl(valueItemString) / floatMaxValue, "0.000")
+                            End If
                             i = i + 1
                         Next
 
@@ -382,8 +386,7 @@ Partial Public Class frmNormalizationMatrix
 
             indexColumnCounter = 0
 
-            ' Both branches scan every cell, including any header row and row-name column. Every
-            ' cell in the file must parse as a number here, or CSng throws.
+            ' Every value cell in the file must parse as a number here, or CSng throws.
             If chcFirstRow.CheckState = CheckState.Unchecked And chcFirstColumn.CheckState = CheckState.Unchecked Then
                 For Each strCaseDmlString As String In strAfterRowDelimiterArray
                     i = 0
@@ -398,16 +401,14 @@ Partial Public Class frmNormalizationMatrix
                     indexColumnCounter += 1
                 Next
             Else
-                For Each strCaseDmlString As String In strAfterRowDelimiterArray
-                    strAfterColumnDmlArray = strCaseDmlString.Trim().Split(cboColumnDelmiter.SelectedValue)
-                    i = 0
-                    For Each strStringResponce As String In strAfterColumnDmlArray
-                        If CSng(strStringResponce) > floatMaxValue Then
-                            floatMaxValue = CSng(strStringResponce)
+                ' The header row and the row-name column hold names, not values.
+                For indexColumnCounter = IIf(chcFirstRow.Checked, 1, 0) To strAfterRowDelimiterArray.Length - 1
+                    strAfterColumnDmlArray = strAfterRowDelimiterArray(indexColumnCounter).Trim().Split(cboColumnDelmiter.SelectedValue)
+                    For i = IIf(chcFirstColumn.Checked, 1, 0) To strAfterColumnDmlArray.Length - 1
+                        If CSng(strAfterColumnDmlArray(i)) > floatMaxValue Then
+                            floatMaxValue = CSng(strAfterColumnDmlArray(i))
                         End If
-                        i += 1
                     Next
-                    indexColumnCounter += 1
                 Next
             End If
         End With

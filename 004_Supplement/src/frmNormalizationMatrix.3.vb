@@ -50,11 +50,12 @@ Partial Public Class frmNormalizationMatrix
 		builder.Append("</BODY>").Append(ControlChars.CrLf)
 		builder.Append("</HTML>")
 
-		' The path is fixed, so each export replaces the previous file.
-		If System.IO.File.Exists("C:\1.xls") Then
-			System.IO.File.Delete("C:\1.xls")
+		' The file 1.xls in the output folder; each export replaces the previous one.
+		Dim sExcelFile As String = System.IO.Path.Combine(txtOutputPath.Text, "1.xls")
+		If System.IO.File.Exists(sExcelFile) Then
+			System.IO.File.Delete(sExcelFile)
 		End If
-		Dim clsFiles As New cIOFiles.clsIOFiles("C:\1.xls")
+		Dim clsFiles As New cIOFiles.clsIOFiles(sExcelFile)
 		With clsFiles
 			.Xml = CType(builder.ToString(), String)
 			.WriteFile()
@@ -64,7 +65,7 @@ Partial Public Class frmNormalizationMatrix
 		' Excel is late-bound, so it must be installed where this runs.
 		objApp = CreateObject("Excel.Application")
 		With objApp
-			.Workbooks.Open("C:\1.xls")
+			.Workbooks.Open(sExcelFile)
 			.Application.Visible = True
 		End With
 		objApp = Nothing

@@ -111,9 +111,12 @@ Public Class frmObdefenMartinov
             ' This is kept for the Excel button. Until a calculation has run it is Nothing.
             mvarHtmlForExcel = oObdefenMartinov.HtmlForExcel
 
-            setDataGrid("", DataGridCounter, oObdefenMartinov.arrCounter)
             setDataGrid("", DataGrid1, oObdefenMartinov.ArrForGrid1)
-            setDataGrid("", DataGrid2, oObdefenMartinov.ArrForGrid2)
+            ' The L mode has one result matrix, and no counters or averages.
+            If Not rdoL.Checked Then
+                setDataGrid("", DataGridCounter, oObdefenMartinov.arrCounter)
+                setDataGrid("", DataGrid2, oObdefenMartinov.ArrForGrid2)
+            End If
 
             ' Path.Combine with an empty output path returns just the file name, so the report
             ' lands in the working directory.
@@ -209,19 +212,20 @@ Public Class frmObdefenMartinov
         sbHtml.Append("</BODY>").Append(ControlChars.NewLine)
         sbHtml.Append("</HTML>").Append(ControlChars.NewLine)
 
-        ' Each export overwrites the same fixed file. The Excel content type in the header makes
+        ' Each export overwrites the same file in the output folder. The Excel content type in the header makes
         ' Excel open this HTML as a workbook.
-        If IO.File.Exists("C:\1.xls") Then
-            IO.File.Delete("C:\1.xls")
+        Dim sExcelFile As String = Path.Combine(txtOutputPath.Text, "1.xls")
+        If IO.File.Exists(sExcelFile) Then
+            IO.File.Delete(sExcelFile)
         End If
-        Dim oFile = New cIOFiles.clsIOFiles("C:\1.xls")
+        Dim oFile = New cIOFiles.clsIOFiles(sExcelFile)
         oFile.Xml = sbHtml.ToString
         oFile.WriteFile()
 
         Dim oExcel As Object
         ' This uses late binding, so it needs Excel installed and fails at run time otherwise.
         oExcel = CreateObject("Excel.Application")
-        oExcel.Workbooks.Open("C:\1.xls")
+        oExcel.Workbooks.Open(sExcelFile)
         oExcel.Application.Visible = True
         ' This only drops the reference. Excel stays open and visible for the user.
         oExcel = Nothing

@@ -129,15 +129,15 @@ Namespace cIOFiles
 
         Public Sub New(ByVal sErrMsg As String)
             Dim dtNow As Date
-            Dim sLogFolder As String = "C:\LogFileError"
+            Dim sLogFolder As String = Path.Combine(Application.StartupPath, "LogFileError")
             dtNow = Date.Now
             If Not Directory.Exists(sLogFolder) Then
                 Directory.CreateDirectory(sLogFolder)
 
             End If
-            ' One file per day in a fixed folder on drive C, named lg followed by the day, month
-            ' and year digits.
-            sLogPath = sLogFolder & "\lg" & dtNow.ToString("ddMMyyyy") & ".Log"
+            ' One file per day in the folder LogFileError beside the program, named lg followed by
+            ' the day, month and year digits.
+            sLogPath = Path.Combine(sLogFolder, "lg" & dtNow.ToString("ddMMyyyy") & ".Log")
             sMsg = sErrMsg
             WriteMessage()
         End Sub
