@@ -56,7 +56,7 @@ Public Class DescriptiveAnalysisTests
                    Assert.Equal("0.625", Row(oForm, "DataGridDiversityParameters", "Si")(iP1))
                    Assert.Equal("0.333", Row(oForm, "DataGridDiversityParameters", "KWm")(iP1))
                    Assert.Equal("comment of p1.vat", Row(oForm, "DataGridFilesComment", "p1.vat", 1)(2))
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 
@@ -72,7 +72,7 @@ Public Class DescriptiveAnalysisTests
                    Assert.Equal("0.333", Row(oForm, "DataGridAccrossAll", "110", 1)(8))
                    Assert.Equal("0.248", Row(oForm, "DataGridNei1972", "P2")(1))
                    Assert.Equal("0.126", Row(oForm, "DataGridNei1973", "P2")(1))
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 
@@ -90,7 +90,7 @@ Public Class DescriptiveAnalysisTests
                        Assert.Equal("P" & iP1 - 3, oBook.Worksheet(3).Cell(iP1, 2).GetString)
                        Assert.Equal({0.25, 0.5}, oBook.Worksheet(3).Range(iP1, 3, iP1, 4).Cells.Select(Function(c) Math.Round(CDbl(c.GetString), 3)).OrderBy(Function(d) d))
                    End Using
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 
@@ -104,7 +104,7 @@ Public Class DescriptiveAnalysisTests
                    Dim sText As String = IO.File.ReadAllText(sReport)
                    Assert.Contains("Simple Mismatch", sText)
                    Assert.Contains("0.667", sText.Substring(sText.IndexOf("Simple Mismatch")))
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 
@@ -122,7 +122,7 @@ Public Class DescriptiveAnalysisTests
                    Dim lstMessages = AnsweringDialogs(Sub() Find(Of Button)(oForm, "btnToRun").PerformClick())
                    Assert.Contains("Number of columns in the requested file differs", lstMessages.Single)
                    Assert.Equal({"p1.vat"}, Find(Of ListBox)(oForm, "lstFilesToRun").Items.Cast(Of String))
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 End Class

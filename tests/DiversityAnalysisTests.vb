@@ -39,7 +39,7 @@ Public Class DiversityAnalysisTests
         Ui.Run(Sub()
                    Dim oForm = OpenScreen()
                    Assert.Equal({"a.vat", "b.vat"}, Find(Of ListBox)(oForm, "lstFilesToRun").Items.Cast(Of String).OrderBy(Function(s) s))
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 
@@ -64,7 +64,7 @@ Public Class DiversityAnalysisTests
                    ' Nei's diversity 0 and 0.5; the assignment index 0 and 1.
                    Assert.Matches("^0.250\D+0.250$", Row(oForm, "DataGridDiversityParameters", "Hs")(iA))
                    Assert.Matches("^0.500\D+0.500$", Row(oForm, "DataGridDiversityParameters", "KWm")(iA))
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 
@@ -79,7 +79,7 @@ Public Class DiversityAnalysisTests
                    ' Pooled minus within assignment index: -0.5 and 0.
                    Assert.Equal("-0.250", Row(oForm, "DataGridObdefenGstDUSimple", "P2")(1))
                    Assert.Equal("0.250", Row(oForm, "DataGridObdefenGstDUSimpleSD", "P2")(1))
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 
@@ -94,7 +94,7 @@ Public Class DiversityAnalysisTests
                        Dim oCell = oBook.Worksheets.SelectMany(Function(s) s.CellsUsed()).First(Function(c) c.GetString = "0.173")
                        Assert.Contains(oCell.Worksheet.CellsUsed(), Function(c) c.GetString = "0.029")
                    End Using
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 
@@ -109,7 +109,7 @@ Public Class DiversityAnalysisTests
                    ' Each phenotype row stands under the header: phenotype, binary pattern, ...
                    Dim iHeader As Integer = Array.FindIndex(arrLines, Function(s) s.StartsWith("Phenotype" & vbTab & "Binary pattern" & vbTab & "Octal"))
                    Assert.Equal({"ph1", "00"}, arrLines(iHeader + 1).Split(vbTab).Take(2))
-                   oMain.Close()
+                   oMain.Dispose()
                End Sub)
     End Sub
 End Class

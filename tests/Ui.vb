@@ -36,23 +36,12 @@ Public Module Ui
     End Sub
 
     ''' <summary>
-    ''' What VAT's clsCommon gives Common.clsMessages: the type of data.
+    ''' VAT's main window as clsApp.main builds it, with the type of data VAT's splash hands to
+    ''' Common's messages; its start menu is shown. Dispose it at the end: closing asks the user.
     ''' </summary>
-    Public Class TypeOfDataHolder
-        Public TypeOfData As String = "Virulence"
-    End Class
-
-    ''' <summary>
-    ''' An MDI main window with the status bar of VAT's frmMain: a text panel and a
-    ''' Common.ProgressStatusBarPanel.
-    ''' </summary>
-    Public Function NewMainWindow() As Form
-        If Common.clsMessages.getInstance().common Is Nothing Then Common.clsMessages.getInstance().common = New TypeOfDataHolder
-        Dim oMain As New Form With {.IsMdiContainer = True, .Width = 1024, .Height = 768}
-        Dim oStatusBar As New StatusBar With {.Name = "StatusBar1", .ShowPanels = True}
-        oStatusBar.Panels.Add("Ready...")
-        oStatusBar.Panels.Add(New Common.ProgressStatusBarPanel(oStatusBar))
-        oMain.Controls.Add(oStatusBar)
+    Public Function NewMainWindow() As VAT.frmMain
+        Common.clsMessages.getInstance().common = VAT.clsCommon.getInstance()
+        Dim oMain As New VAT.frmMain
         oMain.Show()
         Return oMain
     End Function
@@ -68,11 +57,12 @@ Public Module Ui
     End Function
 
     ''' <summary>
-    ''' Runs the action while answering each message box that opens with Yes/OK, and each file
-    ''' dialog with sFileName; returns the message boxes' texts.
+    ''' Runs the action while answering each message box that opens with Yes/OK, each file dialog
+    ''' with sFileName and any other dialog with answer; returns the message boxes' texts.
     ''' </summary>
-    Public Function AnsweringDialogs(ByVal action As Action, Optional ByVal sFileName As String = Nothing) As List(Of String)
+    Public Function AnsweringDialogs(ByVal action As Action, Optional ByVal sFileName As String = Nothing, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
         Dim lstTexts As New List(Of String)
+        Dim lstAnswered As New List(Of Form)
         Dim oTimer As New System.Windows.Forms.Timer With {.Interval = 100}
         AddHandler oTimer.Tick, Sub()
                                     For Each oForm As Form In Application.OpenForms.Cast(Of Form).ToArray
@@ -84,6 +74,9 @@ Public Module Ui
                                         ElseIf oForm.GetType.Name = "DialogForm" AndAlso sFileName IsNot Nothing Then
                                             oForm.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sFileName
                                             oForm.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+                                        ElseIf oForm.Modal AndAlso answer IsNot Nothing AndAlso Not lstAnswered.Contains(oForm) Then
+                                            lstAnswered.Add(oForm)
+                                            answer(oForm)
                                         End If
                                     Next
                                 End Sub
@@ -108,6 +101,16 @@ Public Module Ui
         End While
         oButton.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' Answers an input box with sText.
+    ''' </summary>
+    Public Function InputBoxAnswer(ByVal sText As String) As Action(Of Form)
+        Return Sub(oForm)
+                   oForm.Controls.OfType(Of TextBox).First.Text = sText
+                   oForm.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+               End Sub
+    End Function
 
     Public Function Table(ByVal oForm As Control, ByVal sGrid As String) As DataTable
         Return CType(Find(Of DataGrid)(oForm, sGrid).DataSource, DataView).Table

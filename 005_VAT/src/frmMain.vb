@@ -549,13 +549,51 @@ Public Class frmMain
     End Sub
 
     ''' <summary>
-    ''' Supplement has no screen of its own yet; it shows the under-construction dialog modally.
+    ''' Opens the menu of the supplementary tools after closing the current children, as the start
+    ''' menu's Supplement button does.
     ''' </summary>
     Private Sub MenuDataEntrySuplement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuDataEntrySuplement.Click
-        Dim ofrmUnderConstruction As New Common.frmUnderConstruction
-        With ofrmUnderConstruction
-            .ShowDialog()
-        End With
+        Dim ofrmSupplement As New Supplement.frmMenu
+        If Me.closeCurrentForms Then
+            Me.Menu = Me.MainMenuDataEntry
+            oCommonFunction.setMainMenu(Me.MainMenuDataEntry, 5, Me)
+            With ofrmSupplement
+                .oMenu = Me.MainMenuDataEntry
+                .MdiParent = Me
+                .ControlBox = False
+                .FormBorderStyle = FormBorderStyle.None
+                .Show()
+            End With
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Suplement Applications > Merge of Files.
+    ''' </summary>
+    Private Sub MenuItem5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+        openSupplement(New Supplement.frmMergeOfFiles)
+    End Sub
+
+    ''' <summary>
+    ''' Suplement Applications > Heuristic algorithm for optimal sample size.
+    ''' </summary>
+    Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+        openSupplement(New Supplement.frmHAOSS_)
+    End Sub
+
+    ''' <summary>
+    ''' Shows a supplementary screen in place of the current children, as Supplement.frmMenu opens
+    ''' its screens.
+    ''' </summary>
+    Private Sub openSupplement(ByVal oForm As Form)
+        If Me.closeCurrentForms Then
+            With oForm
+                .MdiParent = Me
+                .ControlBox = False
+                .Text = ""
+                .Show()
+            End With
+        End If
     End Sub
 
     Private Sub MenuDataEntryFindInvalidCell_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuDataEntryFindInvalidCell.Click
@@ -635,6 +673,7 @@ Public Class frmMain
         End If
     End Sub
     Private Sub MenuDataEntryAbout_Click(sender As Object, e As EventArgs) Handles MenuDataEntryAbout.Click
-
+        Dim ofrmAbout As New Common.frmAbout
+        ofrmAbout.ShowDialog()
     End Sub
 End Class

@@ -276,11 +276,12 @@ Public Class frmMenu
     End Sub
 
 	''' <summary>
-	''' Unlike the other buttons, this opens a modal dialog and keeps the menu open.
+	''' Opens the menu of the supplementary tools in the main window; its buttons set the main menu
+	''' through oMenu.
 	''' </summary>
 	Private Sub cmdSupplement_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
 		Handles cmdSupplement.Click
-		Dim oForm As New Common.frmUnderConstruction
+		Dim oForm As New Supplement.frmMenu
 		Dim oMDI As VAT.frmMain
 
 		Cursor.Current = Cursors.WaitCursor
@@ -288,13 +289,17 @@ Public Class frmMenu
 		oCommon = clsCommon.getInstance
 		oMDI = MdiParent
 
+		oMDI.Menu = oMDI.MainMenuDataEntry
 		oCommonFunction.setMainMenu(oMDI.MainMenuDataEntry, 5, oMDI)
 		With oForm
-			.Text = ""
-			' ShowDialog blocks until the dialog closes, so the cursor is reset only afterwards.
-			.ShowDialog()
+			.oMenu = oMDI.MainMenuDataEntry
+			.MdiParent = oMDI
+			.ControlBox = False
+			.FormBorderStyle = FormBorderStyle.None
+			.Show()
 		End With
 
+		Close()
 		Cursor.Current = Cursors.Default
 	End Sub
 
