@@ -29,7 +29,8 @@ Public Module TestEnvironment
     ''' </summary>
     Public Function WriteDataFile(ByVal sFolder As String, ByVal sName As String, ByVal arrColumns() As String,
                                   ByVal arrRows() As String, Optional ByVal arrMatrix() As String = Nothing,
-                                  Optional ByVal iDataType As Integer = 2, Optional ByVal arrDecode() As String = Nothing) As String
+                                  Optional ByVal iDataType As Integer = 2, Optional ByVal arrDecode() As String = Nothing,
+                                  Optional ByVal sCutOff As String = "") As String
         Dim sPath As String = sFolder & sName
         Dim oDoc As New Xml.XmlDocument
         Dim oData As Xml.XmlElement = oDoc.CreateElement("DATA")
@@ -43,6 +44,9 @@ Public Module TestEnvironment
         AddNode(oParameters, "MINVALUE", "")
         AddNode(oParameters, "MAXVALUE", "")
         AddNode(oParameters, "DIFFERENTIALSETFILEPATH", "")
+        AddNode(oData, "DECODEPARAMETRS", "")
+        AddNode(oData.LastChild, "DECODEPARAMETR", "")
+        AddNode(oData.LastChild.LastChild, "CUTOFFVALUE", sCutOff)
         AddNode(oData, "COLOMNNAME", "," & String.Join(",", arrColumns))
         AddNode(oData, "DATAENTRY", String.Join(vbCrLf, arrRows))
         AddNode(oData, "DATADECODE", If(arrDecode Is Nothing, "", String.Join(vbCrLf, arrDecode)))

@@ -33,7 +33,7 @@ Public Class frmDataTransformation
     Private Sub setFolder(ByVal sFolder As String)
         sFilePath = sFolder
         txtVatPathFile.Text = sFolder
-        oCommonFunction.SetFilesList(sFolder, lstFiles, False)
+        oCommonFunction.SetFilesList(sFolder, lstFiles)
     End Sub
 
     Private Sub cmdPath_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdPath.Click
@@ -132,7 +132,7 @@ Public Class frmDataTransformation
                 Case Else
                     sBits = oConvert.getDecimal(arrCells(1), iWidth)
             End Select
-            lstRows.Add(arrCells(0) & "," & String.Join(",", sBits.ToCharArray))
+            lstRows.Add(arrCells(0) & "," & String.Join(",", sBits.Select(Function(c) CStr(c))))
         Next
         Return String.Join(vbCrLf, lstRows)
     End Function
