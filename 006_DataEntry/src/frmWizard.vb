@@ -129,13 +129,13 @@ Public Class frmWizard
             oWizard.Read(txtOpenFile.Text)
         End If
         Dim oForm As New frmDataEntry
+        oCommonFunction.setMainMenu(MdiParent.Menu, eMainMenu.DataEntry, MdiParent, oWizard.DataType)
         With oForm
             .WizardClass = oWizard
             .MdiParent = MdiParent
             .ControlBox = False
             .Show()
         End With
-        oCommonFunction.setMainMenu(MdiParent.Menu, eMainMenu.DataEntry, MdiParent, oWizard.DataType)
         Close()
     End Sub
 
