@@ -93,6 +93,12 @@ Public Class clsWizard
         End Select
     End Function
     ''' <summary>
+    ''' A whole number of at least 1: a count of rows, columns or resamples.
+    ''' </summary>
+    Friend Shared Function IsCount(ByVal sValue As String) As Boolean
+        Return IsNumeric(sValue) AndAlso Val(sValue) >= 1 AndAlso Val(sValue) = Int(Val(sValue))
+    End Function
+    ''' <summary>
     ''' As IsValidValue, telling the user in a message box titled sTitle when the value is refused.
     ''' </summary>
     Public Function IsValidValue(ByVal sValue As String, ByVal sTitle As String) As Boolean

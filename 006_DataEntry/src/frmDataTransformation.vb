@@ -73,8 +73,7 @@ Public Class frmDataTransformation
     ''' </summary>
     Private Sub cmdResampling_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdResampling.Click
         For Each txtCount As TextBox In {txtResampleCount, txtResampleSize}
-            If (txtCount.Text <> "" OrElse txtCount Is txtResampleCount) AndAlso
-               Not (IsNumeric(txtCount.Text) AndAlso Val(txtCount.Text) >= 1 AndAlso Val(txtCount.Text) = Int(Val(txtCount.Text))) Then
+            If (txtCount.Text <> "" OrElse txtCount Is txtResampleCount) AndAlso Not clsWizard.IsCount(txtCount.Text) Then
                 MsgBox(getMessage("M200640", "The number of resamples must be a whole number !"), MsgBoxStyle.Critical, Text)
                 txtCount.Focus()
                 Exit Sub

@@ -76,24 +76,20 @@ Public Class frmWizard
         Return False
     End Function
 
-    Private Function isCount(ByVal sValue As String) As Boolean
-        Return IsNumeric(sValue) AndAlso Val(sValue) >= 1 AndAlso Val(sValue) = Int(Val(sValue))
-    End Function
-
     ''' <summary>
     ''' The new data's settings, or a message when a value is missing or not a number.
     ''' </summary>
     Private Function getNewData(ByVal oWizard As clsWizard) As Boolean
         Dim i As Integer
         Dim xmlDoc As New XmlDocument
-        If Not isCount(txtRows.Text) Then Return refuse("M200570", "Rows must be a number !", txtRows)
+        If Not clsWizard.IsCount(txtRows.Text) Then Return refuse("M200570", "Rows must be a number !", txtRows)
         If chkDifferentialSet.Checked Then
             If cboDifferentialSet.SelectedIndex < 0 Then Return refuse("M200580", "Choose a differential set !", cboDifferentialSet)
             oWizard.DifferentialSetFilePath = Path.Combine(oCommon.DifferentialSetFilePath, cboDifferentialSet.Text)
             xmlDoc.Load(oWizard.DifferentialSetFilePath)
             oWizard.ColumnNames = xmlDoc.SelectSingleNode("PARAMETERS/COLUMNS").ChildNodes.Cast(Of XmlNode).Select(Function(x) x.Item("NAME").InnerText).ToArray
         Else
-            If Not isCount(txtColumns.Text) Then Return refuse("M200590", "Columns must be a number !", txtColumns)
+            If Not clsWizard.IsCount(txtColumns.Text) Then Return refuse("M200590", "Columns must be a number !", txtColumns)
             oWizard.ColumnNames = New String(CInt(txtColumns.Text) - 1) {}
             For i = 1 To oWizard.ColumnNames.Length
                 oWizard.ColumnNames(i - 1) = CStr(i)
