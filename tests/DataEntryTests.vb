@@ -29,7 +29,7 @@ Public Class DataEntryTests
     End Function
 
     Private Function Cells(ByVal oGrid As frmDataEntry) As String
-        Return String.Join(";", Table(oGrid, "grdData").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray)))
+        Return String.Join(";", Table(oGrid, "grdData").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray.Select(Function(v) CStr(v)))))
     End Function
 
     ''' <summary>
@@ -92,7 +92,7 @@ Public Class DataEntryTests
                    grdData.CurrentCell = New DataGridCell(0, 1)
                    FunctionMenu(6, 1)
                    Assert.Equal("i1,,1,0;i2,,0,1;3,,,", Cells(oGrid))
-                   grdData.CurrentCell = New DataGridCell(0, 1)
+                   grdData.CurrentCell = New DataGridCell(0, 3)
                    FunctionMenu(7, 1)
                    grdData.CurrentCell = New DataGridCell(1, 0)
                    FunctionMenu(7, 0)
@@ -100,10 +100,10 @@ Public Class DataEntryTests
                    AnsweringDialogs(Sub() FunctionMenu(8, 0), answer:=InputBoxAnswer("x1"))
                    grdData.CurrentCell = New DataGridCell(0, 1)
                    AnsweringDialogs(Sub() FunctionMenu(8, 1), answer:=InputBoxAnswer("e1"))
-                   Assert.Equal("x1,1,0;3,,", Cells(oGrid))
+                   Assert.Equal("x1,,1;3,,", Cells(oGrid))
                    FunctionMenu(0)
                    Assert.Equal({"Name", "x1", "3"}, Table(oGrid, "grdData").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
-                   Assert.Equal("e1,1,;d2,0,", Cells(oGrid))
+                   Assert.Equal("e1,,;d1,1,", Cells(oGrid))
                    FunctionMenu(2)
                    Assert.Equal("i1,1,0;i2,0,1", Cells(oGrid))
                    oMain.Dispose()

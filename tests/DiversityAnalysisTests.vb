@@ -109,6 +109,9 @@ Public Class DiversityAnalysisTests
                    ' Each phenotype row stands under the header: phenotype, binary pattern, ...
                    Dim iHeader As Integer = Array.FindIndex(arrLines, Function(s) s.StartsWith("Phenotype" & vbTab & "Binary pattern" & vbTab & "Octal"))
                    Assert.Equal({"ph1", "00"}, arrLines(iHeader + 1).Split(vbTab).Take(2))
+                   ' The association matrix's header names every column above its rows.
+                   Dim iRow As Integer = Array.FindIndex(arrLines, Array.FindIndex(arrLines, Function(s) s.StartsWith("Association")), Function(s) s.StartsWith("d1" & vbTab))
+                   Assert.Equal({"d1", "d2"}, arrLines(iRow - 1).Split(vbTab).Skip(1).Take(2))
                    oMain.Dispose()
                End Sub)
     End Sub

@@ -120,12 +120,15 @@ Public Class SupplementTests
     End Sub
 
     ''' <summary>
-    ''' Matrices queued through the import dialog with tab-separated columns.
+    ''' Matrices queued through the import dialog with tab-separated columns; with bNames, a header
+    ''' row and a name column.
     ''' </summary>
-    Private Function QueueMatrices(ByVal oForm As Form, ByVal ParamArray arrFiles() As String) As Form
+    Private Function QueueMatrices(ByVal oForm As Form, ByVal bNames As Boolean, ByVal ParamArray arrFiles() As String) As Form
         For Each sFile As String In arrFiles
             Find(Of ListBox)(oForm, "lstFiles").SelectedItem = sFile
             AnsweringDialogs(Sub() Press(oForm, "btnToRun"), answer:=Sub(f)
+                                                                         Find(Of CheckBox)(f, "chcFirstRow").Checked = bNames
+                                                                         Find(Of CheckBox)(f, "chcFirstColumn").Checked = bNames
                                                                          Find(Of ComboBox)(f, "cboColumnDelmiter").SelectedIndex = 3
                                                                          Press(f, "cmdOk")
                                                                      End Sub)
@@ -137,15 +140,21 @@ Public Class SupplementTests
     Public Sub CombinedDissimilarity()
         Ui.Run(Sub()
                    sFolder = NewFolder()
-                   WriteMatrix("m1.txt", "0 2 4", "2 0 8", "4 8 0")
+                   WriteMatrix("m1.txt", "x S1 S2 S3", "S1 0 2 4", "S2 2 0 8", "S3 4 8 0")
                    WriteMatrix("m2.txt", "0 1 1", "1 0 1", "1 1 0")
+                   WriteMatrix("m3.txt", "0 9 9", "9 0 9", "9 9 0")
                    oConfig.FilePathMergeDistanceMatrix = sFolder
-                   Dim oForm = QueueMatrices(OpenTool("cmdADO"), "m1.txt", "m2.txt")
+                   Dim oForm = QueueMatrices(QueueMatrices(OpenTool("cmdADO"), True, "m1.txt"), False, "m2.txt", "m3.txt")
+                   ' Taken back: the weights are again one half each, and the result tab goes.
+                   Find(Of ListBox)(oForm, "lstFilesToRun").SelectedItem = "m3.txt"
+                   Press(oForm, "btnFromRun")
                    AnsweringDialogs(Sub() Find(Of CheckBox)(oForm, "ChkSaveToFile").Checked = True, sFolder & "combined.txt")
                    Press(oForm, "cmdMerge")
                    ' Half of each matrix over its largest value: 0.5 * 2 / 8 + 0.5 * 1 / 1.
                    Assert.Equal(0.625, Number(oForm, "DataGridMerge", 0, 2))
                    Assert.Equal(1.0, Number(oForm, "DataGridMerge", 1, 3))
+                   Assert.Equal({" ", "S1", "S2", "S3"}, Table(oForm, "DataGridMerge").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
+                   Assert.Contains(Find(Of TabControl)(oForm, "TabFrequ").TabPages.Cast(Of TabPage), Function(p) p.Name = "TabResult")
                    Assert.Contains("0.625", IO.File.ReadAllText(sFolder & "combined.txt"))
                    oMain.Dispose()
                End Sub)
@@ -158,7 +167,7 @@ Public Class SupplementTests
                    WriteMatrix("m1.txt", "0 2 4", "2 0 8", "4 8 0")
                    WriteMatrix("m2.txt", "0 1", "1 0")
                    oConfig.FilePathMergeDistanceMatrix = sFolder
-                   Dim oForm = QueueMatrices(OpenTool("cmdADO"), "m1.txt", "m2.txt")
+                   Dim oForm = QueueMatrices(OpenTool("cmdADO"), False, "m1.txt", "m2.txt")
                    Assert.Contains("differs from the first file", AnsweringDialogs(Sub() Press(oForm, "cmdMerge")).Single)
                    Assert.Null(Find(Of DataGrid)(oForm, "DataGridMerge").DataSource)
                    oMain.Dispose()
@@ -214,6 +223,11 @@ Public Class SupplementTests
                    AnsweringDialogs(Sub() Press(oForm, "cmdKbMar"))
                    ' d 0.2 is below the largest column gap 0.4: 0.2 * 0.2 + 0.8 * 0.4.
                    Assert.Equal(0.36, Number(oForm, "DataGrid1", 0, 1))
+                   ' The same matrix under a header row alone.
+                   Find(Of TextBox)(oForm, "txtVatPathFile").Text = WriteMatrix("h.txt", "a b c d", "0 0.2 0.8 0.6", "0.2 0 0.4 1", "0.8 0.4 0 0.2", "0.6 1 0.2 0")
+                   Find(Of CheckBox)(oForm, "chcFirstRow").Checked = True
+                   AnsweringDialogs(Sub() Press(oForm, "cmdKbMar"))
+                   Assert.Equal(0.36, Number(oForm, "DataGrid1", 0, 1))
                    oMain.Dispose()
                End Sub)
     End Sub
@@ -224,7 +238,7 @@ Public Class SupplementTests
                    sFolder = NewFolder()
                    Dim oForm = OpenTool("cmdNormalizationMatrix")
                    Find(Of TextBox)(oForm, "txtVatPathFile").Text = WriteMatrix("n.txt", "A B", "A 0 4", "B 4 2")
-                   Find(Of TextBox)(oForm, "txtOutputPath").Text = sFolder
+                   Find(Of TextBox)(oForm, "txtOutputPath").Text = IO.Directory.CreateDirectory(sFolder & "out").FullName
                    Find(Of ComboBox)(oForm, "cboColumnDelmiter").SelectedIndex = 3
                    Find(Of CheckBox)(oForm, "chcFirstRow").Checked = True
                    Find(Of CheckBox)(oForm, "chcFirstColumn").Checked = True
@@ -235,6 +249,7 @@ Public Class SupplementTests
                        Assert.Equal({"B", "0.000", "0.500"}, Row(oForm, "DataGridDisimelerity", "B"))
                    Next
                    Assert.Equal("Similarity", Find(Of TabControl)(oForm, "TabDataResult").TabPages(2).Text)
+                   Assert.True(IO.File.Exists(IO.Path.Combine(sFolder, "out", "n_Normalizetion.txt")))
                    oMain.Dispose()
                End Sub)
     End Sub

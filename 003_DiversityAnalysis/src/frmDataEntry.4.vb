@@ -448,8 +448,8 @@ Partial Public Class frmDataEntry
         Dim sbDataComparisonOfDiff As System.Text.StringBuilder
         sbDataComparisonOfDiff = New System.Text.StringBuilder
         With sbDataComparisonOfDiff
-            ' The header takes its count from the number of rows, starting at the corner caption.
-            For n = 0 To arrComparisonOfDiff.GetLength(0) - 1
+            ' The header holds the corner caption and then a name for every column.
+            For n = 0 To arrComparisonOfDiff.GetLength(1)
                 .Append(arrColomnName(n)).Append(ControlChars.Tab)
             Next
             sbDataComparisonOfDiff.Append(vbCrLf)
@@ -477,7 +477,7 @@ Partial Public Class frmDataEntry
         Dim sbDataComparisonOfDiff As System.Text.StringBuilder
         sbDataComparisonOfDiff = New System.Text.StringBuilder
         With sbDataComparisonOfDiff
-            For n = 0 To arrComparisonOfDiffSD.GetLength(0) - 1
+            For n = 0 To arrComparisonOfDiffSD.GetLength(1)
                 .Append(arrColomnName(n)).Append(ControlChars.Tab)
             Next
             .Append(vbCrLf)

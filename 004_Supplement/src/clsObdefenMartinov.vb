@@ -152,8 +152,9 @@ Public Class clsObdefenMartinov
             j = sTemp.Length - 1
             ReDim arrColumnName(j - n)
         End If
-        ReDim arrMatrixDistance(j - t, j - n)
-        ReDim arrMatrixDistanceKBMar(j - t, j - n)
+        ' The matrix is square: as many columns as data rows.
+        ReDim arrMatrixDistance(j - t, j - t)
+        ReDim arrMatrixDistanceKBMar(j - t, j - t)
         ' L is only read in the L branch. Otherwise it stays 0 and is not used.
         If mvarL Then L = mvarLValue
 
@@ -161,8 +162,8 @@ Public Class clsObdefenMartinov
 
         For i = t To j
             sTemp = arrTemp(i).Trim.Split(vbTab)
-            If mvarFirstRow Then arrColumnName(i - t) = sTemp(0)
-            For q = n To j
+            If mvarFirstColumn Then arrColumnName(i - t) = sTemp(0)
+            For q = n To j - t + n
                 arrMatrixDistance(i - t, q - n) = sTemp(q)
             Next q
         Next i
@@ -558,9 +559,9 @@ Public Class clsObdefenMartinov
         sbExcel.Append("<TD colspan=100 style='font-weight:bold;'>").Append("<font size='4'>").Append("Iteration number=").Append(iteration).Append("</font></TD>")
         sbExcel.Append("</TR>").Append(vbCrLf)
 
-        ' The header line is printed only when FirstColumn is set, and row labels only when
-        ' FirstRow is set.
-        If mvarFirstColumn Then
+        ' The header line is printed only when FirstRow is set, and row labels only when
+        ' FirstColumn is set.
+        If mvarFirstRow Then
             sb.Append(vbCrLf)
             sb.Append(vbTab)
 
@@ -575,7 +576,7 @@ Public Class clsObdefenMartinov
 
         For i = 0 To arrMatrixDistanceKBMar.GetLength(0) - 1
             sbExcel.Append("<TR>").Append(vbCrLf)
-            If mvarFirstRow Then
+            If mvarFirstColumn Then
                 sb.Append(arrRowName(i)).Append(vbTab)
                 sbExcel.Append("<TD style='font-weight:bold;'>").Append("<font size='4'>").Append(arrRowName(i)).Append("</font></TD>")
             End If

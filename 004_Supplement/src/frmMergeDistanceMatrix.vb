@@ -253,7 +253,7 @@ Public Class frmMergeDistanceMatrix
         iCountRow = arrTemp.Length - 1 - iFirstRow
         iCountColumn = Split(arrTemp(1), cFileProperty.ColumnDelimiter).Length - 1 - iFirstColumn
         ReDim arrMerge(iCountRow, iCountColumn)
-        If cFileProperty.FirstRowAsHeader Then arrNames = Split(arrTemp(0), cFileProperty.ColumnDelimiter)
+        If cFileProperty.FirstRowAsHeader Then arrNames = Split(arrTemp(0), cFileProperty.ColumnDelimiter).Skip(iFirstColumn).ToArray
       ElseIf getCheckRowAndColumn(arrTemp, iCountRow, iCountColumn, cFileProperty) Then
         Cursor.Current = Cursors.Default
         MsgBox(lstFilesToRun.Items(k) & ": the number of rows or columns differs from the first file.", MsgBoxStyle.Critical)
@@ -273,7 +273,7 @@ Public Class frmMergeDistanceMatrix
     Dim sbMerge As New System.Text.StringBuilder
     dtMerge.Columns.Add(" ")
     For j = 0 To iCountColumn
-      dtMerge.Columns.Add(If(arrNames Is Nothing, CStr(j + 1), arrNames(j + iFirstColumn)))
+      dtMerge.Columns.Add(If(arrNames Is Nothing, CStr(j + 1), arrNames(j)))
       sbMerge.Append(ControlChars.Tab).Append(dtMerge.Columns(j + 1).ColumnName)
     Next
     For i = 0 To iCountRow
@@ -286,6 +286,7 @@ Public Class frmMergeDistanceMatrix
       sbMerge.Append(vbCrLf).Append(String.Join(ControlChars.Tab, arrValues))
     Next
     DataGridMerge.DataSource = dtMerge.DefaultView
+    If Not TabFrequ.TabPages.Contains(TabResult) Then TabFrequ.TabPages.Add(TabResult)
 
     If ChkSaveToFile.Checked Then
       cIOFiles = New Common.cIOFiles.clsIOFiles(lblSaveToFile.Text)
@@ -453,6 +454,7 @@ Public Class frmMergeDistanceMatrix
     End With
     myHT.Remove(fileName)
     oCommonFunction.TabPagesRemove(TabFrequ)
+    setDataGridProvideName(lstFilesToRun.Items.Count)
   End Sub
 
   ''' <summary>

@@ -629,9 +629,9 @@ Partial Public Class frmNormalizationMatrix
             VB.MsgBox("Data sourse file name not found !")
             Return addPrintFileName & ".txt"
         Else
-            ' The part after the last backslash. With no backslash, LastIndexOf returns -1 and the
-            ' whole string is kept.
-            strFileName = dataSourseFileName.Substring(dataSourseFileName.LastIndexOf("\") + 1)
+            ' The part after the last directory separator. With none, LastIndexOf returns -1 and
+            ' the whole string is kept.
+            strFileName = dataSourseFileName.Substring(dataSourseFileName.LastIndexOf(System.IO.Path.DirectorySeparatorChar) + 1)
             ' Splits at the first dot. For example, "run.v2.csv" gives name "run" and type
             ' ".v2.csv". A name with no dot makes Substring(-1) throw.
             strFileType = strFileName.Substring(strFileName.IndexOf("."))

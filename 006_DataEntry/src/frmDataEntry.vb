@@ -85,8 +85,8 @@ Public Class frmDataEntry
     ''' </summary>
     Private Function addColumn(ByVal dt As DataTable, ByVal sName As String) As DataColumn
         If dt.Columns.Contains(sName) Then sName = sName & "_" & dt.Columns.Count
-        Dim oColumn As DataColumn = dt.Columns.Add(sName)
-        oColumn.DefaultValue = ""
+        Dim oColumn As New DataColumn(sName) With {.DefaultValue = ""}
+        dt.Columns.Add(oColumn)
         Return oColumn
     End Function
 
@@ -157,8 +157,10 @@ Public Class frmDataEntry
     End Sub
 
     Public Sub DelCol()
-        If CurrentColumn < 1 Then Exit Sub
-        dtData.Columns.RemoveAt(CurrentColumn)
+        Dim iColumn As Integer = CurrentColumn
+        If iColumn < 1 Then Exit Sub
+        grdData.CurrentCell = New DataGridCell(CurrentRow, iColumn - 1)
+        dtData.Columns.RemoveAt(iColumn)
         setGrid()
     End Sub
 

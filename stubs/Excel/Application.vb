@@ -189,7 +189,10 @@ Public Class Worksheet
     End Function
 
     Public Function Range(ByVal Cell1 As Range, ByVal Cell2 As Range) As Range
-        Return New Range(Sheet.Range(Cell1.Target.FirstCell.Address, Cell2.Target.LastCell.Address))
+        ' The rectangle between the two corners, in whichever order they are given.
+        Dim a As IXLAddress = Cell1.Target.FirstCell.Address, b As IXLAddress = Cell2.Target.LastCell.Address
+        Return New Range(Sheet.Range(Math.Min(a.RowNumber, b.RowNumber), Math.Min(a.ColumnNumber, b.ColumnNumber),
+                                     Math.Max(a.RowNumber, b.RowNumber), Math.Max(a.ColumnNumber, b.ColumnNumber)))
     End Function
 
     Public ReadOnly Property ChartObjects() As ChartObjects
