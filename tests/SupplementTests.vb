@@ -228,6 +228,15 @@ Public Class SupplementTests
                    Find(Of CheckBox)(oForm, "chcFirstRow").Checked = True
                    AnsweringDialogs(Sub() Press(oForm, "cmdKbMar"))
                    Assert.Equal(0.36, Number(oForm, "DataGrid1", 0, 1))
+                   ' With no row labels printed, the header line has no corner cell.
+                   Assert.Contains("0" & vbCrLf & "a" & vbTab, IO.File.ReadAllText(sFolder & "Obdefen-Martinov.txt"))
+                   ' The same matrix under a name column alone.
+                   Find(Of TextBox)(oForm, "txtVatPathFile").Text = WriteMatrix("c.txt", "a 0 0.2 0.8 0.6", "b 0.2 0 0.4 1", "c 0.8 0.4 0 0.2", "d 0.6 1 0.2 0")
+                   Find(Of CheckBox)(oForm, "chcFirstRow").Checked = False
+                   Find(Of CheckBox)(oForm, "chcFirstColumn").Checked = True
+                   AnsweringDialogs(Sub() Press(oForm, "cmdKbMar"))
+                   Assert.Equal(0.36, Number(oForm, "DataGrid1", 0, 1))
+                   Assert.Contains(vbCrLf & "d" & vbTab & "0.6" & vbTab, IO.File.ReadAllText(sFolder & "Obdefen-Martinov.txt"))
                    oMain.Dispose()
                End Sub)
     End Sub

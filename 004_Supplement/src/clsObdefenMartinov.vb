@@ -145,12 +145,13 @@ Public Class clsObdefenMartinov
             Next q
         End If
         n = 0
-        ' When set, column 0 of each line is a label and data columns start at index n = 1.
+        ' When set, column 0 of each line is a label and data columns start at index n = 1. The
+        ' last data line is then the number of data fields, less one, after the t header lines.
         If mvarFirstColumn Then
             n = 1
-            sTemp = arrTemp(1).Trim.Split(vbTab)
-            j = sTemp.Length - 1
-            ReDim arrColumnName(j - n)
+            sTemp = arrTemp(t).Trim.Split(vbTab)
+            j = sTemp.Length - 2 + t
+            ReDim arrColumnName(j - t)
         End If
         ' The matrix is square: as many columns as data rows.
         ReDim arrMatrixDistance(j - t, j - t)
@@ -560,12 +561,12 @@ Public Class clsObdefenMartinov
         sbExcel.Append("</TR>").Append(vbCrLf)
 
         ' The header line is printed only when FirstRow is set, and row labels only when
-        ' FirstColumn is set.
+        ' FirstColumn is set. The header line has a corner cell above the row labels.
         If mvarFirstRow Then
             sb.Append(vbCrLf)
-            sb.Append(vbTab)
 
             sbExcel.Append("<TR>").Append(vbCrLf)
+            If mvarFirstColumn Then sb.Append(vbTab) : sbExcel.Append("<TD></TD>")
             For j = 0 To arrColumnName.Length - 1
                 sb.Append(arrColumnName(j)).Append(vbTab)
                 sbExcel.Append("<TD style='font-weight:bold;'>").Append("<font size='4'>").Append(arrColumnName(j)).Append("</font></TD>")
