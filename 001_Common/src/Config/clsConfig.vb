@@ -30,7 +30,8 @@ Namespace Config
         ''' </summary>
         Public Sub New(ByVal sPath As String)
             If sPath.Trim().Length > 0 Then mvarFilePath = sPath
-            If Not File.Exists(mvarFilePath + "\Config.xml") Then setDefaultConfig()
+            mvarConfigFilePath = mvarFilePath + "\Config.xml"
+            If Not File.Exists(mvarConfigFilePath) Then setDefaultConfig()
         End Sub
         ''' <summary>
         ''' Every property getter re-reads the file, so the backing field only holds the last value
@@ -114,7 +115,8 @@ Namespace Config
         ''' </summary>
         Public Property DefaultFileProperty() As Integer
             Get
-                mvarDefaultFileProperty = getXmlNode("DEFAULTFILEPROPERTY")
+                Dim sValue As String = getXmlNode("DEFAULTFILEPROPERTY")
+                If sValue.Length > 0 Then mvarDefaultFileProperty = sValue Else mvarDefaultFileProperty = 0
                 Return mvarDefaultFileProperty
             End Get
             Set(ByVal Value As Integer)
@@ -213,7 +215,7 @@ Namespace Config
             End Set
         End Property
         ''' <summary>
-        ''' Reads Config.xml from the application startup folder on every call. Any failure, such as
+        ''' Reads the Config.xml chosen at construction on every call. Any failure, such as
         ''' a missing file, unreadable XML or an absent element, yields an empty string.
         ''' </summary>
         Private Function getXmlNode(ByVal sNode As String) As String
@@ -222,7 +224,7 @@ Namespace Config
             Dim xNode As XmlNode
 
             Dim sPath As String
-            sPath = Application.StartupPath & "\Config.xml"
+            sPath = mvarConfigFilePath
             Try
                 Dim xPath As String
 
@@ -233,7 +235,7 @@ Namespace Config
                 xNode = xDoc.SelectSingleNode(xPath)
 
                 If Not xNode Is Nothing Then
-                    functionReturnValue = xNode.InnerXml.Trim & ""
+                    functionReturnValue = xNode.InnerText.Trim & ""
                 End If
 
             Catch ex As Exception
@@ -251,7 +253,7 @@ Namespace Config
             Dim xNode As XmlNode
 
             Dim sPath As String
-            sPath = Application.StartupPath & "\Config.xml"
+            sPath = mvarConfigFilePath
             If Not File.Exists(sPath) Then setDefaultConfig()
 
             xDoc.Load(sPath)
@@ -277,9 +279,9 @@ Namespace Config
             With sb
                 .Append("<?xml version='1.0' encoding='utf-8'?>").Append(vbNewLine)
                 .Append("<PARAMETERS>").Append(vbNewLine)
-                .Append("<FILEPATH>" & Application.StartupPath & "</FILEPATH>").Append(vbNewLine)
-                .Append("<FILEPATHIMPORTFILE>" & Application.StartupPath & "</FILEPATHIMPORTFILE>").Append(vbNewLine)
-                .Append("<FILEPATHSAVEAS>" & Application.StartupPath & "</FILEPATHSAVEAS>").Append(vbNewLine)
+                .Append("<FILEPATH>" & System.Security.SecurityElement.Escape(Application.StartupPath) & "</FILEPATH>").Append(vbNewLine)
+                .Append("<FILEPATHIMPORTFILE>" & System.Security.SecurityElement.Escape(Application.StartupPath) & "</FILEPATHIMPORTFILE>").Append(vbNewLine)
+                .Append("<FILEPATHSAVEAS>" & System.Security.SecurityElement.Escape(Application.StartupPath) & "</FILEPATHSAVEAS>").Append(vbNewLine)
                 .Append("<DEFAULTFILEPROPERTY>0</DEFAULTFILEPROPERTY>").Append(vbNewLine)
                 .Append("<ROWDELIMITER></ROWDELIMITER>").Append(vbNewLine)
                 .Append("<COLUMNDELIMITER></COLUMNDELIMITER>").Append(vbNewLine)
@@ -315,11 +317,11 @@ Namespace Config
             aFile.Close()
         End Sub
         ''' <summary>
-        ''' Replaces sXml with the full text of the file at mvarFilePath. Nothing is parsed.
+        ''' Replaces sXml with the full text of Config.xml under mvarFilePath. Nothing is parsed.
         ''' </summary>
         Public Sub ReadFile()
             Dim TextRead As StreamReader
-            Dim aFile As New FileStream(mvarFilePath, FileMode.Open, FileAccess.Read, FileShare.Read)
+            Dim aFile As New FileStream(mvarFilePath & "\Config.xml", FileMode.Open, FileAccess.Read, FileShare.Read)
             TextRead = New StreamReader(aFile)
             sXml = TextRead.ReadToEnd
             TextRead.Close()
