@@ -51,8 +51,8 @@ Public Class ProgressStatusBarPanel
     Private Sub sb_DrawItem(ByVal sender As Object, ByVal sbdevent As System.Windows.Forms.StatusBarDrawItemEventArgs)
         If sbdevent.Panel.Equals(Me) Then
             ' Maximum must differ from Minimum. With the defaults 1..100, Value 50 on a 198 px
-            ' panel gives 50*198/99 = 100 px.
-            Dim progresslength As Integer = Value * sbdevent.Bounds.Width / (Maximum - Minimum)
+            ' panel gives (50-1)*198/99 = 98 px.
+            Dim progresslength As Integer = (Value - Minimum) * sbdevent.Bounds.Width / (Maximum - Minimum)
             Dim progressBrush As SolidBrush = New SolidBrush(Me.ForeColor)
             sbdevent.Graphics.FillRectangle(progressBrush, sbdevent.Bounds.X, sbdevent.Bounds.Y, progresslength, sbdevent.Bounds.Height)
             progressBrush.Dispose()
