@@ -664,7 +664,7 @@ Public Class clsBetweenPopulationDiversity
 
         For i = 0 To arrDis.GetLength(0) - 1
             For j = 0 To arrDis.GetLength(1) - 1
-                If Not Val(arrDis(i, j)) = 0 Then
+                If Not CDbl(arrDis(i, j)) = 0 Then
                     dSum = dSum + arrDis(i, j)
                 End If
             Next
@@ -712,7 +712,7 @@ Public Class clsBetweenPopulationDiversity
 
         For i = 0 To iLen - 1
             For j = 0 To iLen - 1
-                If Not Val(arrDis(i, j)) = 0 Then
+                If Not CDbl(arrDis(i, j)) = 0 Then
                     dSum = dSum + arrDis(i, j)
                 End If
             Next
