@@ -580,14 +580,16 @@ Public Class clsBetweenPopulationDiversityAverage
         strAux = Nothing
         strAuxTo = Nothing
         Dim scf As New clsCommonFunction
+        Dim strFileCodeLines(), strFileCodeLinesTo(), strFileMatrixLines(),
+            strFileMatrixLinesTo() As String
 
         With scf
             ' Code lines hold one sample each, and matrix lines pick which samples form each
             ' resample. Both are split on vbNewLine only.
-            Dim strFileCodeLines() As String = Split(.getDataCode(mvarFileProperty), vbNewLine, , vbBinaryCompare)
-            Dim strFileCodeLinesTo() As String = Split(.getDataCode(mvarFilePropertyTo), vbNewLine, , vbBinaryCompare)
-            Dim strFileMatrixLines() As String = Split(.getDataMatrix(mvarFileProperty), vbNewLine, , vbBinaryCompare)
-            Dim strFileMatrixLinesTo() As String = Split(.getDataMatrix(mvarFilePropertyTo), vbNewLine, , vbBinaryCompare)
+            strFileCodeLines = Split(.getDataCode(mvarFileProperty), vbNewLine, , vbBinaryCompare)
+            strFileCodeLinesTo = Split(.getDataCode(mvarFilePropertyTo), vbNewLine, , vbBinaryCompare)
+            strFileMatrixLines = Split(.getDataMatrix(mvarFileProperty), vbNewLine, , vbBinaryCompare)
+            strFileMatrixLinesTo = Split(.getDataMatrix(mvarFilePropertyTo), vbNewLine, , vbBinaryCompare)
 
         ' There is one resample per matrix line. The second population's matrix is read at the
         ' same indices, so it must have at least as many lines.
@@ -798,7 +800,7 @@ Public Class clsBetweenPopulationDiversityAverage
             Dim timeElapsed As TimeSpan = New TimeSpan(DateTime.Now.Ticks - mvarstartTimeSevice)
 
             Dim strStatus As String = String.Format("SE  Total time: " & timeElapsed.TotalMinutes.ToString("0.00") & " min.  Performing op: {0}", i)
-            callback.SetText(strStatus, mvarFileProperty.FileName.ToString, mvarFilePropertyTo.FileName.ToString)
+            callback.SetText(strStatus, mvarFilePropertyTo.FileName.ToString, mvarFileProperty.FileName.ToString)
 
             callback.StepTo(i)
 
