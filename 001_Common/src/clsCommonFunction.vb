@@ -645,15 +645,19 @@ Public Class clsCommonFunction
                             If bMatrix Then
                                 ' getDataMatrix shows a message box for a file it cannot read and
                                 ' returns empty, so that file is left out after the message.
-                                ' getDataCode has no error handling. One failing file jumps to the
-                                ' Catch and ends the listing with only the files found so far.
+                                ' getDataCode has no error handling, so a file it fails on is
+                                ' logged here and left out, and the listing goes on.
                                 If .getDataMatrix(sFullFileName).Length > 0 Then
                                     lstFiles.Items.Add(sName)
                                 End If
                             Else
-                                If .getDataCode(sFullFileName).Length > 0 Then
-                                    lstFiles.Items.Add(sName)
-                                End If
+                                Try
+                                    If .getDataCode(sFullFileName).Length > 0 Then
+                                        lstFiles.Items.Add(sName)
+                                    End If
+                                Catch ex As Exception
+                                    Dim objLog As New ErrorLog(ex.ToString & " Sub SetFilesList()")
+                                End Try
                             End If
                         End If
                     End If
@@ -1219,11 +1223,11 @@ Public Class clsCommonFunction
             saRows = sData.Split(vbCr)
             For i = 0 To saRows.Length - 1
                 saElem = saRows(i).Split(",")
-                If saElem(1).Length > iMaxLengElem Then
-                    iMaxLengElem = saElem(1).Length
+                If CInt(Val(saElem(1))) > iMaxLengElem Then
+                    iMaxLengElem = CInt(Val(saElem(1)))
                 End If
             Next
-            iColCount = Int(Log10(iMaxLengElem) / Log10(2)) + 1
+            iColCount = Convert.ToString(iMaxLengElem, 2).Length
         End If
         Return iColCount
     End Function
@@ -1453,6 +1457,7 @@ Public Class clsCommonFunction
             If Not xmlNode Is Nothing Then
                 xmlNode.InnerText = value
                 .Save(sFullFileName)
+                Return True
             End If
         End With
 
@@ -1479,6 +1484,8 @@ Public Class clsCommonFunction
                                 value = "0"
                             ElseIf saRow(j).Equals("0") Then
                                 value = "1"
+                            Else
+                                value = saRow(j)
                             End If
                             If j < saRow.Length - 1 Then
                                 sResult.Append(value).Append(mvarFileProperty.ColumnDelimiter)
