@@ -78,6 +78,9 @@ Public Class CommonTests
         ' Twenty loci: bits 19 and 15 give 2^19 + 2^15.
         o.fNomenclatureForBinnaryData("10001000000000000000")
         Assert.Equal("557056", o.Habgood)
+        ' Sixty-four loci, the first one set: 2^63 is past the largest Long.
+        o.fNomenclatureForBinnaryData("1" & New String("0"c, 63))
+        Assert.Equal("9223372036854775808", o.Habgood)
     End Sub
 
     <Fact>

@@ -186,12 +186,13 @@ Public Class clsConvert
     ''' Reads Source as digits in base iBase, but any character other than "0" counts as digit
     ''' 1. With base 2, "1101" gives 13 and so does "1201".
     ''' </summary>
-    Private Function iBin(ByVal Source As String) As Long
-        Dim iResult As Long
+    Private Function iBin(ByVal Source As String) As ULong
+        Dim iResult As ULong
         Dim i As Integer
         For i = 1 To Len(Source)
+            iResult = iResult * CULng(iBase)
             If Mid(Source, i, 1) <> "0" Then
-                iResult += iBase ^ (Len(Source) - i)
+                iResult += 1UL
             End If
         Next
         Return iResult
