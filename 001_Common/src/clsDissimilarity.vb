@@ -244,7 +244,7 @@ Public Class clsDissimilarity
                 sTemp.Append("<DICEDISSIMILARITY>").Append(ControlChars.CrLf)
         End Select
 
-        ' Row i is stored at i - 1 but column j at j, so column 0 and the last row stay Nothing.
+        ' Row i is stored at i - 1 and column j at j - 1, so the last row and column stay Nothing.
         For i = 1 To arrFrequency.GetLength(0) - 1
             For j = 1 To arrFrequencyTo.GetLength(0) - 1
 
@@ -282,8 +282,8 @@ Public Class clsDissimilarity
                     ' raises no error only because / on Long yields Double. Two all-zero profiles
                     ' under Jaccard give 0.
                     dissimilarity = CSng(IIf(lK = 0, 0, (l01 + l10) / lK))
-                    mvarDissimilarityArray(CInt(i - 1), CInt(j)) = CStr(dissimilarity)
-                    sTemp.Append(mvarDissimilarityArray(CInt(i - 1), CInt(j))).Append(";")
+                    mvarDissimilarityArray(CInt(i - 1), CInt(j - 1)) = CStr(dissimilarity)
+                    sTemp.Append(mvarDissimilarityArray(CInt(i - 1), CInt(j - 1))).Append(";")
                 Else
                     ' Returns with the matrix partly filled and xml left at its previous value.
                     Return False
