@@ -64,6 +64,10 @@ Public Class CommonTests
             Assert.Equal(2.0!, .VC)
         End With
         Assert.Equal(0.25, arrResult(3).FreqPhenoType, 4)
+        ' Three distinct patterns with 2, 1 and 0 ones. A second run on the same object gives the
+        ' same mean, not one added to the first.
+        o.runFrequency(New String() {"1,1", "1,0", "1,1", "0,0"})
+        Assert.Equal(1.0, CDbl(o.VCTotalPhenoType), 4)
     End Sub
 
     <Fact>

@@ -148,6 +148,9 @@ Public Class clsFreguency
                 sXml = ReadFile(.FilePath)
                 sXml = sXml.Replace(.ColumnDelimiter, "")
                 arrTemp = Split(sXml, .RowDelimiter)
+                If arrTemp.Length > 1 AndAlso arrTemp(arrTemp.Length - 1) = "" Then
+                    ReDim Preserve arrTemp(arrTemp.Length - 2)
+                End If
             Else
                 sXml = oCommonFunction.getDataCode(oFileProperty)
                 arrTemp = Split(sXml, .RowDelimiter)
@@ -211,6 +214,9 @@ Public Class clsFreguency
         ' arrays and throws. An empty arrTemp throws here.
         ReDim mvarVirulenceFregArray(arrTemp(0).Length - 1)
         ReDim mvarVirulenceFregSEArray(arrTemp(0).Length - 1)
+        mvarVCTotalPhenoType = 0
+        mvarRVCTotalPhenoType = 0
+        mvarUTotalPhenoType = 0
 
         ' Index 0 is a placeholder that AddAndSort never compares against, so real entries
         ' start at index 1.
@@ -456,16 +462,15 @@ Public Class clsFreguency
     ''' index on a match and 0 when no match is reached, index 0 being the placeholder.
     ''' </summary>
     Public Function Find(ByVal lMyValue As String, ByVal MyArray() As clsFreqMatrixOne) As Integer
-        ' The string is converted to a number for this test. A pattern of only zeros returns 0
-        ' without a search, and a non-numeric string throws InvalidCastException.
-        If lMyValue > 0 Then
+        ' An empty string returns 0 without a search.
+        If Len(lMyValue) > 0 Then
             Dim lMyArrayMax As Integer
             Dim lMyArrayMin As Integer = 1
             lMyArrayMax = MyArray.Length - 1
 
             ' Do while the middle item isn't the wanted value and
             '      lMyArrayMin isn't to the immediate left of lMyArrayMax
-            Do While (MyArray(Int((lMyArrayMax + lMyArrayMin) / 2)).PhenoType <> lMyValue) And (lMyArrayMax - lMyArrayMin <> 1)
+            Do While (MyArray(Int((lMyArrayMax + lMyArrayMin) / 2)).PhenoType <> lMyValue) And (lMyArrayMax - lMyArrayMin > 1)
                 If MyArray(Int((lMyArrayMax + lMyArrayMin) / 2)).PhenoType > lMyValue Then
                     lMyArrayMax = Int((lMyArrayMax + lMyArrayMin) / 2)
                 Else
@@ -474,6 +479,8 @@ Public Class clsFreguency
             Loop
             If MyArray(Int((lMyArrayMax + lMyArrayMin) / 2)).PhenoType = lMyValue Then
                 Return Int((lMyArrayMax + lMyArrayMin) / 2)
+            ElseIf MyArray(lMyArrayMax).PhenoType = lMyValue Then
+                Return lMyArrayMax
             Else
                 Return 0
             End If
