@@ -1,5 +1,6 @@
 Imports Common
 Imports ProgressWindow
+Imports System.Runtime.InteropServices
 
 Partial Public Class clsExcel
     '''' This module is used for saving data to excel file
@@ -23,10 +24,14 @@ Partial Public Class clsExcel
         End If
 
         oExcel = CreateObject("Excel.Application")
+        Try
         oBook = oExcel.Workbooks.Add
         With oBook
             ' Indexing Worksheets(2) and (3) fails unless the new workbook has at least three
             ' sheets.
+            Do While .Worksheets.Count < 3
+                .Worksheets.Add()
+            Loop
             oSheet = .Worksheets(1)
             oSheet2 = .Worksheets(2)
             oSheet3 = .Worksheets(3)
@@ -107,16 +112,13 @@ Partial Public Class clsExcel
             For r = 0 To arrSimpleMismatch.GetLength(0) - 1
                 For c = 0 To arrSimpleMismatch.GetLength(1) - 1
                     If bSquare = True Then
-                        ' IIf evaluates both branches, so arrSimpleMismatch(c, r) is read even
-                        ' when (r, c) is filled; with bSquare the array must be square or the
-                        ' transposed index goes out of range. An empty cell takes the value
-                        ' mirrored across the diagonal, so one filled triangle produces a full
-                        ' symmetric matrix.
-                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = IIf(arrSimpleMismatch(r, c) = "", OneZeroFormat(arrSimpleMismatch(c, r)), OneZeroFormat(arrSimpleMismatch(r, c)))
+                        ' With bSquare the array must be square or the transposed index goes out
+                        ' of range. An empty cell takes the value mirrored across the diagonal, so
+                        ' one filled triangle produces a full symmetric matrix.
+                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = If(arrSimpleMismatch(r, c) = "", OneZeroFormat(arrSimpleMismatch(c, r)), OneZeroFormat(arrSimpleMismatch(r, c)))
                     Else
-                        ' Without bSquare, empty entries stay blank. OneZeroFormat is still called
-                        ' on them, because IIf evaluates both arguments.
-                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = IIf(arrSimpleMismatch(r, c) = "", "", OneZeroFormat(arrSimpleMismatch(r, c)))
+                        ' Without bSquare, empty entries stay blank.
+                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = If(arrSimpleMismatch(r, c) = "", "", OneZeroFormat(arrSimpleMismatch(r, c)))
                     End If
                 Next
             Next
@@ -187,11 +189,10 @@ Partial Public Class clsExcel
             For r = 0 To arrJaccardDissimilarity.GetLength(0) - 1
                 For c = 0 To arrJaccardDissimilarity.GetLength(1) - 1
                     If bSquare = True Then
-                        ' The same IIf rule applies here: both branches are evaluated, so bSquare
-                        ' requires a square array.
-                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = IIf(arrJaccardDissimilarity(r, c) = "", OneZeroFormat(arrJaccardDissimilarity(c, r)), OneZeroFormat(arrJaccardDissimilarity(r, c)))
+                        ' As above, bSquare requires a square array.
+                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = If(arrJaccardDissimilarity(r, c) = "", OneZeroFormat(arrJaccardDissimilarity(c, r)), OneZeroFormat(arrJaccardDissimilarity(r, c)))
                     Else
-                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = IIf(arrJaccardDissimilarity(r, c) = "", "", OneZeroFormat(arrJaccardDissimilarity(r, c)))
+                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = If(arrJaccardDissimilarity(r, c) = "", "", OneZeroFormat(arrJaccardDissimilarity(r, c)))
                     End If
                 Next
             Next
@@ -263,15 +264,27 @@ Partial Public Class clsExcel
             For r = 0 To arrDiceDissimilarityas.GetLength(0) - 1
                 For c = 0 To arrDiceDissimilarityas.GetLength(1) - 1
                     If bSquare = True Then
-                        ' The same IIf rule applies here: both branches are evaluated, so bSquare
-                        ' requires a square array.
-                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = IIf(arrDiceDissimilarityas(r, c) = "", OneZeroFormat(arrDiceDissimilarityas(c, r)), OneZeroFormat(arrDiceDissimilarityas(r, c)))
+                        ' As above, bSquare requires a square array.
+                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = If(arrDiceDissimilarityas(r, c) = "", OneZeroFormat(arrDiceDissimilarityas(c, r)), OneZeroFormat(arrDiceDissimilarityas(r, c)))
                     Else
-                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = IIf(arrDiceDissimilarityas(r, c) = "", "", OneZeroFormat(arrDiceDissimilarityas(r, c)))
+                        oSheet.Cells(r + 5, c + 1 + 1 + 1).Value = If(arrDiceDissimilarityas(r, c) = "", "", OneZeroFormat(arrDiceDissimilarityas(r, c)))
                     End If
                 Next
             Next
         End If
+        Catch
+            oSheet = Nothing
+            oSheet2 = Nothing
+            oSheet3 = Nothing
+            If Not oBook Is Nothing Then oBook.Close(False)
+            oBook = Nothing
+            oExcel.Quit()
+            If Marshal.IsComObject(oExcel) Then Marshal.FinalReleaseComObject(oExcel)
+            oExcel = Nothing
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            Throw
+        End Try
         ' The workbook is left open and unsaved for the user. Clearing the variable releases only
         ' this reference; Excel keeps running.
         oExcel.Visible = True

@@ -10,6 +10,7 @@ Imports ClosedXML.Excel
 Public Class Application
     Private mvarWorkbooks As New Workbooks
     Private mvarVisible As Boolean
+    Private mvarDisplayAlerts As Boolean = True
 
     Public ReadOnly Property Workbooks() As Workbooks
         Get
@@ -32,6 +33,22 @@ Public Class Application
             If value Then mvarWorkbooks.Save()
         End Set
     End Property
+
+    Public Property DisplayAlerts() As Boolean
+        Get
+            Return mvarDisplayAlerts
+        End Get
+        Set(ByVal value As Boolean)
+            mvarDisplayAlerts = value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Ends the application: its workbooks are closed unsaved.
+    ''' </summary>
+    Public Sub Quit()
+        mvarWorkbooks.Close()
+    End Sub
 End Class
 
 Public Class Workbooks
@@ -57,6 +74,12 @@ Public Class Workbooks
             oBook.Save(sFolder)
         Next
     End Sub
+
+    Friend Sub Close()
+        For Each oBook As Workbook In mvarBooks
+            oBook.Close(False)
+        Next
+    End Sub
 End Class
 
 Public Class Workbook
@@ -65,6 +88,7 @@ Public Class Workbook
     Private mvarOpenedFile() As Byte
     Private mvarOpenedName As String
     Private mvarSavedPath As String
+    Private mvarClosed As Boolean
 
     Friend Sub New(ByVal sOpenedFile As String)
         If sOpenedFile Is Nothing Then
@@ -82,7 +106,15 @@ Public Class Workbook
         End Get
     End Property
 
+    ''' <summary>
+    ''' A closed workbook is no longer saved when the application is made visible.
+    ''' </summary>
+    Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
+        mvarClosed = True
+    End Sub
+
     Friend Sub Save(ByVal sFolder As String)
+        If mvarClosed Then Return
         If mvarSavedPath Is Nothing Then
             Dim sExtension As String = If(mvarOpenedFile Is Nothing, ".xlsx", IO.Path.GetExtension(mvarOpenedName))
             Dim iNumber As Integer = 1
