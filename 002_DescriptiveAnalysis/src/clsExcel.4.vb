@@ -18,6 +18,7 @@ Partial Public Class clsExcel
         ' Late binding, allowed by Option Strict Off, avoids a compile-time reference to the
         ' Excel interop types.
         xlApp = CreateObject("Excel.Application")
+        Try
 
         'Creating the workbook to add rows into
         Dim xlWorkBook As Object
@@ -29,8 +30,10 @@ Partial Public Class clsExcel
         Dim xlWorkSheetCorrelation As Object
 
         With xlWorkBook
-            ' Needs the new workbook to have at least three sheets, which depends on Excel's
-            ' setting for sheets in a new workbook.
+            ' Excel's setting for sheets in a new workbook may give fewer than the three used.
+            Do While .Worksheets.Count < 3
+                .Worksheets.Add()
+            Loop
             xlWorkSheetPanelTestsDetails = .Worksheets(1)
             xlWorkSheetAssociation = .Worksheets(2)
             xlWorkSheetCorrelation = .Worksheets(3)
@@ -92,10 +95,10 @@ Partial Public Class clsExcel
         For i = 0 To arrAssociation.GetLength(0) - 1
             For j = 0 To arrAssociation.GetLength(1) - 1
                 If bSquare Then
-                    xlWorkSheetPanelTestsDetails.Cells(i + 5, j + 1 + 1 + 1).Value = IIf(arrAssociation(i, j) = "", OneZeroFormat(CDbl(arrAssociation(j, i))), OneZeroFormat(CDbl(arrAssociation(i, j))))
+                    xlWorkSheetPanelTestsDetails.Cells(i + 5, j + 1 + 1 + 1).Value = If(arrAssociation(i, j) = "", OneZeroFormat(CDbl(arrAssociation(j, i))), OneZeroFormat(CDbl(arrAssociation(i, j))))
                 Else
                     ' In a non-square matrix, empty entries stay blank in the sheet.
-                    xlWorkSheetPanelTestsDetails.Cells(i + 5, j + 1 + 1 + 1).Value = IIf(arrAssociation(i, j) = "", "", OneZeroFormat(CDbl(arrAssociation(i, j))))
+                    xlWorkSheetPanelTestsDetails.Cells(i + 5, j + 1 + 1 + 1).Value = If(arrAssociation(i, j) = "", "", OneZeroFormat(CDbl(arrAssociation(i, j))))
                 End If
             Next
         Next
@@ -149,15 +152,21 @@ Partial Public Class clsExcel
         For i = 0 To arrCorrelation.GetLength(0) - 1
             For j = 0 To arrCorrelation.GetLength(1) - 1
                 If bSquare Then
-                    xlWorkSheetAssociation.Cells(i + TestStartRow, j + 1 + 1 + 1).Value = IIf(arrCorrelation(i, j) = "", OneZeroFormat(CDbl(arrCorrelation(j, i))), OneZeroFormat(CDbl(arrCorrelation(i, j))))
+                    xlWorkSheetAssociation.Cells(i + TestStartRow, j + 1 + 1 + 1).Value = If(arrCorrelation(i, j) = "", OneZeroFormat(CDbl(arrCorrelation(j, i))), OneZeroFormat(CDbl(arrCorrelation(i, j))))
                 Else
-                    xlWorkSheetAssociation.Cells(i + TestStartRow, j + 1 + 1 + 1).Value = IIf(arrCorrelation(i, j) = "", "", OneZeroFormat(CDbl(arrCorrelation(i, j))))
+                    xlWorkSheetAssociation.Cells(i + TestStartRow, j + 1 + 1 + 1).Value = If(arrCorrelation(i, j) = "", "", OneZeroFormat(CDbl(arrCorrelation(i, j))))
                 End If
             Next
         Next
         ' Excel is shown only once both sheets are filled, and it stays open for the user
-        ' because it is never quit here.
+        ' because it is not quit once the sheets are filled.
         xlApp.Visible = True
+        Catch
+            xlApp.DisplayAlerts = False
+            xlApp.Quit()
+            If System.Runtime.InteropServices.Marshal.IsComObject(xlApp) Then System.Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
+            Throw
+        End Try
     End Sub
 
 End Class
