@@ -16,6 +16,12 @@ Partial Public Class clsExcel
 
         If IsNothing(arrDataGrid) Then Return
 
+        xlApp = CreateObject("Excel.Application")
+        xlBook = xlApp.Workbooks.Add()
+        Do While xlBook.Worksheets.Count < 3
+            xlBook.Worksheets.Add()
+        Loop
+
         With xlBook
             xlDataSheet = .Worksheets(1)
         End With
