@@ -32,8 +32,11 @@ Partial Public Class clsExcel
         Dim oSheet_3 As Object
 
         With oWB
-            ' The new workbook needs at least three worksheets, because indexing a sheet that does
-            ' not exist raises an error.
+            ' Indexing a sheet that does not exist raises an error, so the new workbook is given
+            ' at least three worksheets.
+            Do While .Worksheets.Count < 3
+                .Worksheets.Add()
+            Loop
             oSheet = .Worksheets(1)
             oSheet_2 = .Worksheets(2)
             oSheet_3 = .Worksheets(3)
@@ -65,7 +68,7 @@ Partial Public Class clsExcel
 
         ' Each label is "C" followed by i + 1, so i = 1 gives "C2". The value comes from column 1
         ' of the grid.
-        For i = 1 To arrDataGrid.DataSource.table.rows.count - 1
+        For i = 0 To arrDataGrid.DataSource.table.rows.count - 1
             x = arrDataGrid.Item(i, 1)
             arrDataToExport(i, 0) = "C" & i + 1
             arrDataToExport(i, 1) = x
@@ -144,18 +147,19 @@ Partial Public Class clsExcel
         sb.Append("</HTML>").Append(vbCrLf)
 
         ' The path is fixed, so each export replaces the previous file.
-        If System.IO.File.Exists("C:\1.xls") Then
-            System.IO.File.Delete("C:\1.xls")
+        Dim filePath As String = Path.Combine(Path.GetTempPath(), "1.xls")
+        If System.IO.File.Exists(filePath) Then
+            System.IO.File.Delete(filePath)
         End If
 
         Dim fichier As Common.cIOFiles.clsIOFiles
-        fichier = New Common.cIOFiles.clsIOFiles("C:\1.xls")
+        fichier = New Common.cIOFiles.clsIOFiles(filePath)
         fichier.Xml = sb.ToString
         fichier.WriteFile()
 
         Dim oXL As Object
         oXL = CreateObject("Excel.Application")
-        oXL.Workbooks.Open("C:\1.xls")
+        oXL.Workbooks.Open(filePath)
         oXL.Application.Visible = True
         oXL = Nothing
     End Sub
