@@ -20,8 +20,8 @@ Partial Public Class frmDataEntry
         Dim irowWidth As Integer
         Dim dtComparisonOfPhenotypes As New DataTable
         Dim tbStyle As New DataGridTableStyle
-        Dim tmp0() As String = Nothing
-        Dim tmp1() As String = Nothing
+        Dim tmp0() As String = New String() {}
+        Dim tmp1() As String = New String() {}
         Dim RowText As String
         Dim sFirstRowName As String
         Dim x As New Xml.XmlDocument
@@ -44,11 +44,11 @@ Partial Public Class frmDataEntry
                 ' TmpFreq.xml in the current working directory. The node name depends on
                 ' getDissimilarityIndex: 0, 1 and 2 pick the three matrices; any other value
                 ' leaves y as Nothing and the method exits below.
-                y = x.SelectSingleNode("FILES/FILE[@Name ='" & cboListFileView.SelectedItem & "']/SIMPLEMISMATCH")
+                y = x.SelectSingleNode("FILES/FILE[@Name =""" & cboListFileView.SelectedItem & """]/SIMPLEMISMATCH")
             Case 1
-                y = x.SelectSingleNode("FILES/FILE[@Name ='" & cboListFileView.SelectedItem & "']/JACCATDDISSIMILARITY")
+                y = x.SelectSingleNode("FILES/FILE[@Name =""" & cboListFileView.SelectedItem & """]/JACCATDDISSIMILARITY")
             Case 2
-                y = x.SelectSingleNode("FILES/FILE[@Name ='" & cboListFileView.SelectedItem & "']/DICEDISSIMILARITY")
+                y = x.SelectSingleNode("FILES/FILE[@Name =""" & cboListFileView.SelectedItem & """]/DICEDISSIMILARITY")
         End Select
         If IsNothing(y) Then Exit Sub
         If y.InnerText.Trim.Length > 0 Then
@@ -85,9 +85,8 @@ Partial Public Class frmDataEntry
                 ReDim arrRowPhenoType(tmp1.Length)
                 arrRowPhenoType(0) = sFirstRowName & CStr(j + 1)
                 For i = 0 To tmp1.Length - 1
-                    ' IIf evaluates both branches, so OneZeroFormat is also called for empty
-                    ' cells. Its result is discarded and the cell stays blank.
-                    arrRowPhenoType(i + 1) = IIf(tmp1(i) = Nothing, "", OneZeroFormat(tmp1(i)))
+                    ' Empty cells stay blank.
+                    arrRowPhenoType(i + 1) = If(tmp1(i) = Nothing, "", OneZeroFormat(tmp1(i)))
                 Next
                 .Rows.Add(arrRowPhenoType)
             Next  'raw
@@ -140,10 +139,10 @@ Partial Public Class frmDataEntry
                     ' one-sided matrix is shown as full and symmetric. Otherwise missing cells
                     ' stay blank.
                     If ChkSquare.Checked Then
-                        ArrComparisonOfPhenotypeRow(i + 1) = IIf(arrComparisonOfPhenotypes(j, i) = Nothing, OneZeroFormat(arrComparisonOfPhenotypes(i, j)), OneZeroFormat(arrComparisonOfPhenotypes(j, i)))
+                        ArrComparisonOfPhenotypeRow(i + 1) = If(arrComparisonOfPhenotypes(j, i) = Nothing, OneZeroFormat(arrComparisonOfPhenotypes(i, j)), OneZeroFormat(arrComparisonOfPhenotypes(j, i)))
                     Else
 
-                        ArrComparisonOfPhenotypeRow(i + 1) = IIf(arrComparisonOfPhenotypes(j, i) = Nothing, "", OneZeroFormat(arrComparisonOfPhenotypes(j, i)))
+                        ArrComparisonOfPhenotypeRow(i + 1) = If(arrComparisonOfPhenotypes(j, i) = Nothing, "", OneZeroFormat(arrComparisonOfPhenotypes(j, i)))
                     End If
                 Next
                 .Rows.Add(ArrComparisonOfPhenotypeRow)
@@ -206,7 +205,7 @@ Partial Public Class frmDataEntry
             DataCommonPhenoType.TableStyles.Add(tbStyle)
             If Not cboListFileView.SelectedIndex = -1 Then
                 x.Load("TmpFreq.xml")
-                y = x.SelectSingleNode("FILES/FILE[@Name ='" & cboListFileView.SelectedItem & "']/COMMONPHENOTYPES")
+                y = x.SelectSingleNode("FILES/FILE[@Name =""" & cboListFileView.SelectedItem & """]/COMMONPHENOTYPES")
                 If y.InnerText.Trim.Length > 0 Then
                     ' The text is split without trimming.
                     arCommonPhenotype = Split(y.InnerText, vbCrLf)
@@ -390,21 +389,23 @@ Partial Public Class frmDataEntry
                     Next        'phenotype loop
                     ' Two summary rows follow the phenotypes, one with the totals per phenotype
                     ' and one with the totals per individual, both taken from cFrequency.
-                    ReDim ArrDataVirulenceComplexity(4)
-                    ArrDataVirulenceComplexity(0) = " "
-                    ArrDataVirulenceComplexity(1) = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116460", "Total phenotypes ")
-                    ArrDataVirulenceComplexity(2) = OneZeroFormat(cFrequency.VCTotalPhenoType)
-                    ArrDataVirulenceComplexity(3) = OneZeroFormat(cFrequency.RVCTotalPhenoType)
-                    ArrDataVirulenceComplexity(4) = OneZeroFormat(cFrequency.UTotalPhenoType)
-                    .Rows.Add(ArrDataVirulenceComplexity)
-                    ReDim ArrDataVirulenceComplexity(4)
-                    ArrDataVirulenceComplexity(0) = " "
+                    If Not IsNothing(cFrequency) Then
+                        ReDim ArrDataVirulenceComplexity(4)
+                        ArrDataVirulenceComplexity(0) = " "
+                        ArrDataVirulenceComplexity(1) = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116460", "Total phenotypes ")
+                        ArrDataVirulenceComplexity(2) = OneZeroFormat(cFrequency.VCTotalPhenoType)
+                        ArrDataVirulenceComplexity(3) = OneZeroFormat(cFrequency.RVCTotalPhenoType)
+                        ArrDataVirulenceComplexity(4) = OneZeroFormat(cFrequency.UTotalPhenoType)
+                        .Rows.Add(ArrDataVirulenceComplexity)
+                        ReDim ArrDataVirulenceComplexity(4)
+                        ArrDataVirulenceComplexity(0) = " "
 
-                    ArrDataVirulenceComplexity(1) = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116470", "Total Individuals ")
-                    ArrDataVirulenceComplexity(2) = OneZeroFormat(cFrequency.VCTotalIndividuals)
-                    ArrDataVirulenceComplexity(3) = OneZeroFormat(cFrequency.RVCTotalIndividuals)
-                    ArrDataVirulenceComplexity(4) = OneZeroFormat(cFrequency.UTotalIndividuals)
-                    .Rows.Add(ArrDataVirulenceComplexity)
+                        ArrDataVirulenceComplexity(1) = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116470", "Total Individuals ")
+                        ArrDataVirulenceComplexity(2) = OneZeroFormat(cFrequency.VCTotalIndividuals)
+                        ArrDataVirulenceComplexity(3) = OneZeroFormat(cFrequency.RVCTotalIndividuals)
+                        ArrDataVirulenceComplexity(4) = OneZeroFormat(cFrequency.UTotalIndividuals)
+                        .Rows.Add(ArrDataVirulenceComplexity)
+                    End If
                 End If
                 .DefaultView.AllowNew = False
             End With
