@@ -61,7 +61,7 @@ Partial Public Class frmDataEntry
             ' The FILE element is matched on its Name attribute equal to the selected combo text.
             ' A missing node or whitespace-only text leaves the matrix Nothing, the same as an
             ' unchecked measure.
-            myXmlDoc = xmlDoc.SelectSingleNode("FILES/FILE[@Name ='" + Me.cboListFileView.SelectedItem + "']/" + "SIMPLEMISMATCH")
+            myXmlDoc = xmlDoc.SelectSingleNode("FILES/FILE[@Name =""" + Me.cboListFileView.SelectedItem + """]/" + "SIMPLEMISMATCH")
             If Not myXmlDoc Is Nothing Then
                 If myXmlDoc.InnerText.Trim.Length > 0 Then
                     ' One array element per text line, so "0 1" and "1 0" on two lines give two
@@ -73,14 +73,14 @@ Partial Public Class frmDataEntry
 
             ' The child element name is matched exactly as spelled here, so the stored file must
             ' use the same tag.
-            myXmlDoc = xmlDoc.SelectSingleNode("FILES/FILE[@Name ='" + Me.cboListFileView.SelectedItem + "']/" + "JACCATDDISSIMILARITY")
+            myXmlDoc = xmlDoc.SelectSingleNode("FILES/FILE[@Name =""" + Me.cboListFileView.SelectedItem + """]/" + "JACCATDDISSIMILARITY")
             If Not myXmlDoc Is Nothing Then
                 If myXmlDoc.InnerText.Trim.Length > 0 Then
                     objJaccardDissimilarity = Split(myXmlDoc.InnerText.Trim, ControlChars.NewLine)
                 End If
             End If
 
-            myXmlDoc = xmlDoc.SelectSingleNode("FILES/FILE[@Name ='" + Me.cboListFileView.SelectedItem + "']/" + "DICEDISSIMILARITY")
+            myXmlDoc = xmlDoc.SelectSingleNode("FILES/FILE[@Name =""" + Me.cboListFileView.SelectedItem + """]/" + "DICEDISSIMILARITY")
             If Not myXmlDoc Is Nothing Then
                 If myXmlDoc.InnerText.Trim.Length > 0 Then
                     objDiceDissimilarity = Split(myXmlDoc.InnerText.Trim, ControlChars.NewLine)
@@ -161,6 +161,10 @@ Partial Public Class frmDataEntry
 
             MyExcel.Visible = True
             MyExcel = Nothing
+        Else
+            WorkBook.Close(False)
+            MyExcel.Quit()
+            MyExcel = Nothing
         End If
 
         Cursor.Current = Cursors.Default
@@ -178,6 +182,10 @@ Partial Public Class frmDataEntry
             oExcel.setDataGridToExcel(Me.DataGridDiversityParameters, 5, 1, mysheet, lblDiversityParameters.Text)
 
             MyExcel.Visible = True
+            MyExcel = Nothing
+        Else
+            WorkBook.Close(False)
+            MyExcel.Quit()
             MyExcel = Nothing
         End If
         Cursor.Current = Cursors.Default
