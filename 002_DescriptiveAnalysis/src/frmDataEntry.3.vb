@@ -63,7 +63,7 @@ Partial Public Class frmDataEntry
                 If ChkJaccard.CheckState = System.Windows.Forms.CheckState.Checked Then
                     .Rows.Add(.NewRow)
                     intStartRowJaccardWithinP = .rows.count - 1
-                    .Rows(intStartRowJaccardWithinP).item(0) = arrDiversityParametersName(DifferentialAssigmentProblemMoveCount)
+                    .Rows(intStartRowJaccardWithinP).item(0) = arrDiversityParametersName(10)
                 End If
 
                 'Dice
@@ -263,7 +263,7 @@ Partial Public Class frmDataEntry
         Catch ex As Exception
             Dim igeneral = New cIOFiles.ErrorLog(ex.ToString)
             ' The original exception is kept as the inner exception.
-            Throw New TypeLoadException("Error. " + properties.FileName + " - is not valid.", ex)
+            Throw New TypeLoadException("Error. " + properties?.FileName + " - is not valid.", ex)
         Finally
             Try
 
