@@ -69,11 +69,9 @@ Partial Public Class frmDataEntry
         End With
 
         With TabDif
-            ' The fallback text comes from TabBetweenPopDiv pages 0 to 2, not from TabDif's own
-            ' pages, so those captions must already be set above.
-            .TabPages(0).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117712", TabBetweenPopDiv.TabPages(0).Text)
-            .TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117713", TabBetweenPopDiv.TabPages(1).Text)
-            .TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117714", TabBetweenPopDiv.TabPages(2).Text)
+            .TabPages(0).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117712", .TabPages(0).Text)
+            .TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117713", .TabPages(1).Text)
+            .TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117714", .TabPages(2).Text)
         End With
 
         With TabDUGUSimpson
@@ -353,6 +351,7 @@ Partial Public Class frmDataEntry
                 Else
                     MsgBox(oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117330", "Action finished with success."), MsgBoxStyle.Information, sTitleToMesegeBox)
                 End If
+                frmMsgBox.Dispose()
             End If
         End With
     End Sub
