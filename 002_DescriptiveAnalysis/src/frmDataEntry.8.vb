@@ -76,7 +76,7 @@ Partial Public Class frmDataEntry
                     ' directory. It is loaded again for every file and again in
                     ' WComparisonOfPhenotypes.
                     oXmlDocument.Load("TmpFreq.xml")
-                    xmlNode = oXmlDocument.SelectSingleNode("FILES/FILE[@Name ='" & cboListFileView.Items(Lntz) & "']/COMMONPHENOTYPES")
+                    xmlNode = oXmlDocument.SelectSingleNode("FILES/FILE[@Name =""" & cboListFileView.Items(Lntz) & """]/COMMONPHENOTYPES")
                     If xmlNode.InnerText.Trim.Length > 0 Then
 
 
@@ -102,10 +102,10 @@ Partial Public Class frmDataEntry
             oInstructions.AppendToFile()
             ' Each checked measure appends its own comparison block straight after this file's
             ' common phenotype table. The report order therefore follows the order of these calls.
-            If ChkSimple.CheckState = CheckState.Checked Then WComparisonOfPhenotypes("FILES/FILE[@Name ='" & cboListFileView.Items(Lntz) & "']/SIMPLEMISMATCH", "Simple Mismatch")
+            If ChkSimple.CheckState = CheckState.Checked Then WComparisonOfPhenotypes("FILES/FILE[@Name =""" & cboListFileView.Items(Lntz) & """]/SIMPLEMISMATCH", "Simple Mismatch")
 
-            If ChkJaccard.CheckState = CheckState.Checked Then WComparisonOfPhenotypes("FILES/FILE[@Name ='" & cboListFileView.Items(Lntz) & "']/JACCATDDISSIMILARITY", "Jaccart Dissimilarity")
-            If ChkDice.CheckState = CheckState.Checked Then WComparisonOfPhenotypes("FILES/FILE[@Name ='" & cboListFileView.Items(Lntz) & "']/DICEDISSIMILARITY", "Dice Dissimilarity")
+            If ChkJaccard.CheckState = CheckState.Checked Then WComparisonOfPhenotypes("FILES/FILE[@Name =""" & cboListFileView.Items(Lntz) & """]/JACCATDDISSIMILARITY", "Jaccart Dissimilarity")
+            If ChkDice.CheckState = CheckState.Checked Then WComparisonOfPhenotypes("FILES/FILE[@Name =""" & cboListFileView.Items(Lntz) & """]/DICEDISSIMILARITY", "Dice Dissimilarity")
         Next
         sBof = New StringBuilder
 
@@ -358,6 +358,9 @@ Partial Public Class frmDataEntry
                     ' every piece here is a real row and none is skipped.
                     arrVirulence = Split(xmlNode.InnerText.Trim, ControlChars.CrLf)
                     arrValues = Split(arrVirulence(0), ";")
+                Else
+                    arrVirulence = New String() {}
+                    arrValues = New String() {}
                 End If
 
                 Dim P As String = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117350", "ph")
@@ -379,7 +382,11 @@ Partial Public Class frmDataEntry
                     ' The last piece is skipped because each line ends with ";". For example,
                     ' "0.5;0.2;" splits into three pieces and writes two values.
                     For lntj = 0 To arrValues.GetLength(0) - 2
-                        FrequencyTmp = IIf(arrValues(lntj) = Nothing, "", arrValues(lntj))
+                        If arrValues(lntj) = Nothing Then
+                            .Append(ControlChars.Tab)
+                            Continue For
+                        End If
+                        FrequencyTmp = arrValues(lntj)
                         .Append(OneZeroFormat(FrequencyTmp)).Append(ControlChars.Tab)
                     Next
                     .Append(ControlChars.CrLf)
