@@ -74,7 +74,7 @@ Partial Public Class frmDataEntryGroup
                     ' The relative path is resolved against the process's current directory, not
                     ' the folder of the report file.
                     XML.Load("TmpFreq.xml")
-                    XNode = XML.SelectSingleNode("FILES/FILE[@Name ='" & cboListFileView.Items.Item(I) & "']/" & "COMMONPHENOTYPES")
+                    XNode = XML.SelectSingleNode("FILES/FILE[@Name =" & XPathLiteral(CStr(cboListFileView.Items.Item(I))) & "]/" & "COMMONPHENOTYPES")
 
                     If XNode.InnerText.Trim.Length > 0 Then
                         sValue = Split(XNode.InnerText, vbCrLf)
@@ -105,13 +105,13 @@ Partial Public Class frmDataEntryGroup
             End With
             Res = Nothing
             If ChkSimple.CheckState = CheckState.Checked Then
-                WComparisonOfPhenotypes("FILES/FILE[@Name ='" & cboListFileView.Items.Item(I) & "']/" & "SIMPLEMISMATCH", "Simple Mismatch")
+                WComparisonOfPhenotypes("FILES/FILE[@Name =" & XPathLiteral(CStr(cboListFileView.Items.Item(I))) & "]/" & "SIMPLEMISMATCH", "Simple Mismatch")
             End If
             If ChkJaccard.CheckState = CheckState.Checked Then
-                WComparisonOfPhenotypes("FILES/FILE[@Name ='" & cboListFileView.Items.Item(I) & "']/" & "JACCATDDISSIMILARITY", "Jaccart Dissimilarity")
+                WComparisonOfPhenotypes("FILES/FILE[@Name =" & XPathLiteral(CStr(cboListFileView.Items.Item(I))) & "]/" & "JACCATDDISSIMILARITY", "Jaccart Dissimilarity")
             End If
             If ChkDice.CheckState = CheckState.Checked Then
-                WComparisonOfPhenotypes("FILES/FILE[@Name ='" & cboListFileView.Items.Item(I) & "']/" & "DICEDISSIMILARITY", "Dice Dissimilarity")
+                WComparisonOfPhenotypes("FILES/FILE[@Name =" & XPathLiteral(CStr(cboListFileView.Items.Item(I))) & "]/" & "DICEDISSIMILARITY", "Dice Dissimilarity")
             End If
         Next
 
@@ -281,6 +281,12 @@ Partial Public Class frmDataEntryGroup
 
     End Sub
 
+    Private Function XPathLiteral(ByVal value As String) As String
+        If Not value.Contains("'") Then Return "'" & value & "'"
+        If Not value.Contains("""") Then Return """" & value & """"
+        Return "concat('" & value.Replace("'", "',""'"",'") & "')"
+    End Function
+
     Private Sub writeToFileValuesFromDataGrid(ByVal datagrid As System.Windows.Forms.DataGrid, ByVal indexName As String)
         oCommonFunction.writeToFileValuesFromDataGrid(datagrid, indexName, lblSaveToFile.Text)
     End Sub
@@ -341,8 +347,8 @@ Partial Public Class frmDataEntryGroup
     ''' is missing, only the headings are written.
     ''' </summary>
     Private Sub WComparisonOfPhenotypes(ByVal node As String, ByVal title As String)
-        Dim SingleValue() As String = Nothing
-        Dim Values() As String = Nothing
+        Dim SingleValue() As String = New String() {}
+        Dim Values() As String = New String() {}
         Dim I As Integer, J As Integer
         Dim XML As New XmlDocument
         Dim XComponent As XmlNode
