@@ -48,6 +48,8 @@ Partial Public Class frmDataEntryGroup
             ' "0.5;0.25;" gives two values. The first line's value count fixes the number of
             ' columns for all rows.
             arrValues = Split(arrResult(0).Substring(0, arrResult(0).Length - 1), ";")
+        Else
+            Exit Sub
         End If
 
         ' The selected item names a pair of files as "first+second". Both parts are needed, and
@@ -79,7 +81,7 @@ Partial Public Class frmDataEntryGroup
                 ReDim arrStr(arrValues.Length)
                 arrStr(0) = n & rowCount + 1
                 For colCount = 0 To arrValues.Length - 1
-                    arrStr(colCount + 1) = IIf(arrValues(colCount) = Nothing, "", OneZeroFormat(CType(arrValues(colCount), Single)))
+                    If arrValues(colCount) = Nothing Then arrStr(colCount + 1) = "" Else arrStr(colCount + 1) = OneZeroFormat(CType(arrValues(colCount), Single))
                 Next
                 .Rows.Add(arrStr)
             Next
@@ -176,9 +178,11 @@ Partial Public Class frmDataEntryGroup
         End With
         lblDataCommonPhenoTypeRows.Visible = False
 
-        arrStrTmp = cboListFileView.SelectedItem.split("+")
-        indexFile1 = getIndexFile(arrStrTmp(0))
-        indexFile2 = getIndexFile(arrStrTmp(1))
+        If cboListFileView.SelectedIndex <> -1 Then
+            arrStrTmp = cboListFileView.SelectedItem.split("+")
+            indexFile1 = getIndexFile(arrStrTmp(0))
+            indexFile2 = getIndexFile(arrStrTmp(1))
+        End If
 
         With oMessages
             setColomnsToGrid(.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116250", "Phenotype"), 40, dt, colStyle)
@@ -378,10 +382,12 @@ Partial Public Class frmDataEntryGroup
 
                 ' Two summary rows follow the phenotype rows, with a blank label so they are not
                 ' numbered.
-                arrFreqPhenoType = New String() {" ", oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116460", "Total phenotypes "), OneZeroFormat(oFreq.VCTotalPhenoType), OneZeroFormat(oFreq.RVCTotalPhenoType), OneZeroFormat(oFreq.UTotalPhenoType)}
-                .Rows.Add(arrFreqPhenoType)
-                arrFreqPhenoType = New String() {" ", oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116470", "Total Individuals "), OneZeroFormat(oFreq.VCTotalIndividuals), OneZeroFormat(oFreq.RVCTotalIndividuals), OneZeroFormat(oFreq.UTotalIndividuals)}
-                .Rows.Add(arrFreqPhenoType)
+                If Not IsNothing(oFreq) Then
+                    arrFreqPhenoType = New String() {" ", oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116460", "Total phenotypes "), OneZeroFormat(oFreq.VCTotalPhenoType), OneZeroFormat(oFreq.RVCTotalPhenoType), OneZeroFormat(oFreq.UTotalPhenoType)}
+                    .Rows.Add(arrFreqPhenoType)
+                    arrFreqPhenoType = New String() {" ", oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116470", "Total Individuals "), OneZeroFormat(oFreq.VCTotalIndividuals), OneZeroFormat(oFreq.RVCTotalIndividuals), OneZeroFormat(oFreq.UTotalIndividuals)}
+                    .Rows.Add(arrFreqPhenoType)
+                End If
             End If
             .DefaultView.AllowNew = False
         End With
