@@ -73,6 +73,12 @@ Partial Public Class frmDataEntryGroup
 		GetNameFile = saveFileDialog1Title
 	End Function
 	
+	Private Function XPathLiteral(ByVal value As String) As String
+		If value Is Nothing Then value = ""
+		If value.IndexOf("'") = -1 Then Return "'" & value & "'"
+		Return "concat('" & value.Replace("'", "', ""'"", '") & "')"
+	End Function
+	
 	Private Sub cmdExcel3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExcel3.Click
 		Dim oExcel As New clsExcel
 		Dim comp As New clsComparisonOfDiff
@@ -200,15 +206,15 @@ Partial Public Class frmDataEntryGroup
 			' leaves its array Nothing.
 			xmlDoc.Load("TmpFreq.xml")
 			Dim nodeTmp As Xml.XmlNode
-			nodeTmp = xmlDoc.SelectSingleNode("FILES/FILE[@Name ='" + cboListFileView.SelectedItem + "']/SIMPLEMISMATCH")
+			nodeTmp = xmlDoc.SelectSingleNode("FILES/FILE[@Name =" + XPathLiteral(cboListFileView.SelectedItem) + "]/SIMPLEMISMATCH")
 			If Not nodeTmp Is Nothing Then
 				If nodeTmp.InnerText.Trim.Length > 0 Then myAssoc = Split(nodeTmp.InnerText.Trim, vbCrLf)
 			End If
-			nodeTmp = xmlDoc.SelectSingleNode("FILES/FILE[@Name ='" + cboListFileView.SelectedItem + "']/JACCATDDISSIMILARITY")
+			nodeTmp = xmlDoc.SelectSingleNode("FILES/FILE[@Name =" + XPathLiteral(cboListFileView.SelectedItem) + "]/JACCATDDISSIMILARITY")
 			If Not nodeTmp Is Nothing Then
 				If nodeTmp.InnerText.Trim.Length > 0 Then myCorr = Split(nodeTmp.InnerText.Trim, vbCrLf)
 			End If
-			nodeTmp = xmlDoc.SelectSingleNode("FILES/FILE[@Name ='" + cboListFileView.SelectedItem + "']/DICEDISSIMILARITY")
+			nodeTmp = xmlDoc.SelectSingleNode("FILES/FILE[@Name =" + XPathLiteral(cboListFileView.SelectedItem) + "]/DICEDISSIMILARITY")
 			If Not nodeTmp Is Nothing Then
 				If nodeTmp.InnerText.Trim.Length > 0 Then myCorr3 = Split(nodeTmp.InnerText.Trim, vbCrLf)
 			End If
@@ -272,6 +278,10 @@ Partial Public Class frmDataEntryGroup
 			' Only this form's reference is dropped. The visible Excel window stays open for the
 			' user.
 			mys = Nothing
+		Else
+			mySheet.Close(False)
+			mys.Quit()
+			mys = Nothing
 		End If
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
 	End Sub
@@ -292,6 +302,10 @@ Partial Public Class frmDataEntryGroup
 		If Not IsNothing(DataGridDiversityParameters.DataSource) Then
             oExcel.setDataGridToExcel(DataGridDiversityParameters, 5, 1, mySheet2, Me.lblDiversityParameters.Text)
 			mys.Visible = True
+			mys = Nothing
+		Else
+			mySheet.Close(False)
+			mys.Quit()
 			mys = Nothing
 		End If
 		System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
