@@ -117,9 +117,9 @@ Partial Public Class frmDataEntryGroup
         If ChkDice.CheckState = System.Windows.Forms.CheckState.Checked And bKbIndex Then
             ' This index and the one in the hiding branch must stay the same value, so that the
             ' sheet assigned and the sheet hidden are one and the same.
-            oSheet11 = oBook.Worksheets.Item(DifferentialAssigmentProblemMoveCount)
+            oSheet11 = oBook.Worksheets.Item(10)
         Else
-            oBook.Worksheets.Item(DifferentialAssigmentProblemMoveCount).Visible = False
+            oBook.Worksheets.Item(10).Visible = False
         End If
 
         oSheet1.Name = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117680", "M117680")
