@@ -140,6 +140,7 @@ Partial Public Class frmDataEntryGroup
             TabFrequ.TabPages(0).Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117870", "M117870")
 
             lblM115841.Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115841", "M115841")
+            lblM115842.Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115842", "M115842")
             lblM115843.Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115843", "M115843")
             lblM115844.Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115844", "M115844")
             ' These two keys live under FRMDATAENTRYDIVERSITYANALYSIS, not this form's section. A
@@ -435,6 +436,7 @@ Partial Public Class frmDataEntryGroup
         End With
         With GroupBoxFilesComment
             .Top = GroupOneFile.Top
+            .Left = GroupOneFile.Left
             .Width = GroupOneFile.Width
             .Height = GroupOneFile.Height
         End With
