@@ -290,7 +290,7 @@ Partial Public Class frmDataEntryGroup
             Dim cc As New Common.cIOFiles.ErrorLog(ex1.ToString)
             ' The error is logged, then rethrown with the original as the inner exception. The
             ' message names the file most recently taken from myHT.
-            Throw New TypeLoadException("Error. " & cFileProperty.FileName & " - is not valid.", ex1)
+            Throw New TypeLoadException("Error. " & If(cFileProperty Is Nothing, "", cFileProperty.FileName) & " - is not valid.", ex1)
         Finally
             ' Set status back to non-busy.
             Try
