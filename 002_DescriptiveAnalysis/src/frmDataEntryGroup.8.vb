@@ -63,9 +63,9 @@ Partial Public Class frmDataEntryGroup
         With TabDif
             ' TabDif, TabDUGUSimpson and TabDUGUShannon are not rebuilt here. Only their captions
             ' change, so the indexed pages must already exist on them.
-            .TabPages(0).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117712", TabBetweenPopDiv.TabPages(0).Text)
-            .TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117713", TabBetweenPopDiv.TabPages(1).Text)
-            .TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117714", TabBetweenPopDiv.TabPages(2).Text)
+            .TabPages(0).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117712", .TabPages(0).Text)
+            .TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117713", .TabPages(1).Text)
+            .TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117714", .TabPages(2).Text)
         End With
 
         With TabDUGUSimpson
@@ -88,11 +88,11 @@ Partial Public Class frmDataEntryGroup
             End If
             If ChkJaccard.CheckState = CheckState.Checked Then
                 .Add(cTabBetweenPopDiv("TabDADJaccard"))
-                TabDAD.TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117740", TabDAD.TabPages(1).Text)
+                TabDAD.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117740", TabDAD.TabPages(.Count - 1).Text)
             End If
             If ChkDice.CheckState = CheckState.Checked Then
                 .Add(cTabBetweenPopDiv("TabDADDise"))
-                TabDAD.TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117750", TabDAD.TabPages(2).Text)
+                TabDAD.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117750", TabDAD.TabPages(.Count - 1).Text)
             End If
         End With
 
@@ -105,11 +105,11 @@ Partial Public Class frmDataEntryGroup
                 End If
                 If ChkJaccard.CheckState = CheckState.Checked Then
                     .Add(cTabBetweenPopDiv("TabKBJaccard"))
-                    TabKB.TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117770", TabKB.TabPages(0).Text)
+                    TabKB.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117770", TabKB.TabPages(.Count - 1).Text)
                 End If
                 If ChkDice.CheckState = CheckState.Checked Then
                     .Add(cTabBetweenPopDiv("TabKBDice"))
-                    TabKB.TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117780", TabKB.TabPages(0).Text)
+                    TabKB.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117780", TabKB.TabPages(.Count - 1).Text)
                 End If
             End With
         End If
@@ -138,11 +138,11 @@ Partial Public Class frmDataEntryGroup
             End If
             If ChkJaccard.CheckState = CheckState.Checked Then
                 .Add(cTabBetweenPopDiv("TabDiffJaccard"))
-                TabDissimilarityCoefficients.TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117716", TabDissimilarityCoefficients.TabPages(1).Text)
+                TabDissimilarityCoefficients.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117716", TabDissimilarityCoefficients.TabPages(.Count - 1).Text)
             End If
             If ChkDice.CheckState = CheckState.Checked Then
                 .Add(cTabBetweenPopDiv("TabDiffDice"))
-                TabDissimilarityCoefficients.TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117717", TabDissimilarityCoefficients.TabPages(2).Text)
+                TabDissimilarityCoefficients.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117717", TabDissimilarityCoefficients.TabPages(.Count - 1).Text)
             End If
         End With
 
@@ -154,11 +154,11 @@ Partial Public Class frmDataEntryGroup
             End If
             If ChkJaccard.CheckState = CheckState.Checked Then
                 .Add(cTabBetweenPopDiv("TabDiffJaccardMove"))
-                TabDissimilarityCoefficientsMove.TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117672", TabDissimilarityCoefficientsMove.TabPages(1).Text)
+                TabDissimilarityCoefficientsMove.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117672", TabDissimilarityCoefficientsMove.TabPages(.Count - 1).Text)
             End If
             If ChkDice.CheckState = CheckState.Checked Then
                 .Add(cTabBetweenPopDiv("TabDiffDiceMove"))
-                TabDissimilarityCoefficientsMove.TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117673", TabDissimilarityCoefficientsMove.TabPages(2).Text)
+                TabDissimilarityCoefficientsMove.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117673", TabDissimilarityCoefficientsMove.TabPages(.Count - 1).Text)
             End If
         End With
 
@@ -170,11 +170,11 @@ Partial Public Class frmDataEntryGroup
             End If
             If ChkJaccard.CheckState = CheckState.Checked Then
                 .Add(cTabBetweenPopDiv("TabDiffJaccardMoveMin"))
-                TabDissimilarityCoefficientsMoveMin.TabPages(1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117675", TabDissimilarityCoefficientsMoveMin.TabPages(1).Text)
+                TabDissimilarityCoefficientsMoveMin.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117675", TabDissimilarityCoefficientsMoveMin.TabPages(.Count - 1).Text)
             End If
             If ChkDice.CheckState = CheckState.Checked Then
                 .Add(cTabBetweenPopDiv("TabDiffDiceMoveMin"))
-                TabDissimilarityCoefficientsMoveMin.TabPages(2).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117676", TabDissimilarityCoefficientsMoveMin.TabPages(2).Text)
+                TabDissimilarityCoefficientsMoveMin.TabPages(.Count - 1).Text = oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117676", TabDissimilarityCoefficientsMoveMin.TabPages(.Count - 1).Text)
             End If
         End With
 
