@@ -19,6 +19,7 @@ Partial Public Class frmDataEntryGroup
         ' call, before the next call replaces it.
         Dim td As New Common.clsDissimilarity("C:\1D.txt")
         Dim bSuccess As Boolean = True
+        Dim bFileSuccess As Boolean = True
         Dim oaccrossAll As clsAccrossAll
         Dim arrFreqString() As String
         Dim dMin As Double
@@ -67,6 +68,7 @@ Partial Public Class frmDataEntryGroup
                     bSuccess = False
                     Dim errklog As New Common.cIOFiles.ErrorLog(ex.ToString() & "Sub fGetArraysMoreOneTable")
                 End Try
+                bFileSuccess = bSuccess
                 ' Runs even when this file's frequency step failed.
                 Call setValueDataGridsBetweenPopulationDiversity(i, i)
                 For j = i + 1 To r - 1
@@ -102,7 +104,7 @@ Partial Public Class frmDataEntryGroup
                     If Not IsNothing(arrFrequency) And bSuccess Then
                         sb.Append("<FILE ").Append("Name = '").Append(oFileProperty.FileName.ToUpper & " + " & oFilePropertyMain.FileName.ToUpper).Append("'>").Append(vbCrLf)
                         sb.Append("<COMMONPHENOTYPES>").Append(vbCrLf)
-                        cboListFileView.Items.Add(oFileProperty.FileName.ToUpper & " + " & oFilePropertyMain.FileName.ToUpper)
+                        cboListFileView.Invoke(New Func(Of Object, Integer)(AddressOf cboListFileView.Items.Add), oFileProperty.FileName.ToUpper & " + " & oFilePropertyMain.FileName.ToUpper)
                         k = 1
                         ' Entry 0 is not compared, and Find returning 0 or less counts as no
                         ' match.
@@ -116,11 +118,11 @@ Partial Public Class frmDataEntryGroup
                                     If hAccrossAll(arrFrequency(x).PhenoType) Is Nothing Then
                                         ' Gives Count + 1 slots, one per file index, so slots j -
                                         ' 1 and j are always in range.
-                                        ReDim Preserve arrFreqString(lstFilesToRun.Items.Count)
+                                        ReDim arrFreqString(lstFilesToRun.Items.Count)
                                         oaccrossAll = New clsAccrossAll
                                         With oaccrossAll
                                             .ArrFreqPhenoType = arrFreqString
-                                            .ArrFreqPhenoType(j - 1) = arrFrequency(x).FreqPhenoType
+                                            .ArrFreqPhenoType(i) = arrFrequency(x).FreqPhenoType
                                             .ArrFreqPhenoType(j) = arrFrequencyTo(y).FreqPhenoType
                                             .PhenoType = arrFrequency(x).PhenoType
                                             .Octal = arrFrequency(x).Octal
@@ -213,7 +215,7 @@ Partial Public Class frmDataEntryGroup
                         sbError.Append(DIF_COL_ERROR).Append(vbCrLf)
                     End If
                     ' Reset so the next pair starts clean, whatever the measures returned.
-                    bSuccess = True
+                    bSuccess = bFileSuccess
                     tmpT = New TimeSpan(Date.Now.Ticks - timeStarted)
                     title = String.Format("Average  Total time: " & tmpT.TotalMinutes.ToString("0.00") & " min.  Performing op: {0}", i)
                     l.SetText(title, oFileProperty.FileName.ToString, oFilePropertyMain.FileName.ToString)
@@ -221,6 +223,7 @@ Partial Public Class frmDataEntryGroup
                 Next
             Next
             ' Closes the FILES element opened before the loop.
+            sb = New StringBuilder
             sb.Append("</FILES>").Append(vbCrLf)
             arrFile.WriteAppend(tempFileName, sb.ToString())
         Catch ex As Exception
