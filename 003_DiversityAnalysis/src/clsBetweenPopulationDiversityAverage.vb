@@ -656,6 +656,7 @@ Public Class clsBetweenPopulationDiversityAverage
 				arrColumnsTo(j) = arrColumnsTo(j).Replace(mvarFilePropertyTo.ColumnDelimiter, "").Trim
 			Next
 
+			clpopulationBetweenDiversty = New clsBetweenPopulationDiversity
 			' The per-resample indices are zeroed before each call, so a value the call does
 			' not set reads as 0 rather than the previous resample's value.
 			With clpopulationBetweenDiversty
@@ -796,7 +797,7 @@ Public Class clsBetweenPopulationDiversityAverage
 				mvarDifAssigmentProblem_DiceSD = mvarDifAssigmentProblem_DiceSD + (.DifAssigmentProblem_Dice - mvarDifAssigmentProblem_DiceAverage) ^ 2
 			End With
 			sStatusText = String.Format("SE  " + "Total time: " + (New TimeSpan(System.DateTime.Now.Ticks - mvarstartTimeSevice)).TotalMinutes.ToString("0.00") + " min." + "  Performing op: {0}", i)
-			callback.SetText(sStatusText, mvarFileProperty.FileName.ToString, mvarFilePropertyTo.FileName.ToString)
+			callback.SetText(sStatusText, mvarFilePropertyTo.FileName.ToString, mvarFileProperty.FileName.ToString)
 			callback.StepTo(i)
 			' An abort in this pass leaves the averages final, but the SE fields hold raw sums
 			' of squared deviations without the division and square root.
