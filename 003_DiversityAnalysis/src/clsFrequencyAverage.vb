@@ -895,19 +895,18 @@ Public Class clsFrequencyAverage
 
     End Sub
     ''' <summary>
-    ''' Binary search over slots 1..Length-1 of an array sorted ascending by PhenoType. lMyValue
-    ''' must convert to a number. Zero, negative or unmatched values return 0, the slot that holds
-    ''' no phenotype.
+    ''' Binary search over slots 1..Length-1 of an array sorted ascending by PhenoType. An empty or
+    ''' unmatched value returns 0, the slot that holds no phenotype.
     ''' </summary>
     Public Function Find(ByVal lMyValue As String, ByVal MyArray() As clsFreqMatrixOne) As Integer
 
         Dim LBOUND As Integer, UBOUND As Integer
 
-        If CDbl(lMyValue) > 0 Then
+        If Len(lMyValue) > 0 Then
             LBOUND = 1
             UBOUND = MyArray.Length - 1 'Pooling Categories-1
 
-            While MyArray(Int((UBOUND + LBOUND) / 2)).PhenoType <> lMyValue And UBOUND - LBOUND <> 1
+            While MyArray(Int((UBOUND + LBOUND) / 2)).PhenoType <> lMyValue And UBOUND - LBOUND > 1
                 If Not (MyArray(Int((UBOUND + LBOUND) / 2)).PhenoType > lMyValue) Then
                     LBOUND = Int((UBOUND + LBOUND) / 2)
                 Else
@@ -917,6 +916,9 @@ Public Class clsFrequencyAverage
 
             If MyArray(Int((UBOUND + LBOUND) / 2)).PhenoType = lMyValue Then
                 Return Int((UBOUND + LBOUND) / 2)
+            End If
+            If MyArray(UBOUND).PhenoType = lMyValue Then
+                Return UBOUND
             End If
             Return Nothing
         Else
