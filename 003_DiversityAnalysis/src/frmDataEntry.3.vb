@@ -485,6 +485,7 @@ Partial Public Class frmDataEntry
             'Read the Return value from the thread (Value of KeyPressed)
             sResult = .returnValue
         End With
+        pw.Dispose()
 
         ' Test the value of the key that was pressed.
         If sResult.Equals("Cancel") Then
