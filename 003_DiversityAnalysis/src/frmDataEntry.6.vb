@@ -291,6 +291,7 @@ Partial Public Class frmDataEntry
             ' This is read only after ShowDialog returns, so it reflects how the dialog was
             ' closed.
             returnValue = .returnValue
+            .Dispose()
         End With
         ' The comparison is exact and case-sensitive. returnValue must not be Nothing here, or
         ' Equals throws.
