@@ -72,7 +72,15 @@ Public Class DiversityAnalysisTests
     Public Sub BetweenRun()
         Ui.Run(Sub()
                    Dim oForm = OpenScreen()
+                   Dim sReport As String = sFolder & "report.txt"
+                   AnsweringDialogs(Sub() Find(Of CheckBox)(oForm, "ChkSaveToFile").Checked = True, sReport)
                    Run(oForm, "cmdRun")
+                   ' In the saved report each population's header, file name and values share a column.
+                   Dim arrLines() As String = IO.File.ReadAllLines(sReport)
+                   Dim iHeader As Integer = Array.FindIndex(arrLines, Function(s) s.StartsWith(vbTab & vbTab & "P1" & vbTab))
+                   Dim iColumn As Integer = Array.IndexOf(arrLines(iHeader).Split(vbTab), "P2")
+                   Assert.EndsWith(".vat", arrLines(iHeader + 1).Split(vbTab)(iColumn))
+                   Assert.Contains(CStr(Chr(177)), arrLines(iHeader + 2).Split(vbTab)(iColumn))
                    ' Nei 1972 of the two resample pairs: -ln(sqrt(0.75)) = 0.1438 and 0.2027.
                    Assert.Equal("0.173", Row(oForm, "DataGridNei1972", "P2")(1))
                    Assert.Equal("0.029", Row(oForm, "DataGridNei1972SD", "P2")(1))

@@ -45,7 +45,7 @@ Partial Public Class frmDataEntry
             s.Append(oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115460", "P") & CStr(i + 1)).Append(Constants.vbTab).Append(Constants.vbTab)
         Next
         s.Append(Constants.vbNewLine)
-        s.Append(oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115470", "File name")).Append(Constants.vbTab)
+        s.Append(oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115470", "File name")).Append(Constants.vbTab).Append(Constants.vbTab)
         For i = 0 To arrClasesBetweenPopulationDiversity.Length - 1
             s.Append(arrClasesBetweenPopulationDiversity(i).cFileProperty.FileName).Append(Constants.vbTab).Append(Constants.vbTab)
         Next
@@ -64,7 +64,7 @@ Partial Public Class frmDataEntry
                 arrVirulenceFreguencyAverageSd = arrClasesBetweenPopulationDiversity(i).ArrComparisonVirulanceFreguenciesSD
                 ' Each cell reads "mean ± SE". Chr(177) is mapped through the current ANSI
                 ' code page.
-                s.Append(OneZeroFormat(arrVirulenceFreguencyAverage(jj - 1)) & " " & Chr(177) & " " & OneZeroFormat(arrVirulenceFreguencyAverageSd(jj - 1))).Append(Constants.vbTab)
+                s.Append(OneZeroFormat(arrVirulenceFreguencyAverage(jj - 1)) & " " & Chr(177) & " " & OneZeroFormat(arrVirulenceFreguencyAverageSd(jj - 1))).Append(Constants.vbTab).Append(Constants.vbTab)
             Next
             s.Append(Constants.vbNewLine)
         Next
@@ -131,10 +131,10 @@ Partial Public Class frmDataEntry
                 writeIndexs(DataGridDiffAPJaccardSD, "SE of " & .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M350370", "M350370"))
             End If
             If ChkDice.CheckState = CheckState.Checked Then
-                writeIndexs(DataGridObdefenGstDUDice, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115583", "KWDUJaccard"))
-                writeIndexs(DataGridObdefenGstDUDiceSD, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115683", "KWDUJaccardSD"))
-                writeIndexs(DataGridObdefenGstGUDice, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115586", "KWGUJaccard"))
-                writeIndexs(DataGridObdefenGstGUDiceSD, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115686", "KWGUJaccardSD"))
+                writeIndexs(DataGridObdefenGstDUDice, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115583", "KWDUDice"))
+                writeIndexs(DataGridObdefenGstDUDiceSD, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115683", "KWDUDiceSD"))
+                writeIndexs(DataGridObdefenGstGUDice, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115586", "KWGUDice"))
+                writeIndexs(DataGridObdefenGstGUDiceSD, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M115686", "KWGUDiceSD"))
                 writeIndexs(DataGridDiffAPDice, .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M350380", "M350380"))
                 writeIndexs(DataGridDiffAPDiceSD, "SE of " & .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M350380", "M350380"))
             End If
