@@ -254,42 +254,44 @@ Partial Public Class frmDataEntry
             .TableStyles.Add(oTablestyle1)
             ' The resampling grid reads cFreqAverage, which is set only when a file is selected in
             ' cboListFileView.
-            With cFreqAverage
-                ReDim StringToAdd(3)
-                If (AverageSE) Then
-                    StringToAdd(0) = (Me.oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M114800", "Total phenotypes"))
-                    StringToAdd(1) = OneZeroFormat(CSng(.VCTotalPhenoTypeAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.VCTotalPhenoTypeSd))
-
-                    StringToAdd(2) = OneZeroFormat(CSng(.RVCTotalPhenoTypeAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.RVCTotalPhenoTypeSd))
-
-                    StringToAdd(3) = OneZeroFormat(CSng(.UTotalPhenoTypeAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.UTotalPhenoTypeSd))
-                    oDataTable1.Rows.Add(StringToAdd)
-
+            If Not IsNothing(cFreqAverage) Then
+                With cFreqAverage
                     ReDim StringToAdd(3)
-                    StringToAdd(0) = (Me.oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M114900", "Total Individuals"))
-                    StringToAdd(1) = OneZeroFormat(CSng(.VCTotalIndividualsAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.VCTotalIndividualsSd))
-                    StringToAdd(2) = OneZeroFormat(CSng(.RVCTotalIndividualsAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.RVCTotalIndividualsSd))
-                    StringToAdd(3) = OneZeroFormat(CSng(.UTotalIndividualsAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.UTotalIndividualsSd))
-                    oDataTable1.Rows.Add(StringToAdd)
-                Else
+                    If (AverageSE) Then
+                        StringToAdd(0) = (Me.oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M114800", "Total phenotypes"))
+                        StringToAdd(1) = OneZeroFormat(CSng(.VCTotalPhenoTypeAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.VCTotalPhenoTypeSd))
 
-                    StringToAdd(0) = (Me.oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M114800", "Total phenotypes"))
-                    StringToAdd(1) = OneZeroFormat(CSng(.VCTotalPhenoTypeAverage))
-                    StringToAdd(2) = OneZeroFormat(CSng(.RVCTotalPhenoTypeAverage))
-                    StringToAdd(3) = OneZeroFormat(CSng(.UTotalPhenoTypeAverage))
-                    oDataTable1.Rows.Add(StringToAdd)
+                        StringToAdd(2) = OneZeroFormat(CSng(.RVCTotalPhenoTypeAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.RVCTotalPhenoTypeSd))
+
+                        StringToAdd(3) = OneZeroFormat(CSng(.UTotalPhenoTypeAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.UTotalPhenoTypeSd))
+                        oDataTable1.Rows.Add(StringToAdd)
+
+                        ReDim StringToAdd(3)
+                        StringToAdd(0) = (Me.oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M114900", "Total Individuals"))
+                        StringToAdd(1) = OneZeroFormat(CSng(.VCTotalIndividualsAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.VCTotalIndividualsSd))
+                        StringToAdd(2) = OneZeroFormat(CSng(.RVCTotalIndividualsAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.RVCTotalIndividualsSd))
+                        StringToAdd(3) = OneZeroFormat(CSng(.UTotalIndividualsAverage)) + " " + Chr(177) + " " + OneZeroFormat(CSng(.UTotalIndividualsSd))
+                        oDataTable1.Rows.Add(StringToAdd)
+                    Else
+
+                        StringToAdd(0) = (Me.oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M114800", "Total phenotypes"))
+                        StringToAdd(1) = OneZeroFormat(CSng(.VCTotalPhenoTypeAverage))
+                        StringToAdd(2) = OneZeroFormat(CSng(.RVCTotalPhenoTypeAverage))
+                        StringToAdd(3) = OneZeroFormat(CSng(.UTotalPhenoTypeAverage))
+                        oDataTable1.Rows.Add(StringToAdd)
 
 
-                    ReDim StringToAdd(3)
-                    StringToAdd(0) = (Me.oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M114900", "Total Individuals"))
-                    StringToAdd(1) = OneZeroFormat(CSng(.VCTotalIndividualsAverage))
-                    StringToAdd(2) = OneZeroFormat(CSng(.RVCTotalIndividualsAverage))
-                    StringToAdd(3) = OneZeroFormat(CSng(.UTotalIndividualsAverage))
-                    oDataTable1.Rows.Add(StringToAdd)
-                End If
+                        ReDim StringToAdd(3)
+                        StringToAdd(0) = (Me.oMessages.getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDIVERSITYANALYSIS/M114900", "Total Individuals"))
+                        StringToAdd(1) = OneZeroFormat(CSng(.VCTotalIndividualsAverage))
+                        StringToAdd(2) = OneZeroFormat(CSng(.RVCTotalIndividualsAverage))
+                        StringToAdd(3) = OneZeroFormat(CSng(.UTotalIndividualsAverage))
+                        oDataTable1.Rows.Add(StringToAdd)
+                    End If
 
-                oDataTable1.DefaultView.AllowNew = False
-            End With
+                    oDataTable1.DefaultView.AllowNew = False
+                End With
+            End If
 
         End With
 
