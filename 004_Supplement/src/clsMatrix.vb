@@ -325,13 +325,13 @@ Public Class clsMatrix
     End Sub
 
     ''' <summary>
-    ''' Returns 0 when the second group's lower bound a1 lies inside the first group's [a1, b1],
-    ''' otherwise 1. Only that one bound is tested, so argument order matters. A group compared with
+    ''' Returns 0 when the two groups' intervals [a1, b1] overlap, otherwise 1. Both bounds are
+    ''' tested, so argument order does not matter. A group compared with
     ''' itself gives 0 while SEParameter is not negative.
     ''' </summary>
     Private Function getDistance(ByVal oDetailsGroup As DetailsGroup, ByVal oDetailsGroup1 As DetailsGroup) As Integer
         Dim l As Integer = 1
-        If oDetailsGroup1.a1 >= oDetailsGroup.a1 And oDetailsGroup1.a1 <= oDetailsGroup.b1 Then
+        If oDetailsGroup1.a1 <= oDetailsGroup.b1 And oDetailsGroup.a1 <= oDetailsGroup1.b1 And oDetailsGroup.a1 <= oDetailsGroup.b1 And oDetailsGroup1.a1 <= oDetailsGroup1.b1 Then
             l = 0
         End If
         Return l
