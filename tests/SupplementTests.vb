@@ -88,7 +88,7 @@ Public Class SupplementTests
     Public Sub MetaboliteDistances()
         Ui.Run(Sub()
                    sFolder = NewFolder()
-                   Dim sFile = WriteMatrix("met.txt", "A 1 10", "A 2 11", "A 3 12", "B 7 10", "B 8 11", "B 9 12", "C 1 20", "C 2 21", "C 3 22")
+                   Dim sFile = WriteMatrix("met.txt", "A 1 10", "A 2 11", "B 7 10", "B 8 11", "B 9 12", "C 1 20", "C 2 21", "C 3 22", "A 3 12")
                    Dim oForm = OpenTool("cmdDescriptiveAnalysis")
                    Find(Of TextBox)(oForm, "txtVatPathFile").Text = sFile
                    Find(Of TextBox)(oForm, "txtAllColKeyCount").Text = "1"
@@ -110,6 +110,11 @@ Public Class SupplementTests
                    Dim arrC = Row(oForm, "DataGridResultManhattanKB", "C").Skip(1).Select(Function(x) CDbl(x)).ToArray
                    Dim dR As Double = Enumerable.Range(0, 3).Sum(Function(k) Math.Abs(arrKB(k) - arrC(k)))
                    Assert.Equal(-0.5 * arrKB(2) + 0.5 * dR, arrL(2), 3)
+                   ' The full sample matrix numbers each group's rows on their own, the last row
+                   ' being A's third, and names each column above its values.
+                   Dim arrFull() As String = IO.File.ReadAllLines(sFolder & "arrMatrixDistanceFull.txt")
+                   Assert.Equal({"", "A_1", "A_2", "B_1"}, arrFull(1).Split(vbTab).Take(4))
+                   Assert.StartsWith("A_3" & vbTab, arrFull(10))
                    Find(Of RadioButton)(oForm, "RdoKstDissimilarity").Checked = True
                    Find(Of CheckBox)(oForm, "ChkManhattan").Checked = True
                    AnsweringDialogs(Sub() Press(oForm, "cmdRun"))

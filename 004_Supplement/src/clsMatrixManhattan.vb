@@ -787,7 +787,7 @@ Public Class clsMatrixManhattan
             enumH1 = hTable1.GetEnumerator
             countRow1 = 0
             While enumH1.MoveNext()
-                dg = enumH1.Value
+                dg = hTable1(arrKey(countRow1))
                 dg.AverageValue = dg.SumVectorValue / CDbl(dg.VectorLength)
 
                 arrPQ(countRow1, col - 1) = dg.AverageValue
@@ -819,11 +819,11 @@ Public Class clsMatrixManhattan
 
 
         Dim oADW As New Common.clsWithinPopulationDiversity()
-        mvarADW = oADW.getADW(arrMatrixDistanceManhattan)
-        mvarADWAssigmentProblem = (oADW.getADWAssigmentProblem(arrMatrixDistanceManhattan) / arrMatrixDistanceManhattan.GetLength(0))
-
         mvarADW = oADW.getADW(arrMatrixDistanceEuclid)
         mvarADWAssigmentProblem = (oADW.getADWAssigmentProblem(arrMatrixDistanceEuclid) / arrMatrixDistanceManhattan.GetLength(0))
+
+        mvarADW = oADW.getADW(arrMatrixDistanceManhattan)
+        mvarADWAssigmentProblem = (oADW.getADWAssigmentProblem(arrMatrixDistanceManhattan) / arrMatrixDistanceManhattan.GetLength(0))
 
         ' After the For loop, col equals countColumn1 + 1, so five measurement columns produce
         ' arrMatrixDistance6.txt.
@@ -957,19 +957,18 @@ Public Class clsMatrixManhattan
             Next
             sKey = sb.ToString().Trim()
             If hTable.ContainsKey(sKey) Then
+                dg = hTable(sKey)
             Else
-                col1 = 1
                 dg = New DetailsGroup
                 hTable.Add(sKey, dg)
             End If
-            ' The suffix restarts at 1 only when a key appears for the first time; otherwise it
-            ' keeps counting from the previous row. Labels therefore number a group's rows 1, 2, 3
-            ' only when those rows are contiguous. Example: rows A, B, B, A are labelled A_1, B_1,
-            ' B_2, A_3.
-            sKey = sKey + "_" + CStr(col1)
+            ' Each group keeps its own row count in VectorLength, so the suffix numbers a group's
+            ' rows 1, 2, 3 wherever they sit. Example: rows A, B, B, A are labelled A_1, B_1,
+            ' B_2, A_2.
+            dg.VectorLength += 1
+            sKey = sKey + "_" + CStr(dg.VectorLength)
             ReDim Preserve arrKeyTemp(row)
             arrKeyTemp(row) = sKey
-            col1 += 1
             ' Only the upper triangle, diagonal included, is computed; each value is mirrored to
             ' the lower triangle.
             For currentRow = row To arrLine.Length - 1
@@ -1051,7 +1050,7 @@ Public Class clsMatrixManhattan
         sb.Append(Chr(9)).Append("Manhattan").Append(Chr(13)).Append(Chr(10))
         sb.Append(Chr(9))
         For row = 0 To arrMatrixDistanceManhattan.GetLength(0) - 1
-            sb.Append(Chr(9)).Append(arrKeyTemp(row))
+            sb.Append(arrKeyTemp(row)).Append(Chr(9))
         Next
         sb.Append(Chr(13)).Append(Chr(10))
         For row = 0 To arrMatrixDistanceManhattan.GetLength(0) - 1
@@ -1066,7 +1065,7 @@ Public Class clsMatrixManhattan
         sb.Append(Chr(9)).Append("Euclid").Append(Chr(13)).Append(Chr(10))
         sb.Append(Chr(9))
         For row = 0 To arrMatrixDistanceEuclid.GetLength(0) - 1
-            sb.Append(Chr(9)).Append(arrKeyTemp(row))
+            sb.Append(arrKeyTemp(row)).Append(Chr(9))
         Next
         sb.Append(Chr(13)).Append(Chr(10))
         For row = 0 To arrMatrixDistanceEuclid.GetLength(0) - 1
@@ -1080,7 +1079,7 @@ Public Class clsMatrixManhattan
         sb.Append(Chr(9)).Append("Bray Curtis").Append(Chr(13)).Append(Chr(10))
         sb.Append(Chr(9))
         For row = 0 To arrMatrixDistanceBrayCurtis.GetLength(0) - 1
-            sb.Append(Chr(9)).Append(arrKeyTemp(row))
+            sb.Append(arrKeyTemp(row)).Append(Chr(9))
         Next
         sb.Append(Chr(13)).Append(Chr(10))
         For row = 0 To arrMatrixDistanceBrayCurtis.GetLength(0) - 1
@@ -1094,7 +1093,7 @@ Public Class clsMatrixManhattan
         sb.Append(Chr(9)).Append("Bray Curtis For Normalized Data").Append(Chr(13)).Append(Chr(10))
         sb.Append(Chr(9))
         For row = 0 To arrMatrixDistanceBrayCurtisForNormalizedData.GetLength(0) - 1
-            sb.Append(Chr(9)).Append(arrKeyTemp(row))
+            sb.Append(arrKeyTemp(row)).Append(Chr(9))
         Next
         sb.Append(Chr(13)).Append(Chr(10))
         For row = 0 To arrMatrixDistanceBrayCurtisForNormalizedData.GetLength(0) - 1
@@ -1108,7 +1107,7 @@ Public Class clsMatrixManhattan
         sb.Append(Chr(9)).Append("General Jaccard").Append(Chr(13)).Append(Chr(10))
         sb.Append(Chr(9))
         For row = 0 To arrMatrixDistanceGeneralJaccard.GetLength(0) - 1
-            sb.Append(Chr(9)).Append(arrKeyTemp(row))
+            sb.Append(arrKeyTemp(row)).Append(Chr(9))
         Next
         sb.Append(Chr(13)).Append(Chr(10))
         For row = 0 To arrMatrixDistanceGeneralJaccard.GetLength(0) - 1
@@ -1122,7 +1121,7 @@ Public Class clsMatrixManhattan
         sb.Append(Chr(9)).Append("General Jaccard For Normalized Data").Append(Chr(13)).Append(Chr(10))
         sb.Append(Chr(9))
         For row = 0 To arrMatrixDistanceGeneralJaccardForNormalizedData.GetLength(0) - 1
-            sb.Append(Chr(9)).Append(arrKeyTemp(row))
+            sb.Append(arrKeyTemp(row)).Append(Chr(9))
         Next
         sb.Append(Chr(13)).Append(Chr(10))
         For row = 0 To arrMatrixDistanceGeneralJaccardForNormalizedData.GetLength(0) - 1
@@ -1138,9 +1137,8 @@ Public Class clsMatrixManhattan
 
         If mvarbKW Then
             ' getKW reads hTable1 from the last column pass, so at least one measurement column is
-            ' needed. getKW assigns the DU and GU arrays only when there are at least two groups.
-            ' With one group they keep whatever an earlier call left, which is Nothing on a fresh
-            ' instance.
+            ' needed. getKW assigns the DU and GU arrays for any number of groups; with one group
+            ' they are 1 by 1 matrices of zeros.
             getKW(hTable1, arrKey, arrAveragecolumn, countColumn1)
             Dim oADW As New Common.clsWithinPopulationDiversity()
             mvarDUManhattanADW = oADW.getADW(mvarArrManhattanDU)
@@ -1485,6 +1483,10 @@ Public Class clsMatrixManhattan
                 sumBCNTotal = bCNGU
                 sumGJTotal = gBJGU
                 sumGJNTotal = gJNGU
+                arrKWTotalM(row, col) = sumMTotal
+                arrKWTotalM(col, row) = sumMTotal
+                arrKWTotalE(row, col) = sumETotal
+                arrKWTotalE(col, row) = sumETotal
 
                 ' Division binds tighter than subtraction, so this is the pooled value minus the
                 ' size-weighted mean of the two within-group values. Example: n1 = 2 with within
@@ -1537,25 +1539,25 @@ Public Class clsMatrixManhattan
                 Dim noktwBadwFraction2gjn As Double = noktwBadwFraction1gjn / sumGJNTotal
                 arrKWGUGJNTotal(row, col) = noktwBadwFraction2gjn
                 arrKWGUGJNTotal(col, row) = arrKWGUGJNTotal(row, col)
-
-                ' These fields receive the same array references on every pair. Their contents are
-                ' complete only after both loops end.
-                mvarArrManhattanDU = arrKWDUTotalM
-                mvarArrManhattanGU = arrKWGUTotalM
-                mvarArrEuclidDU = arrKWDUTotalE
-                mvarArrEuclidGU = arrKWGUTotalE
-
-                mvarArrBrayCurtisDU = arrKWDUBCTotal
-                mvarArrBrayCurtisGU = arrKWGUBCTotal
-                mvarArrBrayCurtisForNormalizedDataDU = arrKWDUBCNTotal
-                mvarArrBrayCurtisForNormalizedDataGU = arrKWGUBCNTotal
-
-                mvarArrGeneralJaccardDU = arrKWDUGJTotal
-                mvarArrGeneralJaccardGU = arrKWGUGJTotal
-                mvarArrGeneralJaccardForNormalizedDataDU = arrKWDUGJNTotal
-                mvarArrGeneralJaccardForNormalizedDataGU = arrKWGUGJNTotal
             Next
         Next
+
+        ' These fields receive the arrays once both loops end, so a single group yields 1 by 1
+        ' matrices of zeros.
+        mvarArrManhattanDU = arrKWDUTotalM
+        mvarArrManhattanGU = arrKWGUTotalM
+        mvarArrEuclidDU = arrKWDUTotalE
+        mvarArrEuclidGU = arrKWGUTotalE
+
+        mvarArrBrayCurtisDU = arrKWDUBCTotal
+        mvarArrBrayCurtisGU = arrKWGUBCTotal
+        mvarArrBrayCurtisForNormalizedDataDU = arrKWDUBCNTotal
+        mvarArrBrayCurtisForNormalizedDataGU = arrKWGUBCNTotal
+
+        mvarArrGeneralJaccardDU = arrKWDUGJTotal
+        mvarArrGeneralJaccardGU = arrKWGUGJTotal
+        mvarArrGeneralJaccardForNormalizedDataDU = arrKWDUGJNTotal
+        mvarArrGeneralJaccardForNormalizedDataGU = arrKWGUGJNTotal
 
         mvarArrKeys = arrKeys1
         mvarArrManhattanKW = arrKWTotalM
@@ -1855,12 +1857,11 @@ Public Class clsMatrixManhattan
                 bCTotal = 0
 
                 arrTempB = arrTemp(col).Split(Chr(9))
-                ' There is no "md" test here. Every measurement cell is converted to Double, so a
-                ' non-numeric cell raises InvalidCastException. Columns with a non-positive
-                ' maximum are left out of the sums.
+                ' Columns where either cell is "md", and columns with a non-positive maximum, are
+                ' left out of the sums.
                 For col1 = mvarAllColKeyCount To arrTempA.Length - 1
                     percent = ArrMaxColValue(col1 - mvarAllColKeyCount + 1)
-                    If percent > 0 Then
+                    If percent > 0 AndAlso Not arrTempA(col1).Equals("md") AndAlso Not arrTempB(col1).Equals("md") Then
                         volume = arrTempA(col1) / percent
                         bias = arrTempB(col1) / percent
                         manhattanBias = arrTempA(col1)
