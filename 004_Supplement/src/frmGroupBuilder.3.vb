@@ -66,7 +66,6 @@ Partial Public Class frmGroupBuilder
         Dim sFilePath As String
         Dim s As String = "0"
         Dim sCommaDoubleQ As String = Chr(34)
-        Dim sErrorMessage As String = ""
 
         sPathFile = txtPathGroupFiles.Text
 
@@ -90,7 +89,7 @@ Partial Public Class frmGroupBuilder
             For Each nodeGroup As TreeNode In TreeView1.Nodes
                 ' Groups are numbered by tree order starting at 1, which matches the positions
                 ' cmdRun_Click uses.
-                oSB.Append("<GROUP numberGroup='").Append(iCounterGroup).Append("' name='").Append(nodeGroup.Text).Append("'>")
+                oSB.Append("<GROUP numberGroup='").Append(iCounterGroup).Append("' name='").Append(System.Security.SecurityElement.Escape(nodeGroup.Text)).Append("'>")
                 For iCounter = 0 To nodeGroup.Nodes.Count - 1
                     ' Each file node's text must be a key in myHT; a missing key gives Nothing
                     ' here, the next access throws and the save ends in the Catch with nothing
@@ -100,7 +99,7 @@ Partial Public Class frmGroupBuilder
                     'object of File Property do no serialaize propertly
                     'so get only the file name
 
-                    oSB.Append(oClsFileP.FilePath)
+                    oSB.Append(System.Security.SecurityElement.Escape(oClsFileP.FilePath))
                     oSB.Append("</FILE>")
                     ' File numbers run on across groups rather than restarting: groups of 2 and 3
                     ' files give numberFile 1 to 5, and FILES below records 5.
@@ -339,7 +338,7 @@ Partial Public Class frmGroupBuilder
             oCltIOFiles = Nothing
 
         Catch ex As Exception
-            MsgBox(sErrorMessage, MsgBoxStyle.Critical, "")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "")
             SaveToFileVAT = False
 
         End Try
@@ -360,13 +359,21 @@ Partial Public Class frmGroupBuilder
             End If
             If sPath <> "" Then
                 txtVatPathFile.Text = sPath
+                oCommonFunction.SetFilesList(sPath, lstFiles, False)
+                lstFilesToRun.Items.Clear()
+                ' Replacing myHT keeps only the properties of files already placed in groups, which
+                ' SaveToFileVAT looks up here by name. Nothing changes when the folder dialog is
+                ' cancelled.
+                Dim htGrouped As Hashtable = myHT
+                myHT = New Hashtable
+                If htGrouped IsNot Nothing Then
+                    For Each nodeGroup As TreeNode In TreeView1.Nodes
+                        For Each nodeFile As TreeNode In nodeGroup.Nodes
+                            myHT(nodeFile.Text) = htGrouped(nodeFile.Text)
+                        Next
+                    Next
+                End If
             End If
-            oCommonFunction.SetFilesList(sPath, lstFiles, False)
-            lstFilesToRun.Items.Clear()
-            ' Replacing myHT drops the properties of every file added so far, including files
-            ' already placed in groups, and cmdAddGroup_Click and SaveToFileVAT look files up here
-            ' by name. This and the list clearing also happen when the folder dialog is cancelled.
-            myHT = New Hashtable
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "")
@@ -552,8 +559,20 @@ Partial Public Class frmGroupBuilder
         If sPathFile.Equals("") Then Return
 
         'get the node of the groups
-        iGroup1 = CType(txtGroup1.Text, Integer)
-        iGroup2 = CType(txtGroup2.Text, Integer)
+        Dim iGroupTmp1 As Integer
+        Dim iGroupTmp2 As Integer
+        If Not Integer.TryParse(txtGroup1.Text.Trim, iGroupTmp1) OrElse iGroupTmp1 < 1 OrElse iGroupTmp1 > TreeView1.Nodes.Count Then
+            MsgBox("Group 1 is not valid", MsgBoxStyle.Critical)
+            txtGroup1.Focus()
+            Exit Sub
+        End If
+        If Not Integer.TryParse(txtGroup2.Text.Trim, iGroupTmp2) OrElse iGroupTmp2 < 1 OrElse iGroupTmp2 > TreeView1.Nodes.Count Then
+            MsgBox("Group 2 is not valid", MsgBoxStyle.Critical)
+            txtGroup2.Focus()
+            Exit Sub
+        End If
+        iGroup1 = iGroupTmp1
+        iGroup2 = iGroupTmp2
 
         'add the columns to the grids
         If Not bFirstRun Then
