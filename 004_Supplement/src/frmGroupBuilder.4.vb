@@ -252,6 +252,7 @@ Partial Public Class frmGroupBuilder
             .ShowDialog()
             sRetValue1 = .returnValue
         End With
+        dlg1.Dispose()
         ' A "Cancel" return value reports failure to the caller. Only the success path restores
         ' the default cursor.
         If sRetValue1.Equals("Cancel") Then
