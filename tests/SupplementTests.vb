@@ -318,6 +318,10 @@ Public Class SupplementTests
                    AnsweringDialogs(Sub() Press(oForm, "cmdPathGroupFiles"), sFolder & "groups.xml")
                    Assert.Equal(2, Find(Of TreeView)(oForm, "TreeView1").Nodes.Count)
                    Assert.Equal("0.173", Row(oForm, "DataGridNei1972", "P2")(1))
+                   ' Loaded again on the same screen, the file replaces what the first load put there.
+                   AnsweringDialogs(Sub() Press(oForm, "cmdPathGroupFiles"), sFolder & "groups.xml")
+                   Assert.Equal(2, Find(Of TreeView)(oForm, "TreeView1").Nodes.Count)
+                   Assert.Equal("0.173", Row(oForm, "DataGridNei1972", "P2")(1))
                    oForm.Dispose()
                    oMain.Dispose()
                End Sub)

@@ -344,6 +344,14 @@ Partial Public Class frmGroupBuilder
             With TreeView1
                 RowI = 0
                 .BeginUpdate()
+                ' The files of the groups shown so far give way to the loaded ones; files still
+                ' waiting in lstFilesToRun keep their properties.
+                For Each nodeGroup As TreeNode In .Nodes
+                    For Each nodeFile As TreeNode In nodeGroup.Nodes
+                        myHT.Remove(nodeFile.Text)
+                    Next
+                Next
+                .Nodes.Clear()
 
                 ' RowI is the index of the group node just added only while the tree starts with
                 ' no nodes, since files are attached through Nodes.Item(RowI).
@@ -405,6 +413,7 @@ Partial Public Class frmGroupBuilder
 
                 With ProgressBar1
                     .Visible = True
+                    .Value = 0
                     .Maximum = ooXmlNode.ChildNodes.Count
 
                     For Each ooXmlDataGridNode In ooXmlNode.ChildNodes
