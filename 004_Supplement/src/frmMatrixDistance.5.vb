@@ -53,6 +53,17 @@ Partial Public Class frmMatrixDistance
                 MsgBox("L is mandatory", MsgBoxStyle.Critical)
                 txtL.Focus()
                 Return
+            ElseIf RdoKBDissimilarity.Checked AndAlso Not IsNumeric(txtL.Text) Then
+                MsgBox("L must be a number", MsgBoxStyle.Critical)
+                txtL.Focus()
+                Return
+            End If
+        End If
+        If RdoKBDissimilarity.Checked AndAlso (ChkL.Checked OrElse ChkDkm.Checked OrElse ChkDkmNornalazid.Checked) Then
+            If Not IsNumeric(txtIteration.Text) Then
+                MsgBox("Iteration must be a number", MsgBoxStyle.Critical)
+                txtIteration.Focus()
+                Return
             End If
         End If
 
@@ -96,8 +107,8 @@ Partial Public Class frmMatrixDistance
             Dim T_dissimilarity As clsMatrixForTable = New clsMatrixForTable
             With T_dissimilarity
                 .FilePath = txtVatPathFile.Text
-                .AllColKeyCount = CInt(txtAllColKeyCount.Text)
-                .ColKeyCount = CInt(txtColKeyCount.Text)
+                .AllColKeyCount = CInt(Val(txtAllColKeyCount.Text))
+                .ColKeyCount = CInt(Val(txtColKeyCount.Text))
                 .OutputPath = txtOutputPath.Text
                 ' P receives the position of the chosen entry, not its displayed text. With
                 ' nothing selected, SelectedIndex is -1.
@@ -122,8 +133,8 @@ Partial Public Class frmMatrixDistance
             Dim Matrix As clsMatrixManhattan = New clsMatrixManhattan
             With Matrix
                 .FilePath = txtVatPathFile.Text
-                .AllColKeyCount = CInt(txtAllColKeyCount.Text)
-                .ColKeyCount = CInt(txtColKeyCount.Text)
+                .AllColKeyCount = CInt(Val(txtAllColKeyCount.Text))
+                .ColKeyCount = CInt(Val(txtColKeyCount.Text))
                 .OutputPath = txtOutputPath.Text
                 ' The calculator receives both flags. The display code below tests the radio
                 ' buttons again instead of reading them back from Matrix.
@@ -558,9 +569,9 @@ Partial Public Class frmMatrixDistance
             With OPF
                 ' If the stored path is not empty, this value is replaced a few lines below.
                 .InitialDirectory = config.FilePathMetaboliteDataInput
-                ' The text box shows the stored value before the dialog opens. On cancel it keeps
-                ' that value.
-                txtVatPathFile.Text = path
+                ' When the text box is empty it shows the stored value before the dialog opens. On
+                ' cancel it keeps its value.
+                If txtVatPathFile.Text.Trim.Equals("") Then txtVatPathFile.Text = path
                 If Not path.Trim.Equals("") Then
                     ' Only the folder part of the stored path is used, up to and including the
                     ' last backslash. "C:\data\run1.csv" gives "C:\data\". With no backslash,
@@ -604,8 +615,8 @@ Partial Public Class frmMatrixDistance
             ' cmdRun_Click still sees the earlier folder.
             If sSelectedPath <> "" Then
                 txtOutputPath.Text = sSelectedPath
+                config.FilePathMetaboliteDataOutput = sSelectedPath
             End If
-            config.FilePathMetaboliteDataOutput = sSelectedPath
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, Module_Name)
             Return
