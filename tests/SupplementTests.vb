@@ -284,6 +284,10 @@ Public Class SupplementTests
                    Table(oForm, "DataGridVector").Rows(0).ItemArray = {"1", "0"}
                    Press(oForm, "cmdRun")
                    Assert.Equal("3,4;1,2", String.Join(";", Table(oForm, "DataGridSetArray").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray))))
+                   ' A cell left blank counts as 0.
+                   Table(oForm, "DataGridGetArray").Rows(1).ItemArray = {"3", ""}
+                   Press(oForm, "cmdRun")
+                   Assert.Equal("3,0;1,2", String.Join(";", Table(oForm, "DataGridSetArray").Rows.Cast(Of DataRow).Select(Function(r) String.Join(",", r.ItemArray))))
                    oForm.Dispose()
                    oMain.Dispose()
                End Sub)

@@ -11,17 +11,21 @@ Public Class frmMoveMatrix
     Private Sub setDataGridRows()
 
         Dim myDataTableConv As New DataTable() 'Инициализация таблицы
-        Dim sdatagridname As String = ""
+        Dim sdatagridname As String = "Enter the number of rows and columns"
 
         'Поиск строки 
         If Val(txtRow.Text) = 0 Then
             MsgBox(sdatagridname, MsgBoxStyle.Critical, "")
             txtRow.Focus()
             Exit Sub
+        ElseIf Val(txtColumns.Text) = 0 Then
+            MsgBox(sdatagridname, MsgBoxStyle.Critical, "")
+            txtColumns.Focus()
+            Exit Sub
         Else
-            ' Val yields 0 for empty, zero or non-numeric row text, which stops in the branch
-            ' above; the column text here is converted to Integer implicitly, with no Val.
-            setDataGridProvideName(DataGridGetArray, CInt(Val(txtRow.Text)), txtColumns.Text)
+            ' Val yields 0 for empty, zero or non-numeric row or column text, which stops in the
+            ' branches above.
+            setDataGridProvideName(DataGridGetArray, CInt(Val(txtRow.Text)), CInt(Val(txtColumns.Text)))
         End If
     End Sub
 
@@ -185,8 +189,10 @@ Public Class frmMoveMatrix
         Dim iRowNum, iColsNum As Integer
         ' Sizes become upper bounds: 3 rows and 4 columns give New Integer(2, 3), indices 0..2 by
         ' 0..3.
-        iRowNum = txtRow.Text - 1
-        iColsNum = txtColumns.Text - 1
+        If DataGridGetArray.DataSource Is Nothing Then Exit Sub
+        mDV = DataGridGetArray.DataSource
+        iRowNum = mDV.Table.Rows.Count - 1
+        iColsNum = mDV.Table.Columns.Count - 1
         'Значение для вводимой матрицы
         Dim ARRMG As Array = New Integer(iRowNum, iColsNum) {}
         Dim InsertArr As Array = New Integer(iRowNum, iColsNum) {}
@@ -202,6 +208,7 @@ Public Class frmMoveMatrix
         If rdoColumns.Checked Then
             rez = New Integer(iColsNum) {}
         End If
+        If rez Is Nothing OrElse DataGridVector.DataSource Is Nothing Then Exit Sub
 
         i = 0
         Dim dr As DataRow
@@ -211,17 +218,17 @@ Public Class frmMoveMatrix
             For ii = 0 To dr.ItemArray.Length - 1
                 ' Cells hold strings (unfilled ones are ""), and each is converted to Integer on
                 ' assignment.
-                rez(ii) = dr.ItemArray.GetValue(ii)
+                rez(ii) = CInt(Val(dr.ItemArray.GetValue(ii)))
             Next
         Next
 
         i = 0
         mDV = DataGridGetArray.DataSource
         For Each dr In mDV.Table.Rows
-            ' Only the first iColsNum + 1 cells of each row are read, and i counts rows, so the
-            ' grid must have as many rows as txtRow says.
+            ' Only the first iColsNum + 1 cells of each row are read, and i counts rows; both
+            ' sizes are taken from the grid itself.
             For ii = 0 To iColsNum
-                ARRMG(i, ii) = dr.ItemArray.GetValue(ii)
+                ARRMG(i, ii) = CInt(Val(dr.ItemArray.GetValue(ii)))
 
 
             Next
@@ -235,7 +242,7 @@ Public Class frmMoveMatrix
         If rdoColumns.Checked Then clsMV.MoveColumn = True Else clsMV.MoveColumn = False
         If rdoRow.Checked Then clsMV.MoveRow = True Else clsMV.MoveRow = False
         InsertArr = clsMV.getArrayMove
-        setResultDataGrid(InsertArr, txtRow.Text, txtColumns.Text)
+        setResultDataGrid(InsertArr, iRowNum + 1, iColsNum + 1)
     End Sub
 
     Private Sub rdoRow_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rdoRow.CheckedChanged
