@@ -21,7 +21,7 @@ Partial Public Class frmNormalizationMatrix
 		builder.Append("<FORM id='oForm'>").Append(ControlChars.CrLf)
 		builder.Append("<TABLE BORDER='0' WIDTH='100%' CELLPADDING=1 CELLSPACING=1>").Append(ControlChars.CrLf)
 		' colspan=100 lets the caption cell span the table width, up to 100 columns.
-		builder.Append("<TR>").Append("<TD colspan=100>").Append(Desc).Append("</TD>").Append("</TR>")
+		builder.Append("<TR>").Append("<TD colspan=100>").Append(System.Security.SecurityElement.Escape(Desc)).Append("</TD>").Append("</TR>")
 
 		builder.Append("<TR>")
 		' With no data source, the file holds only the caption row.
@@ -29,7 +29,7 @@ Partial Public Class frmNormalizationMatrix
 			builder.Append(ControlChars.Tab)
 
 			For Each col As DataColumn In datagrid.DataSource.table.columns
-				builder.Append("<TD>").Append(col.Caption).Append("</TD>")
+				builder.Append("<TD>").Append(System.Security.SecurityElement.Escape(col.Caption)).Append("</TD>")
 			Next
 			builder.Append("</TR>")
 
@@ -38,8 +38,8 @@ Partial Public Class frmNormalizationMatrix
 				builder.Append("<TR>")
 				Dim objTemp As Object
 				For Each objTemp In drTemp.ItemArray
-					Dim strTemp As String = CType(objTemp, String)
-					builder.Append("<TD>").Append(strTemp).Append("</TD>")
+					Dim strTemp As String = Convert.ToString(objTemp)
+					builder.Append("<TD>").Append(System.Security.SecurityElement.Escape(strTemp)).Append("</TD>")
 				Next
 				builder.Append("</TR>")
 			Next
