@@ -145,7 +145,7 @@ Public Class frmObdefenMartinov
             SqliteDB = oConfig.FilePathObdefenMartinovDataInput
             With opd
                 .InitialDirectory = oConfig.FilePathObdefenMartinovDataInput
-                txtVatPathFile.Text = SqliteDB
+                If txtVatPathFile.Text.Trim.Equals("") Then txtVatPathFile.Text = SqliteDB
                 ' This keeps the text up to and including the last backslash, e.g.
                 ' "D:\data\in.txt" becomes "D:\data\". With no backslash, -1 + 1 gives an empty
                 ' directory.
@@ -178,9 +178,8 @@ Public Class frmObdefenMartinov
 
             If sSelectedPath <> "" Then
                 txtOutputPath.Text = sSelectedPath
+                oConfig.FilePathObdefenMartinovDataOutput = sSelectedPath
             End If
-
-            oConfig.FilePathObdefenMartinovDataOutput = sSelectedPath
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, sFilePath)
