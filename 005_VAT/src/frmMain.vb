@@ -16,6 +16,7 @@ Public Class frmMain
     Dim oMessages As Common.clsMessages
     Dim oCommonFunction As New Common.clsCommonFunction
     Dim oCommon As clsCommon
+    Private bExitConfirmed As Boolean
 
     ''' <summary>
     ''' setComponent runs in the constructor, so oMessages is set before Load and before any prompt
@@ -388,7 +389,9 @@ Public Class frmMain
         oName = oMessages.getMessageDescription(XmlMessagesNode & "M100300", " Are you sure ?")
         intRetVal = MsgBox(oName, MsgBoxStyle.YesNo + MsgBoxStyle.Question)
         If intRetVal = vbYes Then
+            bExitConfirmed = True
             Application.Exit()
+            bExitConfirmed = False
         End If
     End Sub
 
@@ -441,7 +444,7 @@ Public Class frmMain
                 End If
             Next
             Windows.Forms.Cursor.Current = Windows.Forms.Cursors.WaitCursor
-            If retval Then
+            If retval And Not bExitConfirmed Then
                 ' The fallback text passed here is whatever oName holds now: the initial literal,
                 ' or the M100350 text if a data-entry prompt was shown.
                 oName = oMessages.getMessageDescription(XmlMessagesNode & "M100300", oName)
