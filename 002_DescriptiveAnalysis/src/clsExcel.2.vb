@@ -31,8 +31,11 @@ Partial Public Class clsExcel
         oExcel = CreateObject("Excel.Application")
         oBooks = oExcel.Workbooks.Add
         ws = oBooks
-        ' Worksheets(3) is read here whether or not Dice data is given, so the new workbook must
-        ' start with at least three sheets.
+        ' Worksheets(3) is read here whether or not Dice data is given, so the new workbook is
+        ' given at least three sheets.
+        Do While oBooks.Worksheets.Count < 3
+            oBooks.Worksheets.Add()
+        Loop
         wsSimpleMismatch = oBooks.Worksheets(1)
         wsJaccardMismatch = oBooks.Worksheets(2)
         wsDiceDissimilarityas = oBooks.Worksheets(3)

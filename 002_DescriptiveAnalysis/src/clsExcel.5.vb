@@ -38,6 +38,9 @@ Partial Public Class clsExcel
 
         oApp = CreateObject("Excel.Application")
         oBook = oApp.Workbooks.Add
+        Do While oBook.Worksheets.Count < 3
+            oBook.Worksheets.Add()
+        Loop
         ''Instantiate the worksheet objects:
         With oBook
             oChartSheet = .Worksheets(1)

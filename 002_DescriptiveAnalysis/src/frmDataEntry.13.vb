@@ -16,7 +16,6 @@ Partial Public Class frmDataEntry
     ''' and fill each sheet. Excel is left open for the user, and nothing is saved or closed here.
     ''' </summary>
     Private Sub cmdDistanceParametersBetweenSamples_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdDistanceParametersBetweenSamples.Click
-        Dim intLoop As Integer
         Dim objExcel As New clsExcel
         Dim arrData(0) As DataGrid
         Dim arrResult(0) As DataGrid
@@ -60,12 +59,12 @@ Partial Public Class frmDataEntry
         oExcelApp = CreateObject("Excel.Application")
         oWorkbook = oExcelApp.Workbooks.Add
 
-        ' Positions up to 29 are used below. That only works if the new workbook already had at
-        ' least three sheets before these 26 were added. The added sheets are blank, so where
-        ' Excel inserts them does not matter; only the final count does.
-        For intLoop = 1 To 26
+        ' Positions up to 29 are used below, so sheets are added until there are 29. The added
+        ' sheets are blank, so where Excel inserts them does not matter; only the final count
+        ' does.
+        Do While oWorkbook.Worksheets.Count < 29
             oWorkbook.Worksheets.Add()
-        Next intLoop
+        Loop
 
         oSheet1 = oWorkbook.Worksheets.Item(1)
         oSheet2 = oWorkbook.Worksheets.Item(2)

@@ -241,10 +241,13 @@ Public Class clsExcel
         If IsNothing(arrClasesFrequencyAverage) Then Exit Sub
         If IsNothing(arrDataGrid) Then Exit Sub
 
-        ' Worksheets(3) requires the new workbook to have at least three sheets, which depends on
-        ' Excel's setting for the number of sheets in a new workbook.
+        ' Worksheets(3) requires at least three sheets, which Excel's setting for the number of
+        ' sheets in a new workbook may not give.
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
+        Do While objWorkBook.Worksheets.Count < 3
+            objWorkBook.Worksheets.Add()
+        Loop
         objWorkSheet = objWorkBook.Worksheets(1)
         objWorkSheet1 = objWorkBook.Worksheets(2)
         objWorkSheet2 = objWorkBook.Worksheets(3)
@@ -613,6 +616,9 @@ Public Class clsExcel
 
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
+        Do While objWorkBook.Worksheets.Count < 2
+            objWorkBook.Worksheets.Add()
+        Loop
         objWorkSheetDissimilarity = objWorkBook.Worksheets(1)
         objWorkSheetDissimilarityMatrix = objWorkBook.Worksheets(2)
 
@@ -688,6 +694,9 @@ Public Class clsExcel
 
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
+        Do While objWorkBook.Worksheets.Count < 2
+            objWorkBook.Worksheets.Add()
+        Loop
         objWorkSheetDissimilarity = objWorkBook.Worksheets(1)
         objWorkSheetDissimilarityMatrix = objWorkBook.Worksheets(2)
 
@@ -750,6 +759,9 @@ Public Class clsExcel
 
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
+        Do While objWorkBook.Worksheets.Count < 2
+            objWorkBook.Worksheets.Add()
+        Loop
         objWorkSheetOne = objWorkBook.Worksheets(1)
         objWorkSheetOneMatrix = objWorkBook.Worksheets(2)
 
@@ -794,6 +806,9 @@ Public Class clsExcel
 
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
+        Do While objWorkBook.Worksheets.Count < 2
+            objWorkBook.Worksheets.Add()
+        Loop
         objWorkSheetViralence = objWorkBook.Worksheets(1)
         objWorkSheetViralenceMatrix = objWorkBook.Worksheets(2)
 

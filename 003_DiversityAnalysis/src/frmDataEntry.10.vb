@@ -26,7 +26,6 @@ Partial Public Class frmDataEntry
     ''' their check box is ticked.
     ''' </summary>
     Private Sub cmdExcel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdExcel.Click
-        Dim Row As Integer
         Dim oExcel As New Common.clsExcel
         Dim dgGridMatrix() As DataGrid = New DataGrid(0) {}
         Dim dgGridMatrixSD() As DataGrid = New DataGrid(0) {}
@@ -62,11 +61,10 @@ Partial Public Class frmDataEntry
         ' The sheets are addressed by position from here on, so the order they are fetched in
         ' decides which sheet each variable holds.
         oExcelSheet = oExcelApp.Workbooks.Add
-        ' This adds 20 sheets to the ones the new workbook starts with. Items up to 23 are read
-        ' below, so the workbook must start with at least three sheets or Worksheets.Item throws.
-        For Row = 1 To 20
+        ' Items up to 23 are read below, so sheets are added until there are 23.
+        Do While oExcelSheet.Worksheets.Count < 23
             oExcelSheet.Worksheets.Add()
-        Next
+        Loop
         sheetCoeffNei1972 = oExcelSheet.Worksheets.Item(1)
         sheetCoeffNei1973 = oExcelSheet.Worksheets.Item(2)
         sheetObdefen = oExcelSheet.Worksheets.Item(3)

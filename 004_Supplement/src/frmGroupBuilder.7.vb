@@ -13,7 +13,6 @@ Partial Public Class frmGroupBuilder
         ' Automation runs on the UI thread, so the wait cursor shows while the form cannot
         ' respond.
         Cursor.Current = Cursors.WaitCursor
-		Dim i As Integer
 		Dim oExcel As New clsExcel
 		Dim DataGrid(0) As DataGrid
 		Dim DataGridSD(0) As DataGrid
@@ -47,11 +46,10 @@ Partial Public Class frmGroupBuilder
 		' variables are resolved only at run time.
 		oXL = CreateObject("Excel.Application")
 		oWB = oXL.Workbooks.Add
-		' Sheets are later fetched up to index 23. This relies on the new workbook starting with
-		' at least three sheets, since 3 + 20 = 23.
-		For i = 1 To 20
+		' Sheets are later fetched up to index 23, so sheets are added until there are 23.
+		Do While oWB.Worksheets.Count < 23
 			oWB.Worksheets.Add()
-		Next i
+		Loop
 		' Sheets are addressed by position, not by the order they were added. Sheets 1 to 4 always
 		' hold the four fixed measures.
 		oSheet1 = oWB.Worksheets.Item(1)
