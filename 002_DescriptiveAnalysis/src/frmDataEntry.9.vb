@@ -424,15 +424,13 @@ Partial Public Class frmDataEntry
                     arrRow(0) = filesName(j + 1)
                     For i = 0 To arrComparisonOfDiff.GetLength(1) - 1
                         If ChkSquare1.Checked Then
-                            ' IIf evaluates both arguments, so the mirrored cell (i, j) is read
-                            ' even when its value is not used; the array must be square here. With
-                            ' the box checked, an empty cell is filled from its mirror so the full
-                            ' symmetric matrix shows.
-                            arrRow(i + 1) = CStr(IIf(arrComparisonOfDiff(j, i) = "", OneZeroFormat(arrComparisonOfDiff(i, j)), OneZeroFormat(arrComparisonOfDiff(j, i))))
+                            ' With the box checked, an empty cell is filled from its mirror (i, j),
+                            ' so the array must be square here and the full symmetric matrix shows.
+                            arrRow(i + 1) = CStr(If(arrComparisonOfDiff(j, i) = "", OneZeroFormat(arrComparisonOfDiff(i, j)), OneZeroFormat(arrComparisonOfDiff(j, i))))
                         Else
                             ' Unchecked, empty cells stay blank, so only the stored half of the
                             ' matrix shows.
-                            arrRow(i + 1) = CStr(IIf(arrComparisonOfDiff(j, i) = "", "", OneZeroFormat(arrComparisonOfDiff(j, i))))
+                            arrRow(i + 1) = CStr(If(arrComparisonOfDiff(j, i) = "", "", OneZeroFormat(arrComparisonOfDiff(j, i))))
                         End If
 
                     Next

@@ -457,11 +457,10 @@ Partial Public Class frmDataEntry
                 .Append(arrColomnName(m + 1)).Append(ControlChars.Tab)
                 For n = 0 To arrComparisonOfDiff.GetLength(1) - 1
                     ' An empty cell means only one half of the symmetric matrix was filled, so the
-                    ' mirrored cell (n, m) is shown instead. IIf evaluates both branches every
-                    ' time, so (n, m) must be in range even for filled cells, which means the
-                    ' array must be square. A Nothing cell compares equal to "" in Visual Basic
-                    ' and falls back to the mirror as well.
-                    .Append(IIf(arrComparisonOfDiff(m, n) = "", OneZeroFormat(arrComparisonOfDiff(n, m)), OneZeroFormat(arrComparisonOfDiff(m, n)))).Append(ControlChars.Tab)
+                    ' mirrored cell (n, m) is shown instead, so the array must be square. A Nothing
+                    ' cell compares equal to "" in Visual Basic and falls back to the mirror as
+                    ' well.
+                    .Append(If(arrComparisonOfDiff(m, n) = "", OneZeroFormat(arrComparisonOfDiff(n, m)), OneZeroFormat(arrComparisonOfDiff(m, n)))).Append(ControlChars.Tab)
                 Next
                 .Append(vbCrLf)
             Next
