@@ -30,6 +30,7 @@ Partial Public Class frmDataEntry
         Dim sErrorLog As Text.StringBuilder = New Text.StringBuilder
         Dim cDissimilarity As Common.clsDissimilarity = New Common.clsDissimilarity("C:\1D.txt")
         Dim bCanContinue As Boolean = True
+        Dim bFileCanContinue As Boolean
         Dim oClsAccrossAll As clsAccrossAll
         Dim cFreguency As Common.clsFreguency
         Dim ArrAux() As String
@@ -74,10 +75,12 @@ Partial Public Class frmDataEntry
                         ReDim arrDissimilarityArray(arrFrequency.GetLength(0) - 1, Me.lstFilesToRun.Items.Count + 2 + 3)
                     End If
                 Catch ex As Exception
-                    ' False suppresses this file's first pair block below.
+                    ' False suppresses this file's pair blocks below, since arrFrequency still
+                    ' holds the previous file's table.
                     bCanContinue = False
                     Dim errorLog = New Common.cIOFiles.ErrorLog(ex.ToString & "Sub fGetArraysMoreOneTable")
                 End Try
+                bFileCanContinue = bCanContinue
                 Me.setValueDataGridsBetweenPopulationDiversity(j, j)
                 ' Starting at j + 1 takes each unordered pair once, so 4 files give 6 pairs.
                 For k = j + 1 To l - 1
@@ -126,7 +129,7 @@ Partial Public Class frmDataEntry
                     ' error.
                     If Not IsNothing(arrFrequency) And bCanContinue Then
 
-                        strXML.Append("<FILE ").Append("Name = '").Append(cFilePropertyFrom.FileName.ToUpper & " + " & cFilePropertyTo.FileName.ToUpper).Append("'>").Append(vbCrLf)
+                        strXML.Append("<FILE ").Append("Name = '").Append(Security.SecurityElement.Escape(cFilePropertyFrom.FileName.ToUpper & " + " & cFilePropertyTo.FileName.ToUpper)).Append("'>").Append(vbCrLf)
 
                         strXML.Append("<COMMONPHENOTYPES>").Append(vbCrLf)
 
@@ -272,7 +275,7 @@ Partial Public Class frmDataEntry
                         sErrorLog.Append(DIF_COL_ERROR).Append(vbCrLf)
                     End If
                     ' Reset so that a failure in one pair does not suppress the next pair's block.
-                    bCanContinue = True
+                    bCanContinue = bFileCanContinue
 
                     timeDiff = New TimeSpan(DateTime.Now.Ticks - new_time)
                     str = String.Format("Average  Total time: " & timeDiff.TotalMinutes.ToString("0.00") & " min.  Performing op: {0}", j)
