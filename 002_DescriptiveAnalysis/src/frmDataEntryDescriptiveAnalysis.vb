@@ -134,7 +134,7 @@ Partial Public Class frmDataEntry
             TabFrequ.TabPages(0).Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M117870", "M117870")
 
             lblM115841.Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115841", "M115841")
-
+            lblM115842.Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115842", "M115842")
             lblM115843.Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115843", "M115843")
             lblM115844.Text = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115844", "M115844")
 
@@ -390,6 +390,7 @@ Partial Public Class frmDataEntry
 
         With GroupBoxFilesComment
             .Top = GroupOneFile.Top
+            .Left = GroupOneFile.Left
             .Width = GroupOneFile.Width
             .Height = GroupOneFile.Height
         End With
