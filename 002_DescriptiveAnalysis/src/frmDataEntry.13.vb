@@ -110,12 +110,9 @@ Partial Public Class frmDataEntry
         End If
 
         If ChkDice.CheckState = CheckState.Checked And bKbIndex = True Then
-            ' Unlike its neighbours, this position comes from
-            ' DifferentialAssigmentProblemMoveCount, not a literal. Changing that value moves the
-            ' KB Dice sheet and can overlap the other fixed positions.
-            oSheetKBDice = oWorkbook.Worksheets.Item(DifferentialAssigmentProblemMoveCount)
+            oSheetKBDice = oWorkbook.Worksheets.Item(10)
         Else
-            oWorkbook.Worksheets.Item(DifferentialAssigmentProblemMoveCount).Visible = False
+            oWorkbook.Worksheets.Item(10).Visible = False
         End If
 
         ' The first two sheets are named here and filled from DataGridNei1972 and DataGridNei1973

@@ -118,9 +118,8 @@ Partial Public Class frmDataEntry
             Dim dgtsSum As New DataGridTableStyle
             'Diversity Parameters 
             With DataGridDiversityParameters
-                ' The grid is kept DifferentialAssigmentProblemMoveCount (10) pixels narrower than
-                ' its group box.
-                .Width = GroupWithinPopulation.Width - DifferentialAssigmentProblemMoveCount
+                ' The grid is kept 10 pixels narrower than its group box.
+                .Width = GroupWithinPopulation.Width - 10
                 .TableStyles.Clear()
                 .ReadOnly = True
                 .CaptionVisible = False

@@ -507,7 +507,7 @@ Partial Class frmDataEntry
         Me.txtVatPathFile.Name = "txtVatPathFile"
         Me.txtVatPathFile.ReadOnly = True
         Me.txtVatPathFile.Size = New System.Drawing.Size(218, 20)
-        Me.txtVatPathFile.TabIndex = DifferentialAssigmentProblemMoveCount
+        Me.txtVatPathFile.TabIndex = 10
         '
         'cmdRunOneFile
         '
@@ -605,7 +605,7 @@ Partial Class frmDataEntry
         Me.GroupMoreFiles.Location = New System.Drawing.Point(2, 2)
         Me.GroupMoreFiles.Name = "GroupMoreFiles"
         Me.GroupMoreFiles.Size = New System.Drawing.Size(1045, 678)
-        Me.GroupMoreFiles.TabIndex = DifferentialAssigmentProblemMoveCount
+        Me.GroupMoreFiles.TabIndex = 10
         Me.GroupMoreFiles.TabStop = False
         Me.GroupMoreFiles.Text = "Two samples"
         '
@@ -732,7 +732,7 @@ Partial Class frmDataEntry
         Me.cboListFileView.Location = New System.Drawing.Point(151, 34)
         Me.cboListFileView.Name = "cboListFileView"
         Me.cboListFileView.Size = New System.Drawing.Size(208, 21)
-        Me.cboListFileView.TabIndex = DifferentialAssigmentProblemMoveCount
+        Me.cboListFileView.TabIndex = 10
         '
         'Splitter4
         '
@@ -929,7 +929,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridNei1972.DataMember = ""
         Me.DataGridNei1972.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridNei1972.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridNei1972.Location = New System.Drawing.Point(8, 10)
         Me.DataGridNei1972.Name = "DataGridNei1972"
         Me.DataGridNei1972.Size = New System.Drawing.Size(752, 384)
         Me.DataGridNei1972.TabIndex = 0
@@ -987,7 +987,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridObdefenGstDUm.DataMember = ""
         Me.DataGridObdefenGstDUm.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridObdefenGstDUm.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridObdefenGstDUm.Location = New System.Drawing.Point(8, 10)
         Me.DataGridObdefenGstDUm.Name = "DataGridObdefenGstDUm"
         Me.DataGridObdefenGstDUm.Size = New System.Drawing.Size(925, 454)
         Me.DataGridObdefenGstDUm.TabIndex = 3
@@ -1006,7 +1006,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridObdefenGstDUj.DataMember = ""
         Me.DataGridObdefenGstDUj.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridObdefenGstDUj.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridObdefenGstDUj.Location = New System.Drawing.Point(8, 10)
         Me.DataGridObdefenGstDUj.Name = "DataGridObdefenGstDUj"
         Me.DataGridObdefenGstDUj.Size = New System.Drawing.Size(925, 202)
         Me.DataGridObdefenGstDUj.TabIndex = 5
@@ -1025,7 +1025,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridObdefenGstDUd.DataMember = ""
         Me.DataGridObdefenGstDUd.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridObdefenGstDUd.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridObdefenGstDUd.Location = New System.Drawing.Point(8, 10)
         Me.DataGridObdefenGstDUd.Name = "DataGridObdefenGstDUd"
         Me.DataGridObdefenGstDUd.Size = New System.Drawing.Size(925, 218)
         Me.DataGridObdefenGstDUd.TabIndex = 7
@@ -1063,7 +1063,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridObdefenGstGUm.DataMember = ""
         Me.DataGridObdefenGstGUm.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridObdefenGstGUm.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridObdefenGstGUm.Location = New System.Drawing.Point(8, 10)
         Me.DataGridObdefenGstGUm.Name = "DataGridObdefenGstGUm"
         Me.DataGridObdefenGstGUm.Size = New System.Drawing.Size(888, 398)
         Me.DataGridObdefenGstGUm.TabIndex = 3
@@ -1082,7 +1082,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridObdefenGstGUj.DataMember = ""
         Me.DataGridObdefenGstGUj.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridObdefenGstGUj.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridObdefenGstGUj.Location = New System.Drawing.Point(8, 10)
         Me.DataGridObdefenGstGUj.Name = "DataGridObdefenGstGUj"
         Me.DataGridObdefenGstGUj.Size = New System.Drawing.Size(925, 202)
         Me.DataGridObdefenGstGUj.TabIndex = 5
@@ -1101,7 +1101,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridObdefenGstGUd.DataMember = ""
         Me.DataGridObdefenGstGUd.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridObdefenGstGUd.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridObdefenGstGUd.Location = New System.Drawing.Point(8, 10)
         Me.DataGridObdefenGstGUd.Name = "DataGridObdefenGstGUd"
         Me.DataGridObdefenGstGUd.Size = New System.Drawing.Size(925, 218)
         Me.DataGridObdefenGstGUd.TabIndex = 7
@@ -1120,7 +1120,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridObdefenLeonard.DataMember = ""
         Me.DataGridObdefenLeonard.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridObdefenLeonard.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridObdefenLeonard.Location = New System.Drawing.Point(8, 10)
         Me.DataGridObdefenLeonard.Name = "DataGridObdefenLeonard"
         Me.DataGridObdefenLeonard.Size = New System.Drawing.Size(752, 384)
         Me.DataGridObdefenLeonard.TabIndex = 1
@@ -1159,7 +1159,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridKBSimple.DataMember = ""
         Me.DataGridKBSimple.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridKBSimple.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridKBSimple.Location = New System.Drawing.Point(10, 30)
         Me.DataGridKBSimple.Name = "DataGridKBSimple"
         Me.DataGridKBSimple.Size = New System.Drawing.Size(925, 458)
         Me.DataGridKBSimple.TabIndex = 5
@@ -1177,7 +1177,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridKBJaccard.DataMember = ""
         Me.DataGridKBJaccard.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridKBJaccard.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridKBJaccard.Location = New System.Drawing.Point(10, 30)
         Me.DataGridKBJaccard.Name = "DataGridKBJaccard"
         Me.DataGridKBJaccard.Size = New System.Drawing.Size(925, 458)
         Me.DataGridKBJaccard.TabIndex = 3
@@ -1196,7 +1196,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridKBDice.DataMember = ""
         Me.DataGridKBDice.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridKBDice.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridKBDice.Location = New System.Drawing.Point(10, 30)
         Me.DataGridKBDice.Name = "DataGridKBDice"
         Me.DataGridKBDice.Size = New System.Drawing.Size(925, 458)
         Me.DataGridKBDice.TabIndex = 7
@@ -1233,7 +1233,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridSimpsonDU.DataMember = ""
         Me.DataGridSimpsonDU.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridSimpsonDU.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridSimpsonDU.Location = New System.Drawing.Point(10, 30)
         Me.DataGridSimpsonDU.Name = "DataGridSimpsonDU"
         Me.DataGridSimpsonDU.Size = New System.Drawing.Size(925, 454)
         Me.DataGridSimpsonDU.TabIndex = 4
@@ -1252,7 +1252,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridSimpsonGU.DataMember = ""
         Me.DataGridSimpsonGU.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridSimpsonGU.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridSimpsonGU.Location = New System.Drawing.Point(10, 30)
         Me.DataGridSimpsonGU.Name = "DataGridSimpsonGU"
         Me.DataGridSimpsonGU.Size = New System.Drawing.Size(888, 398)
         Me.DataGridSimpsonGU.TabIndex = 4
@@ -1290,7 +1290,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDADSimple.DataMember = ""
         Me.DataGridDADSimple.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDADSimple.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridDADSimple.Location = New System.Drawing.Point(10, 30)
         Me.DataGridDADSimple.Name = "DataGridDADSimple"
         Me.DataGridDADSimple.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDADSimple.TabIndex = 5
@@ -1309,7 +1309,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDADJaccard.DataMember = ""
         Me.DataGridDADJaccard.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDADJaccard.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridDADJaccard.Location = New System.Drawing.Point(10, 30)
         Me.DataGridDADJaccard.Name = "DataGridDADJaccard"
         Me.DataGridDADJaccard.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDADJaccard.TabIndex = 3
@@ -1328,7 +1328,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDADDice.DataMember = ""
         Me.DataGridDADDice.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDADDice.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridDADDice.Location = New System.Drawing.Point(10, 30)
         Me.DataGridDADDice.Name = "DataGridDADDice"
         Me.DataGridDADDice.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDADDice.TabIndex = 7
@@ -1347,7 +1347,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridRogers.DataMember = ""
         Me.DataGridRogers.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridRogers.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridRogers.Location = New System.Drawing.Point(8, 10)
         Me.DataGridRogers.Name = "DataGridRogers"
         Me.DataGridRogers.Size = New System.Drawing.Size(752, 384)
         Me.DataGridRogers.TabIndex = 2
@@ -1405,7 +1405,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPSimple.DataMember = ""
         Me.DataGridDiffAPSimple.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPSimple.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPSimple.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPSimple.Name = "DataGridDiffAPSimple"
         Me.DataGridDiffAPSimple.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPSimple.TabIndex = 5
@@ -1424,7 +1424,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPJaccard.DataMember = ""
         Me.DataGridDiffAPJaccard.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPJaccard.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPJaccard.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPJaccard.Name = "DataGridDiffAPJaccard"
         Me.DataGridDiffAPJaccard.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPJaccard.TabIndex = 3
@@ -1443,7 +1443,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPDice.DataMember = ""
         Me.DataGridDiffAPDice.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPDice.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPDice.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPDice.Name = "DataGridDiffAPDice"
         Me.DataGridDiffAPDice.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPDice.TabIndex = 7
@@ -1481,7 +1481,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPSimpleMove.DataMember = ""
         Me.DataGridDiffAPSimpleMove.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPSimpleMove.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPSimpleMove.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPSimpleMove.Name = "DataGridDiffAPSimpleMove"
         Me.DataGridDiffAPSimpleMove.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPSimpleMove.TabIndex = 5
@@ -1500,7 +1500,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPJaccardMove.DataMember = ""
         Me.DataGridDiffAPJaccardMove.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPJaccardMove.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPJaccardMove.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPJaccardMove.Name = "DataGridDiffAPJaccardMove"
         Me.DataGridDiffAPJaccardMove.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPJaccardMove.TabIndex = 3
@@ -1519,7 +1519,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPDiceMove.DataMember = ""
         Me.DataGridDiffAPDiceMove.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPDiceMove.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPDiceMove.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPDiceMove.Name = "DataGridDiffAPDiceMove"
         Me.DataGridDiffAPDiceMove.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPDiceMove.TabIndex = 7
@@ -1557,7 +1557,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPSimpleMoveMin.DataMember = ""
         Me.DataGridDiffAPSimpleMoveMin.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPSimpleMoveMin.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPSimpleMoveMin.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPSimpleMoveMin.Name = "DataGridDiffAPSimpleMoveMin"
         Me.DataGridDiffAPSimpleMoveMin.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPSimpleMoveMin.TabIndex = 5
@@ -1576,7 +1576,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPJaccardMoveMin.DataMember = ""
         Me.DataGridDiffAPJaccardMoveMin.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPJaccardMoveMin.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPJaccardMoveMin.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPJaccardMoveMin.Name = "DataGridDiffAPJaccardMoveMin"
         Me.DataGridDiffAPJaccardMoveMin.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPJaccardMoveMin.TabIndex = 3
@@ -1595,7 +1595,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridDiffAPDiceMoveMin.DataMember = ""
         Me.DataGridDiffAPDiceMoveMin.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridDiffAPDiceMoveMin.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridDiffAPDiceMoveMin.Location = New System.Drawing.Point(8, 10)
         Me.DataGridDiffAPDiceMoveMin.Name = "DataGridDiffAPDiceMoveMin"
         Me.DataGridDiffAPDiceMoveMin.Size = New System.Drawing.Size(925, 458)
         Me.DataGridDiffAPDiceMoveMin.TabIndex = 7
@@ -1632,7 +1632,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridShannonDU.DataMember = ""
         Me.DataGridShannonDU.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridShannonDU.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridShannonDU.Location = New System.Drawing.Point(10, 30)
         Me.DataGridShannonDU.Name = "DataGridShannonDU"
         Me.DataGridShannonDU.Size = New System.Drawing.Size(925, 454)
         Me.DataGridShannonDU.TabIndex = 4
@@ -1651,7 +1651,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridShannonGU.DataMember = ""
         Me.DataGridShannonGU.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridShannonGU.Location = New System.Drawing.Point(DifferentialAssigmentProblemMoveCount, 30)
+        Me.DataGridShannonGU.Location = New System.Drawing.Point(10, 30)
         Me.DataGridShannonGU.Name = "DataGridShannonGU"
         Me.DataGridShannonGU.Size = New System.Drawing.Size(888, 454)
         Me.DataGridShannonGU.TabIndex = 4
@@ -1670,7 +1670,7 @@ Partial Class frmDataEntry
         '
         Me.DataGridNei1973.DataMember = ""
         Me.DataGridNei1973.HeaderForeColor = System.Drawing.SystemColors.ControlText
-        Me.DataGridNei1973.Location = New System.Drawing.Point(8, DifferentialAssigmentProblemMoveCount)
+        Me.DataGridNei1973.Location = New System.Drawing.Point(8, 10)
         Me.DataGridNei1973.Name = "DataGridNei1973"
         Me.DataGridNei1973.Size = New System.Drawing.Size(752, 384)
         Me.DataGridNei1973.TabIndex = 0
@@ -2102,7 +2102,7 @@ Partial Class frmDataEntry
         Me.lblM115843.Location = New System.Drawing.Point(369, 8)
         Me.lblM115843.Name = "lblM115843"
         Me.lblM115843.Size = New System.Drawing.Size(368, 24)
-        Me.lblM115843.TabIndex = DifferentialAssigmentProblemMoveCount
+        Me.lblM115843.TabIndex = 10
         Me.lblM115843.Text = "M115843"
         '
         'DataGridFilesComment
@@ -2203,7 +2203,7 @@ Partial Class frmDataEntry
         Me.lblCorrelation.Location = New System.Drawing.Point(293, 12)
         Me.lblCorrelation.Name = "lblCorrelation"
         Me.lblCorrelation.Size = New System.Drawing.Size(72, 16)
-        Me.lblCorrelation.TabIndex = DifferentialAssigmentProblemMoveCount
+        Me.lblCorrelation.TabIndex = 10
         Me.lblCorrelation.Text = "Correlation :"
         '
         'rdoAssociation
@@ -2399,7 +2399,7 @@ Partial Class frmDataEntry
         Me.GroupCommonPhenotypes.Location = New System.Drawing.Point(2, 2)
         Me.GroupCommonPhenotypes.Name = "GroupCommonPhenotypes"
         Me.GroupCommonPhenotypes.Size = New System.Drawing.Size(1031, 456)
-        Me.GroupCommonPhenotypes.TabIndex = DifferentialAssigmentProblemMoveCount
+        Me.GroupCommonPhenotypes.TabIndex = 10
         Me.GroupCommonPhenotypes.TabStop = False
         Me.GroupCommonPhenotypes.Text = "Common phenotypes"
         '

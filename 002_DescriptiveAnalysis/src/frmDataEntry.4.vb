@@ -344,7 +344,7 @@ Partial Public Class frmDataEntry
 		' 449 gives 224.5, which rounds to the even 224.
 		lblDiversityParameters.Left = (GroupWithinPopulation.Width - lblDiversityParameters.Width) / 2
 		With DataGridDiversityParameters
-			.Width = GroupWithinPopulation.Width - DifferentialAssigmentProblemMoveCount
+			.Width = GroupWithinPopulation.Width - 10
 			.TableStyles.Clear()
 			.ReadOnly = True
 			.CaptionVisible = False
@@ -387,7 +387,7 @@ Partial Public Class frmDataEntry
                     If ChkJaccard.CheckState = CheckState.Checked Then
                         .Rows.Add(.NewRow)
                         JaccaRowIndex = (.Rows.Count - 1)
-                        .Rows(JaccaRowIndex)(0) = arrDiversityParametersName(DifferentialAssigmentProblemMoveCount)
+                        .Rows(JaccaRowIndex)(0) = arrDiversityParametersName(10)
                     End If
                     If ChkDice.CheckState = CheckState.Checked Then
                         .Rows.Add(.NewRow)

@@ -235,7 +235,7 @@ Partial Public Class frmDataEntry
                 .Width = GroupOneFile.Width - 15
                 ' In single-file mode the matrix takes the whole group below its top edge, and the
                 ' two side grids stay hidden.
-                .Height = GroupOneFile.Height - .Top - DifferentialAssigmentProblemMoveCount
+                .Height = GroupOneFile.Height - .Top - 10
             End With
 
             Application.DoEvents()
@@ -336,7 +336,7 @@ Partial Public Class frmDataEntry
 
             With DataGridMatrixOne1
                 lblGridMatrixOne1.Left = .Left
-                .Top = lblGridMatrixOne1.Top + lblGridMatrixOne1.Height + DifferentialAssigmentProblemMoveCount
+                .Top = lblGridMatrixOne1.Top + lblGridMatrixOne1.Height + 10
                 .Width = GroupOneFile.Width / 2 - 15
                 .Height = GroupOneFile.Height / 2 - 90
             End With
@@ -344,7 +344,7 @@ Partial Public Class frmDataEntry
             With DataGridMatrixOne2
                 .Left = DataGridMatrixOne1.Width + 20
                 lblGridMatrixOne2.Left = .Left
-                .Top = lblGridMatrixOne2.Top + lblGridMatrixOne2.Height + DifferentialAssigmentProblemMoveCount
+                .Top = lblGridMatrixOne2.Top + lblGridMatrixOne2.Height + 10
                 .Width = GroupOneFile.Width / 2 - 15
                 .Height = GroupOneFile.Height / 2 - 90
             End With

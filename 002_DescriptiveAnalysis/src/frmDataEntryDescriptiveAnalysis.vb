@@ -97,11 +97,7 @@ Partial Public Class frmDataEntry
             arrDiversityParametersName(7) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115960", "E")
             arrDiversityParametersName(8) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115970", "G")
             arrDiversityParametersName(9) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115980", "ADWsm")
-            ' This slot is filled through DifferentialAssigmentProblemMoveCount rather than a
-            ' literal, so ADWj lands between slots 9 and 11 only while that constant equals 10.
-            ' The same constant is also used as a pixel offset in setControls, so changing it
-            ' moves this name and shifts layout at the same time.
-            arrDiversityParametersName(DifferentialAssigmentProblemMoveCount) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115990", "ADWj")
+            arrDiversityParametersName(10) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115990", "ADWj")
             arrDiversityParametersName(11) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116000", "ADWd")
             arrDiversityParametersName(12) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116010", "KWm")
             arrDiversityParametersName(13) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116020", "KWj")
@@ -263,7 +259,7 @@ Partial Public Class frmDataEntry
         End With
         With DataCommonPhenoType
             .Left = GroupOneFile.Left + 5
-            .Width = GroupOneFile.Width - DifferentialAssigmentProblemMoveCount
+            .Width = GroupOneFile.Width - 10
             ' The grid fills the group from its own top down, leaving room for lblNote plus 15
             ' pixels.
             .Height = GroupOneFile.Height - .Top - lblNote.Height - 15
@@ -383,7 +379,7 @@ Partial Public Class frmDataEntry
         With lblNote
             ' lblNote is pinned near the bottom of GroupDistanceParamBetweenSamples and spans the
             ' same width as TabBetweenPopDiv.
-            .Top = GroupDistanceParamBetweenSamples.Height - (lblNote.Height + DifferentialAssigmentProblemMoveCount)
+            .Top = GroupDistanceParamBetweenSamples.Height - (lblNote.Height + 10)
             .Left = TabBetweenPopDiv.Left
             .Width = TabBetweenPopDiv.Width
         End With

@@ -186,7 +186,7 @@ Partial Public Class frmDataEntryGroup
         Application.DoEvents()
         With DataMatrixDissimilarity
             .Width = GroupOneFile.Width - 15
-            .Height = GroupOneFile.Height - .Top - DifferentialAssigmentProblemMoveCount
+            .Height = GroupOneFile.Height - .Top - 10
         End With
         Application.DoEvents()
 
@@ -256,7 +256,7 @@ Partial Public Class frmDataEntryGroup
             End With
             With DataGridMatrixOne1
                 lblGridMatrixOne1.Left = .Left
-                .Top = lblGridMatrixOne1.Top + lblGridMatrixOne1.Height + DifferentialAssigmentProblemMoveCount
+                .Top = lblGridMatrixOne1.Top + lblGridMatrixOne1.Height + 10
                 ' The division gives a Double; assigning it to the Integer width rounds it.
                 .Width = GroupOneFile.Width / 2 - 15
                 .Height = GroupOneFile.Height / 2 - 90
@@ -266,7 +266,7 @@ Partial Public Class frmDataEntryGroup
                 ' wide, each grid is 385 wide and the second begins at 385 + 20 = 405.
                 .Left = DataGridMatrixOne1.Width + 20
                 lblGridMatrixOne2.Left = .Left
-                .Top = lblGridMatrixOne2.Top + lblGridMatrixOne2.Height + DifferentialAssigmentProblemMoveCount
+                .Top = lblGridMatrixOne2.Top + lblGridMatrixOne2.Height + 10
                 .Width = GroupOneFile.Width / 2 - 15
                 .Height = GroupOneFile.Height / 2 - 90
             End With

@@ -269,7 +269,7 @@ Partial Public Class frmDataEntryGroup
 				.HorizontalAlignment = 1
 				.Font.Name = "Aerial"
 				.Font.Bold = True
-				.Font.Size = DifferentialAssigmentProblemMoveCount
+				.Font.Size = 10
 				.BorderAround(1)
 			End With
 			

@@ -102,7 +102,7 @@ Partial Public Class frmDataEntryGroup
             arrDiversityParametersName(7) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115960", "E")
             arrDiversityParametersName(8) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115970", "G")
             arrDiversityParametersName(9) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115980", "ADWsm")
-            arrDiversityParametersName(DifferentialAssigmentProblemMoveCount) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115990", "ADWj")
+            arrDiversityParametersName(10) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M115990", "ADWj")
             arrDiversityParametersName(11) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116000", "ADWd")
             arrDiversityParametersName(12) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116010", "KWm")
             arrDiversityParametersName(13) = .getMessageDescription("MESSAGES/FORMSMESSAGES/FRMDATAENTRYDESCRIPTIVEANALYSIS/M116020", "KWj")
@@ -278,7 +278,7 @@ Partial Public Class frmDataEntryGroup
 
         With DataCommonPhenoType
             .Left = GroupOneFile.Left + 5
-            .Width = GroupOneFile.Width - DifferentialAssigmentProblemMoveCount
+            .Width = GroupOneFile.Width - 10
             ' The height is measured from the grid's own designer Top. The grid stops above a
             ' strip as tall as lblNote plus 15 px, so moving the grid down in the designer
             ' shortens it.
@@ -430,7 +430,7 @@ Partial Public Class frmDataEntryGroup
         ' Pins the note to the bottom of GroupDistanceParamBetweenSamples, so it must follow that
         ' group's resize. It also takes TabBetweenPopDiv's left edge and width.
         With lblNote
-            .Top = GroupDistanceParamBetweenSamples.Height - (lblNote.Height + DifferentialAssigmentProblemMoveCount)
+            .Top = GroupDistanceParamBetweenSamples.Height - (lblNote.Height + 10)
             .Left = TabBetweenPopDiv.Left
             .Width = TabBetweenPopDiv.Width
         End With

@@ -168,8 +168,7 @@ Partial Public Class frmDataEntryGroup
             '-DIVERSITY PARAMETERS
 
             With DataGridDiversityParameters
-                ' DifferentialAssigmentProblemMoveCount is used here only as a width margin of 10.
-                .Width = GroupWithinPopulation.Width - DifferentialAssigmentProblemMoveCount
+                .Width = GroupWithinPopulation.Width - 10
                 .TableStyles.Clear()
                 .ReadOnly = True
                 .CaptionVisible = False

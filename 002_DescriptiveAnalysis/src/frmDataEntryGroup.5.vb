@@ -69,7 +69,7 @@ Partial Public Class frmDataEntryGroup
                 If ChkJaccard.CheckState = CheckState.Checked Then
                     .Rows.Add(.NewRow)
                     iside_JaccardDissimilarity = .rows.count - 1
-                    .Rows(iside_JaccardDissimilarity).item(0) = arrDiversityParametersName(DifferentialAssigmentProblemMoveCount)
+                    .Rows(iside_JaccardDissimilarity).item(0) = arrDiversityParametersName(10)
 
                 End If
                 If ChkDice.CheckState = CheckState.Checked Then

@@ -449,33 +449,33 @@ Partial Public Class frmDataEntryGroup
                     If Me.ChkSimple.CheckState = CheckState.Checked Then
                         .Rows.Add(.NewRow)
                         SimpleMismatchBetweenRowIndex = .Rows.Count - 1
-                        .Rows(SimpleMismatchBetweenRowIndex).Item(0) = Me.arrDiversityParametersName(DifferentialAssigmentProblemMoveCount - 1)
+                        .Rows(SimpleMismatchBetweenRowIndex).Item(0) = Me.arrDiversityParametersName(9)
                     End If
                     If Me.ChkJaccard.CheckState = CheckState.Checked Then
                         .Rows.Add(.NewRow)
                         jaccardBetweenRowIndex = .Rows.Count - 1
-                        .Rows(jaccardBetweenRowIndex).Item(0) = Me.arrDiversityParametersName(DifferentialAssigmentProblemMoveCount)
+                        .Rows(jaccardBetweenRowIndex).Item(0) = Me.arrDiversityParametersName(10)
                     End If
                     If Me.ChkDice.CheckState = CheckState.Checked Then
                         .Rows.Add(.NewRow)
                         diceBetweenRowIndex = .Rows.Count - 1
-                        .Rows(diceBetweenRowIndex).Item(0) = Me.arrDiversityParametersName(DifferentialAssigmentProblemMoveCount + 1)
+                        .Rows(diceBetweenRowIndex).Item(0) = Me.arrDiversityParametersName(11)
                     End If
                     If Me.ChkSimple.CheckState = CheckState.Checked Then
                         .Rows.Add(.NewRow)
                         SimpleMismatchWithinRowIndex = .Rows.Count - 1
-                        .Rows(SimpleMismatchWithinRowIndex).Item(0) = Me.arrDiversityParametersName(DifferentialAssigmentProblemMoveCount + 2)
+                        .Rows(SimpleMismatchWithinRowIndex).Item(0) = Me.arrDiversityParametersName(12)
                     End If
                     If Me.ChkJaccard.CheckState = CheckState.Checked Then
                         .Rows.Add(.NewRow)
                         jaccardWithinRowIndex = .Rows.Count - 1
-                        .Rows(jaccardWithinRowIndex).Item(0) = Me.arrDiversityParametersName(DifferentialAssigmentProblemMoveCount + 3)
+                        .Rows(jaccardWithinRowIndex).Item(0) = Me.arrDiversityParametersName(13)
                     End If
 
                     If Me.ChkDice.CheckState = CheckState.Checked Then
                         .Rows.Add(.NewRow)
                         diceWithinRowIndex = .Rows.Count - 1
-                        .Rows(diceWithinRowIndex).Item(0) = Me.arrDiversityParametersName(DifferentialAssigmentProblemMoveCount + 4)
+                        .Rows(diceWithinRowIndex).Item(0) = Me.arrDiversityParametersName(14)
                     End If
 
                 End With
