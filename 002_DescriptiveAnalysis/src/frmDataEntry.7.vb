@@ -35,7 +35,7 @@ Partial Public Class frmDataEntry
         Dim cFreguency As Common.clsFreguency
         Dim ArrAux() As String
         Dim y As Double
-        Dim Loop_time As Long, Loop_time1 As Long
+        Dim Loop_time As Long, lCommonPhenotypeNumber As Long
 
         Dim timeDiff As TimeSpan
         Dim str As String
@@ -133,9 +133,8 @@ Partial Public Class frmDataEntry
 
                         strXML.Append("<COMMONPHENOTYPES>").Append(vbCrLf)
 
-                        ' Despite the name, this is the 1-based running number of common
-                        ' phenotypes written for the pair, not a time.
-                        Loop_time1 = 1
+                        ' The 1-based running number of common phenotypes written for the pair.
+                        lCommonPhenotypeNumber = 1
 
                         ' Element 0 of arrFrequency is never matched.
                         For i = 1 To arrFrequency.Length - 1
@@ -201,7 +200,7 @@ Partial Public Class frmDataEntry
                                 ' phenotype, octal, reverse octal, hex, binary, the From row
                                 ' count, the To row count, the smaller row count, the From
                                 ' frequency and the To frequency.
-                                strXML.Append(Loop_time1.ToString).Append(";")
+                                strXML.Append(lCommonPhenotypeNumber.ToString).Append(";")
                                 strXML.Append(arrFrequency(i).PhenoType).Append(";")
 
                                 strXML.Append(arrFrequency(i).Octal).Append(";")
@@ -215,7 +214,7 @@ Partial Public Class frmDataEntry
                                 strXML.Append(OneZeroFormat(arrFrequency(i).FreqPhenoType)).Append(";")
                                 strXML.Append(OneZeroFormat(arrFrequencyTo(obj).FreqPhenoType)).Append(vbCrLf)
 
-                                Loop_time1 += 1
+                                lCommonPhenotypeNumber += 1
                             End If
                         Next
 

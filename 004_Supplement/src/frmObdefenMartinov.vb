@@ -135,21 +135,21 @@ Public Class frmObdefenMartinov
     Private Sub cmdPath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdPath.Click
 
         Dim oConfig As New clsConfig("")
-        Dim SqliteDB As String = ""
+        Dim sInputPath As String = ""
         Dim sFileName As String = ""
 
         Dim opd As New OpenFileDialog    ' выбор файла
 
         Try
 
-            SqliteDB = oConfig.FilePathObdefenMartinovDataInput
+            sInputPath = oConfig.FilePathObdefenMartinovDataInput
             With opd
                 .InitialDirectory = oConfig.FilePathObdefenMartinovDataInput
-                If txtVatPathFile.Text.Trim.Equals("") Then txtVatPathFile.Text = SqliteDB
+                If txtVatPathFile.Text.Trim.Equals("") Then txtVatPathFile.Text = sInputPath
                 ' This keeps the text up to and including the last backslash, e.g.
                 ' "D:\data\in.txt" becomes "D:\data\". With no backslash, -1 + 1 gives an empty
                 ' directory.
-                If Not SqliteDB.Trim.Equals("") Then .InitialDirectory = SqliteDB.Substring(0, SqliteDB.LastIndexOf("\") + 1)
+                If Not sInputPath.Trim.Equals("") Then .InitialDirectory = sInputPath.Substring(0, sInputPath.LastIndexOf("\") + 1)
                 .FilterIndex = 2
                 .RestoreDirectory = True
                 If .ShowDialog() = DialogResult.OK Then
