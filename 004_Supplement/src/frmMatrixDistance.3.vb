@@ -1,5 +1,0 @@
-Partial Public Class frmMatrixDistance
-
-    Inherits System.Windows.Forms.Form
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmNormalizationMatrix
-    Inherits System.Windows.Forms.Form
-
-End Class
