@@ -778,6 +778,16 @@ Public Class clsCommonFunction
     End Sub
 
 
+    ''' <summary>
+    ''' Adds sheets to a new Excel workbook until it has iCount: Excel's setting for sheets in a
+    ''' new workbook may give fewer than an export indexes.
+    ''' </summary>
+    Public Shared Sub setWorksheetsCount(ByVal oWorkbook As Object, ByVal iCount As Integer)
+        Do While oWorkbook.Worksheets.Count < iCount
+            oWorkbook.Worksheets.Add()
+        Loop
+    End Sub
+
     Public Sub setPanelsAfterRuning(ByVal psbp As Object, ByVal lblTypeAnalisis As Windows.Forms.Label)
         Dim psb1 As Object = psbp.Panels.Item(0)
         Dim psb2 As Object = psbp.Panels.Item(1)

@@ -38,9 +38,7 @@ Partial Public Class clsExcel
 
         oApp = CreateObject("Excel.Application")
         oBook = oApp.Workbooks.Add
-        Do While oBook.Worksheets.Count < 3
-            oBook.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(oBook, 3)
         ''Instantiate the worksheet objects:
         With oBook
             oChartSheet = .Worksheets(1)

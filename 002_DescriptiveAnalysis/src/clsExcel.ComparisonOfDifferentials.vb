@@ -31,9 +31,7 @@ Partial Public Class clsExcel
 
         With xlWorkBook
             ' Excel's setting for sheets in a new workbook may give fewer than the three used.
-            Do While .Worksheets.Count < 3
-                .Worksheets.Add()
-            Loop
+            Common.clsCommonFunction.setWorksheetsCount(xlWorkBook, 3)
             xlWorkSheetPanelTestsDetails = .Worksheets(1)
             xlWorkSheetAssociation = .Worksheets(2)
             xlWorkSheetCorrelation = .Worksheets(3)

@@ -29,9 +29,7 @@ Partial Public Class clsExcel
         With oBook
             ' Indexing Worksheets(2) and (3) fails unless the new workbook has at least three
             ' sheets.
-            Do While .Worksheets.Count < 3
-                .Worksheets.Add()
-            Loop
+            Common.clsCommonFunction.setWorksheetsCount(oBook, 3)
             oSheet = .Worksheets(1)
             oSheet2 = .Worksheets(2)
             oSheet3 = .Worksheets(3)

@@ -33,9 +33,7 @@ Partial Public Class clsExcel
         ws = oBooks
         ' Worksheets(3) is read here whether or not Dice data is given, so the new workbook is
         ' given at least three sheets.
-        Do While oBooks.Worksheets.Count < 3
-            oBooks.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(oBooks, 3)
         wsSimpleMismatch = oBooks.Worksheets(1)
         wsJaccardMismatch = oBooks.Worksheets(2)
         wsDiceDissimilarityas = oBooks.Worksheets(3)

@@ -18,9 +18,7 @@ Partial Public Class clsExcel
 
         xlApp = CreateObject("Excel.Application")
         xlBook = xlApp.Workbooks.Add()
-        Do While xlBook.Worksheets.Count < 3
-            xlBook.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(xlBook, 3)
 
         With xlBook
             xlDataSheet = .Worksheets(1)

@@ -34,9 +34,7 @@ Partial Public Class clsExcel
         With oWB
             ' Indexing a sheet that does not exist raises an error, so the new workbook is given
             ' at least three worksheets.
-            Do While .Worksheets.Count < 3
-                .Worksheets.Add()
-            Loop
+            Common.clsCommonFunction.setWorksheetsCount(oWB, 3)
             oSheet = .Worksheets(1)
             oSheet_2 = .Worksheets(2)
             oSheet_3 = .Worksheets(3)

@@ -312,9 +312,7 @@ Partial Public Class frmDataEntry
         objBook = objApp.Workbooks.Add '/* Creates a new instance of Excel Application */
 
         With objBook
-            Do While .Worksheets.Count < 2
-                .Worksheets.Add()
-            Loop
+            Common.clsCommonFunction.setWorksheetsCount(objBook, 2)
             objSheet = .Worksheets(1)
             objSheet2 = .Worksheets(2)
         End With

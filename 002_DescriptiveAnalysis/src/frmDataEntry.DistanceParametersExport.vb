@@ -62,9 +62,7 @@ Partial Public Class frmDataEntry
         ' Positions up to 29 are used below, so sheets are added until there are 29. The added
         ' sheets are blank, so where Excel inserts them does not matter; only the final count
         ' does.
-        Do While oWorkbook.Worksheets.Count < 29
-            oWorkbook.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(oWorkbook, 29)
 
         oSheet1 = oWorkbook.Worksheets.Item(1)
         oSheet2 = oWorkbook.Worksheets.Item(2)

@@ -245,9 +245,7 @@ Public Class clsExcel
         ' sheets in a new workbook may not give.
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
-        Do While objWorkBook.Worksheets.Count < 3
-            objWorkBook.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(objWorkBook, 3)
         objWorkSheet = objWorkBook.Worksheets(1)
         objWorkSheet1 = objWorkBook.Worksheets(2)
         objWorkSheet2 = objWorkBook.Worksheets(3)
@@ -616,9 +614,7 @@ Public Class clsExcel
 
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
-        Do While objWorkBook.Worksheets.Count < 2
-            objWorkBook.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(objWorkBook, 2)
         objWorkSheetDissimilarity = objWorkBook.Worksheets(1)
         objWorkSheetDissimilarityMatrix = objWorkBook.Worksheets(2)
 
@@ -694,9 +690,7 @@ Public Class clsExcel
 
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
-        Do While objWorkBook.Worksheets.Count < 2
-            objWorkBook.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(objWorkBook, 2)
         objWorkSheetDissimilarity = objWorkBook.Worksheets(1)
         objWorkSheetDissimilarityMatrix = objWorkBook.Worksheets(2)
 
@@ -759,9 +753,7 @@ Public Class clsExcel
 
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
-        Do While objWorkBook.Worksheets.Count < 2
-            objWorkBook.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(objWorkBook, 2)
         objWorkSheetOne = objWorkBook.Worksheets(1)
         objWorkSheetOneMatrix = objWorkBook.Worksheets(2)
 
@@ -806,9 +798,7 @@ Public Class clsExcel
 
         objExcel = CreateObject("Excel.Application")
         objWorkBook = objExcel.Workbooks.Add
-        Do While objWorkBook.Worksheets.Count < 2
-            objWorkBook.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(objWorkBook, 2)
         objWorkSheetViralence = objWorkBook.Worksheets(1)
         objWorkSheetViralenceMatrix = objWorkBook.Worksheets(2)
 

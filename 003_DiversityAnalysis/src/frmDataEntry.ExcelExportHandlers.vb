@@ -62,9 +62,7 @@ Partial Public Class frmDataEntry
         ' decides which sheet each variable holds.
         oExcelSheet = oExcelApp.Workbooks.Add
         ' Items up to 23 are read below, so sheets are added until there are 23.
-        Do While oExcelSheet.Worksheets.Count < 23
-            oExcelSheet.Worksheets.Add()
-        Loop
+        Common.clsCommonFunction.setWorksheetsCount(oExcelSheet, 23)
         sheetCoeffNei1972 = oExcelSheet.Worksheets.Item(1)
         sheetCoeffNei1973 = oExcelSheet.Worksheets.Item(2)
         sheetObdefen = oExcelSheet.Worksheets.Item(3)

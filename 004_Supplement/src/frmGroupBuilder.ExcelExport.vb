@@ -47,9 +47,7 @@ Partial Public Class frmGroupBuilder
 		oXL = CreateObject("Excel.Application")
 		oWB = oXL.Workbooks.Add
 		' Sheets are later fetched up to index 23, so sheets are added until there are 23.
-		Do While oWB.Worksheets.Count < 23
-			oWB.Worksheets.Add()
-		Loop
+		Common.clsCommonFunction.setWorksheetsCount(oWB, 23)
 		' Sheets are addressed by position, not by the order they were added. Sheets 1 to 4 always
 		' hold the four fixed measures.
 		oSheet1 = oWB.Worksheets.Item(1)
