@@ -291,7 +291,7 @@ Namespace Config
             sXml = sb.ToString
             sb = Nothing
 
-            sPath = mvarFilePath & "\Config.xml"
+            sPath = mvarConfigFilePath
             WriteFile(sPath)
 
         End Sub
@@ -321,7 +321,7 @@ Namespace Config
         ''' </summary>
         Public Sub ReadFile()
             Dim TextRead As StreamReader
-            Dim aFile As New FileStream(mvarFilePath & "\Config.xml", FileMode.Open, FileAccess.Read, FileShare.Read)
+            Dim aFile As New FileStream(mvarConfigFilePath, FileMode.Open, FileAccess.Read, FileShare.Read)
             TextRead = New StreamReader(aFile)
             sXml = TextRead.ReadToEnd
             TextRead.Close()
