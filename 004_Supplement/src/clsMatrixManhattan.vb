@@ -819,9 +819,6 @@ Public Class clsMatrixManhattan
 
 
         Dim oADW As New Common.clsWithinPopulationDiversity()
-        mvarADW = oADW.getADW(arrMatrixDistanceEuclid)
-        mvarADWAssigmentProblem = (oADW.getADWAssigmentProblem(arrMatrixDistanceEuclid) / arrMatrixDistanceManhattan.GetLength(0))
-
         mvarADW = oADW.getADW(arrMatrixDistanceManhattan)
         mvarADWAssigmentProblem = (oADW.getADWAssigmentProblem(arrMatrixDistanceManhattan) / arrMatrixDistanceManhattan.GetLength(0))
 
