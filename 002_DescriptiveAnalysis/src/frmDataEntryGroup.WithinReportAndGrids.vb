@@ -131,16 +131,18 @@ Partial Public Class frmDataEntryGroup
                 mySB = Nothing
 
 
+                ' Each checked index of this population, as the run stored it.
+                Dim oIndividuals As clsComparisonOfIndividualsData = CType(Me.hComparisonOfIndividualsData(oFileProperty.FileName), clsComparisonOfIndividualsData)
                 If Me.ChkSimple.CheckState = CheckState.Checked Then
-                    Me.writeToFileValuesFromDataGrid(Me.DataMatrixDissimilarity, "Simple Mismatch")
+                    Me.ComparisonOfPhenotypes(oIndividuals.arrSimpleMismatch, "Simple Mismatch")
                 End If
 
                 If Me.ChkJaccard.CheckState = CheckState.Checked Then
-                    Me.writeToFileValuesFromDataGrid(Me.DataMatrixDissimilarity, "Jaccard Dissimilarity")
+                    Me.ComparisonOfPhenotypes(oIndividuals.arrJaccardDissimilarity, "Jaccard Dissimilarity")
                 End If
 
                 If Me.ChkDice.CheckState = CheckState.Checked Then
-                    Me.writeToFileValuesFromDataGrid(Me.DataMatrixDissimilarity, "Dice Dissimilarity")
+                    Me.ComparisonOfPhenotypes(oIndividuals.arrDiceDissimilarity, "Dice Dissimilarity")
                 End If
 
             End If
