@@ -168,10 +168,9 @@ Public Class clsMatrix
                 strRow1 = strRow(i).Split(vbTab)
                 'get key
                 sbY = New StringBuilder
-                ' Key fields are joined without a separator, so "A"+"BC" and "AB"+"C" fall into
-                ' the same group.
+                ' Key fields are joined by spaces, so "A"+"BC" and "AB"+"C" are different groups.
                 For j = 0 To mvarColKeyCount - 1
-                    sbY.Append(strRow1(j))
+                    sbY.Append(strRow1(j)).Append(" ")
                 Next j
                 strKey = sbY.ToString.Trim
                 'get group

@@ -753,7 +753,7 @@ Public Class clsMatrixManhattan
                 arrTab = arrLine(row).Split(Chr(9))
                 sb = New StringBuilder
                 For x = 0 To mvarColKeyCount - 1
-                    sb.Append(arrTab(x))
+                    sb.Append(arrTab(x)).Append(" ")
                 Next
                 sKey = sb.ToString().Trim()
                 If hTable1.ContainsKey(sKey) Then
@@ -900,11 +900,11 @@ Public Class clsMatrixManhattan
                 arrTab = arrLine(row).Split(Chr(9))
                 sb = New StringBuilder
                 For x = 0 To mvarColKeyCount - 1
-                    sb.Append(arrTab(x))
+                    sb.Append(arrTab(x)).Append(" ")
                 Next
-                ' The key is the first ColKeyCount fields joined with no separator and then
-                ' trimmed. As a result, fields "A","B1" and fields "AB","1" fall into the same
-                ' group. The trim also removes the line feed left by the carriage-return split.
+                ' The key is the first ColKeyCount fields joined by spaces and then trimmed, so
+                ' fields "A","B1" and fields "AB","1" are different groups. The trim also removes
+                ' the line feed left by the carriage-return split.
                 sKey = sb.ToString().Trim()
                 If hTable1.ContainsKey(sKey) Then
                     dg = hTable1(sKey)
@@ -950,7 +950,7 @@ Public Class clsMatrixManhattan
             arrTab = arrLine(row).Split(Chr(9))
             sb = New StringBuilder
             For x = 0 To mvarColKeyCount - 1
-                sb.Append(arrTab(x))
+                sb.Append(arrTab(x)).Append(" ")
             Next
             sKey = sb.ToString().Trim()
             If hTable.ContainsKey(sKey) Then
