@@ -585,9 +585,12 @@ Public Class clsBetweenPopulationDiversity
             oIOFiles.ReadFile()
             sData = oIOFiles.Xml
             sData = sData.Replace(cFileProperty.ColumnDelimiter, "")
-            ' Each element must be one full profile. An empty element, such as one left by a
-            ' trailing row delimiter, throws later when its characters are read.
+            ' Each element must be one full profile.
             arrData = Split(sData, cFileProperty.RowDelimiter)
+            ' A file ending with a row delimiter leaves an empty last row, which is no profile.
+            If arrData.Length > 1 AndAlso arrData(arrData.Length - 1) = "" Then
+                ReDim Preserve arrData(arrData.Length - 2)
+            End If
         Else
             sData = oCommon.getDataCode(cFileProperty)
             arrData = Split(sData, cFileProperty.RowDelimiter)

@@ -219,6 +219,10 @@ Public Class clsWithinPopulationDiversity
             ' string.
             strContent = strContent.Replace(mvarFileProperty.ColumnDelimiter, "")
             arrTemp = Split(strContent, mvarFileProperty.RowDelimiter)
+            ' A file ending with a row delimiter leaves an empty last row, which is no profile.
+            If arrTemp.Length > 1 AndAlso arrTemp(arrTemp.Length - 1) = "" Then
+                ReDim Preserve arrTemp(arrTemp.Length - 2)
+            End If
         Else
             strContent = clsCommon.getDataCode(mvarFileProperty)
             arrTemp = Split(strContent, mvarFileProperty.RowDelimiter)
