@@ -201,8 +201,8 @@ Public Class frmDiversityAndDistance
     End Sub
 
     ''' <summary>
-    ''' Checks run in order: input file, then row delimiter, then column delimiter. The first
-    ''' missing one stops the run and gets focus.
+    ''' Checks run in order: input file, then row delimiter, then column delimiter, then output
+    ''' folder. The first missing one stops the run and gets focus.
     ''' </summary>
     Private Sub cmdRun_Click(sender As Object, e As EventArgs) Handles cmdRun.Click
         If txtVatPathFile.Text = "" Then
@@ -221,6 +221,12 @@ Public Class frmDiversityAndDistance
         If cboColumnDelmiter.SelectedValue = "0" Then
             MsgBox("Coose Column Delmiter !", MsgBoxStyle.Critical)
             cboColumnDelmiter.Focus()
+            Exit Sub
+        End If
+
+        If txtOutputPath.Text = "" Then
+            MsgBox("Choose output path !", MsgBoxStyle.Critical)
+            txtOutputPath.Focus()
             Exit Sub
         End If
         getKB()

@@ -546,10 +546,14 @@ Partial Public Class frmNormalizationMatrix
             Exit Sub
         End If
 
-        ' Only the row delimiter is checked. The column delimiter may still be "Select", whose
-        ' value is "0".
         If cboRowDelimiter.SelectedIndex = -1 Then
             VB.MsgBox("Row Delimiter not found !")
+            Exit Sub
+        End If
+
+        ' "0" is the value of the "Select" placeholder entry.
+        If cboColumnDelmiter.SelectedValue = "0" Then
+            VB.MsgBox("Column Delimiter not found !")
             Exit Sub
         End If
 
