@@ -211,8 +211,11 @@ Public Class frmMergeDistanceMatrix
       cConfig.FilePathMergeDistanceMatrix = sPosition
       sFilePath = cConfig.FilePathMergeDistanceMatrix
       SetFilesList(sPosition, lstFiles, True)
-      ' Files chosen from the previous folder are dropped from the run list.
+      ' Files chosen from the previous folder are dropped from the run list, with their
+      ' properties and weights.
       lstFilesToRun.Items.Clear()
+      myHT.Clear()
+      setDataGridProvideName(0)
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.Critical, sTemp)
     End Try
@@ -567,9 +570,10 @@ Public Class frmMergeDistanceMatrix
         sTemp7(iRowCount - 3, iColCount) = arrTemp5(iColCount)
       Next
     Next
+    Dim sTemp8(sTemp7.GetLength(1) - 1, sTemp7.GetLength(0) - 1) As String
     For iRowCount = 0 To sTemp7.GetLength(0) - 1
       For iColCount = 0 To sTemp7.GetLength(1) - 1
-        sTemp7(iColCount, iRowCount) = sTemp7(iRowCount, iColCount)
+        sTemp8(iColCount, iRowCount) = sTemp7(iRowCount, iColCount)
       Next
     Next
 
