@@ -171,12 +171,18 @@ Partial Public Class frmDataEntry
         End With
 
         ' Every export writes to 1.xls in the data folder, so the previous export is deleted first
-        ' and then replaced.
-        If File.Exists(sFilePath & "1.xls") Then
-            File.Delete(sFilePath & "1.xls")
-        End If
+        ' and then replaced; while it is still open and so cannot be deleted, this export gets a
+        ' file of its own.
+        Dim sExcelFile As String = sFilePath & "1.xls"
+        Try
+            If File.Exists(sExcelFile) Then
+                File.Delete(sExcelFile)
+            End If
+        Catch ex As IOException
+            sExcelFile = sFilePath & Now.Ticks & ".xls"
+        End Try
 
-        oText = New cIOFiles.clsIOFiles(sFilePath & "1.xls")
+        oText = New cIOFiles.clsIOFiles(sExcelFile)
         With oText
             .Xml = strHtmlAll.ToString
             .WriteFile()
@@ -185,7 +191,7 @@ Partial Public Class frmDataEntry
         objApp = CreateObject("Excel.Application")
         ' The third argument opens the workbook read-only, so changes made in Excel are not
         ' written back to the exported file.
-        objApp.Workbooks.Open(sFilePath & "1.xls", True, True, True)
+        objApp.Workbooks.Open(sExcelFile, True, True, True)
         objApp.Application.Visible = True
 
         ' This only drops the .NET reference; Excel stays running and visible for the user.

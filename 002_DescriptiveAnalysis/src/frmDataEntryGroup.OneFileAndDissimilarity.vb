@@ -464,12 +464,18 @@ Partial Public Class frmDataEntryGroup
 
         str1 = htmFILE
 
-        ' Every export reuses one fixed path. The old file is removed first so the new content
-        ' fully replaces it.
-        If File.Exists("C:\1.xls") Then
-            File.Delete("C:\1.xls")
-        End If
-        oIOFiles = New clsIOFiles("C:\1.xls")
+        ' Every export reuses one path in the data folder. The old file is removed first so the
+        ' new content fully replaces it; while it is still open and so cannot be deleted, this
+        ' export gets a file of its own.
+        Dim sExcelFile As String = sFilePath & "1.xls"
+        Try
+            If File.Exists(sExcelFile) Then
+                File.Delete(sExcelFile)
+            End If
+        Catch ex As IOException
+            sExcelFile = sFilePath & Now.Ticks & ".xls"
+        End Try
+        oIOFiles = New clsIOFiles(sExcelFile)
         With oIOFiles
             .Xml = str1.ToString
             .WriteFile()
@@ -478,7 +484,7 @@ Partial Public Class frmDataEntryGroup
         With objExcel
             ' The second and third arguments are UpdateLinks and ReadOnly, so the sheet opens
             ' read-only. The user must use Save As to keep it.
-            .Workbooks.Open("C:\1.xls", True, True, True)
+            .Workbooks.Open(sExcelFile, True, True, True)
             .Application.Visible = True
         End With
         ' This only drops the reference. Excel stays open and visible for the user.

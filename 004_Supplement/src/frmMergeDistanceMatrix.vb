@@ -524,17 +524,23 @@ Public Class frmMergeDistanceMatrix
     sb.Append("</HTML>").Append(vbNewLine)
 
     ' The export file in the data folder is cleared first, so each export starts with no file
-    ' there.
-    If System.IO.File.Exists(sFilePath & "1.xls") Then
-      System.IO.File.Delete(sFilePath & "1.xls")
-    End If
+    ' there; while the previous one is still open and so cannot be deleted, this export gets a
+    ' file of its own.
+    Dim sExcelFile As String = sFilePath & "1.xls"
+    Try
+      If System.IO.File.Exists(sExcelFile) Then
+        System.IO.File.Delete(sExcelFile)
+      End If
+    Catch ex As System.IO.IOException
+      sExcelFile = sFilePath & Now.Ticks & ".xls"
+    End Try
 
-    cIOFiles = New Common.cIOFiles.clsIOFiles(sFilePath & "1.xls")
+    cIOFiles = New Common.cIOFiles.clsIOFiles(sExcelFile)
     cIOFiles.Xml = sb.ToString
     cIOFiles.WriteFile()
 
     myExcel = CreateObject("Excel.Application")
-    myExcel.Workbooks.Open(sFilePath & "1.xls")
+    myExcel.Workbooks.Open(sExcelFile)
     myExcel.Application.Visible = True
     myExcel = Nothing
     Return ""
