@@ -36,6 +36,26 @@ Public Class CommonTests
     End Sub
 
     <Fact>
+    Public Sub TextFileEndingWithRowDelimiter()
+        ' Two profiles; the row delimiter after the last one starts no third.
+        Dim sFile As String = NewFolder() & "p.txt"
+        IO.File.WriteAllText(sFile, "1,1,1,0,0" & vbCrLf & "0,1,1,1,0" & vbCrLf)
+        Dim oFile As New clsFileProperty With {.FileName = "p.txt", .FilePath = sFile, .FileType = "txt", .RowDelimiter = vbCrLf, .ColumnDelimiter = ","}
+        Dim oDissimilarity As New clsDissimilarity("")
+        oDissimilarity.SimpleMismatch(oFile)
+        Assert.Equal(2, oDissimilarity.DissimilarityArray.GetLength(0))
+        Assert.Equal(0.4, CDbl(oDissimilarity.DissimilarityArray(1, 0)), 3)
+        Dim oWithin As New clsWithinPopulationDiversity With {.AllowArithmeticSimple = True, .cFileProperty = oFile}
+        oWithin.getIndexs()
+        Assert.Equal(0.2, oWithin.NeiDiversity, 4)
+        Dim oDiff As New clsComparisonOfDiff With {.cFileProperty = oFile}
+        Assert.Equal(5, oDiff.getAssociation.GetLength(0))
+        Dim oBetween As New clsBetweenPopulationDiversity With {.cFileProperty = oFile, .cFilePropertyTo = oFile, .FileName = "A" & Guid.NewGuid.ToString, .FileNameTo = "B" & Guid.NewGuid.ToString}
+        oBetween.getIndexs(True, False, False)
+        Assert.Equal(0.0, oBetween.NAB, 4)
+    End Sub
+
+    <Fact>
     Public Sub BetweenPopulationIndices()
         Dim o As New clsBetweenPopulationDiversity
         o.ObdefenIndex = True

@@ -24,6 +24,14 @@ Public Class SupplementTests
         Return sFolder & sName
     End Function
 
+    ''' <summary>
+    ''' Picks sPath in the screen's folder dialog, as cmdPath opens it.
+    ''' </summary>
+    Private Sub ChooseFolder(ByVal oForm As Form, ByVal sPath As String)
+        CType(oForm.GetType.GetField("_FolderBrowserDialog1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oForm), FolderBrowserDialog).SelectedPath = sPath.TrimEnd("/"c)
+        AnsweringDialogs(Sub() Press(oForm, "cmdPath"), answer:=Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick())
+    End Sub
+
     Private Function Number(ByVal oForm As Control, ByVal sGrid As String, ByVal iRow As Integer, ByVal iColumn As Integer) As Double
         Return Math.Round(CDbl(Table(oForm, sGrid).Rows(iRow)(iColumn)), 4)
     End Function
@@ -120,6 +128,15 @@ Public Class SupplementTests
                    AnsweringDialogs(Sub() Press(oForm, "cmdRun"))
                    Assert.Equal(3, Table(oForm, "DataGridResultManhattanKWDU").Rows.Count)
                    Assert.True(IO.File.Exists(sFolder & "arrMatrixDistanceKW.txt"))
+                   ' Two key columns: A,B1 and AB,1 are two groups, not one.
+                   Find(Of TextBox)(oForm, "txtVatPathFile").Text = WriteMatrix("keys.txt", "A B1 1 10", "A B1 2 11", "AB 1 7 10", "AB 1 8 11")
+                   Find(Of TextBox)(oForm, "txtAllColKeyCount").Text = "2"
+                   Find(Of TextBox)(oForm, "txtColKeyCount").Text = "2"
+                   AnsweringDialogs(Sub() Press(oForm, "cmdRun"))
+                   Assert.Equal(2, Table(oForm, "DataGridResultManhattanKWDU").Rows.Count)
+                   Find(Of RadioButton)(oForm, "RdoTdissimilarity").Checked = True
+                   AnsweringDialogs(Sub() Press(oForm, "cmdRun"))
+                   Assert.Equal({"A B1", "AB 1"}, Table(oForm, "DataGridDistance").Rows.Cast(Of DataRow).Select(Function(r) r(0)))
                    oMain.Dispose()
                End Sub)
     End Sub
@@ -161,6 +178,13 @@ Public Class SupplementTests
                    Assert.Equal({" ", "S1", "S2", "S3"}, Table(oForm, "DataGridMerge").Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName))
                    Assert.Contains(Find(Of TabControl)(oForm, "TabFrequ").TabPages.Cast(Of TabPage), Function(p) p.Name = "TabResult")
                    Assert.Contains("0.625", IO.File.ReadAllText(sFolder & "combined.txt"))
+                   ' Another folder drops the queued files and their weights, so its own m1.txt
+                   ' can be queued.
+                   Dim sOther As String = NewFolder()
+                   IO.File.Copy(sFolder & "m2.txt", sOther & "m1.txt")
+                   ChooseFolder(oForm, sOther)
+                   QueueMatrices(oForm, False, "m1.txt")
+                   Assert.Equal(1, Table(oForm, "DataGridMy").Rows.Count)
                    oMain.Dispose()
                End Sub)
     End Sub
@@ -192,11 +216,13 @@ Public Class SupplementTests
                    sFolder = NewFolder()
                    Dim oForm = OpenTool("cmdDiversityAndDistance")
                    Find(Of TextBox)(oForm, "txtVatPathFile").Text = WriteDistances()
-                   Find(Of TextBox)(oForm, "txtOutputPath").Text = sFolder
                    Find(Of ComboBox)(oForm, "cboColumnDelmiter").SelectedIndex = 3
                    Dim dtPopulations = Table(oForm, "DataGridDiversityAndDistanceGroop")
                    dtPopulations.Rows(0).ItemArray = {"1", "P1", "1", "2"}
                    dtPopulations.Rows.Add("2", "P2", "3", "4")
+                   ' Without an output folder the run stops and asks for one.
+                   Assert.Contains("output path", AnsweringDialogs(Sub() Press(oForm, "cmdRun")).Single)
+                   Find(Of TextBox)(oForm, "txtOutputPath").Text = sFolder
                    AnsweringDialogs(Sub() Press(oForm, "cmdRun"))
                    ' ADW: the mean of each 2 x 2 block, diagonal included. KW: the least pairing
                    ' of two individuals over 2. KB: the least pairing across the blocks over 2.
@@ -253,6 +279,8 @@ Public Class SupplementTests
                    Dim oForm = OpenTool("cmdNormalizationMatrix")
                    Find(Of TextBox)(oForm, "txtVatPathFile").Text = WriteMatrix("n.txt", "A B", "A 0 4", "B 4 2")
                    Find(Of TextBox)(oForm, "txtOutputPath").Text = IO.Directory.CreateDirectory(sFolder & "out").FullName
+                   ' With the column delimiter not chosen the run stops and asks for it.
+                   Assert.Contains("Column Delimiter", AnsweringDialogs(Sub() Press(oForm, "cmdRun")).Single)
                    Find(Of ComboBox)(oForm, "cboColumnDelmiter").SelectedIndex = 3
                    Find(Of CheckBox)(oForm, "chcFirstRow").Checked = True
                    Find(Of CheckBox)(oForm, "chcFirstColumn").Checked = True
@@ -302,8 +330,7 @@ Public Class SupplementTests
                    oConfig.FilePathMergeDistanceMatrix = sFolder
                    Press(OpenTool("cmdADO"), "cmdGroupBuilder")
                    Dim oForm = Application.OpenForms.OfType(Of frmGroupBuilder).Single
-                   CType(oForm.GetType.GetField("_FolderBrowserDialog1", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oForm), FolderBrowserDialog).SelectedPath = sFolder.TrimEnd("/"c)
-                   AnsweringDialogs(Sub() Press(oForm, "cmdPath"), answer:=Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick())
+                   ChooseFolder(oForm, sFolder)
                    For Each sFile In {"a.vat", "b.vat"}
                        Find(Of ListBox)(oForm, "lstFiles").SelectedItem = sFile
                        Press(oForm, "btnToRun")
