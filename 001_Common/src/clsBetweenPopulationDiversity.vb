@@ -586,11 +586,7 @@ Public Class clsBetweenPopulationDiversity
             sData = oIOFiles.Xml
             sData = sData.Replace(cFileProperty.ColumnDelimiter, "")
             ' Each element must be one full profile.
-            arrData = Split(sData, cFileProperty.RowDelimiter)
-            ' A file ending with a row delimiter leaves an empty last row, which is no profile.
-            If arrData.Length > 1 AndAlso arrData(arrData.Length - 1) = "" Then
-                ReDim Preserve arrData(arrData.Length - 2)
-            End If
+            arrData = clsCommonFunction.getTextRows(sData, cFileProperty.RowDelimiter)
         Else
             sData = oCommon.getDataCode(cFileProperty)
             arrData = Split(sData, cFileProperty.RowDelimiter)

@@ -788,6 +788,35 @@ Public Class clsCommonFunction
         Loop
     End Sub
 
+    ''' <summary>
+    ''' The rows of a text data file split on sRowDelimiter. A file ending with a row delimiter
+    ''' leaves an empty last element, which is no profile and is dropped.
+    ''' </summary>
+    Public Shared Function getTextRows(ByVal sText As String, ByVal sRowDelimiter As String) As String()
+        Dim arrRows() As String = Split(sText, sRowDelimiter)
+        If arrRows.Length > 1 AndAlso arrRows(arrRows.Length - 1) = "" Then
+            ReDim Preserve arrRows(arrRows.Length - 2)
+        End If
+        Return arrRows
+    End Function
+
+    ''' <summary>
+    ''' The file an HTML export for Excel is written to: 1.xls in sFolder, the previous export
+    ''' deleted first. While that one is still open and so cannot be deleted, the export gets a
+    ''' file of its own, named by the time.
+    ''' </summary>
+    Public Shared Function getExcelExportFile(ByVal sFolder As String) As String
+        Dim sExcelFile As String = Path.Combine(sFolder, "1.xls")
+        Try
+            If File.Exists(sExcelFile) Then
+                File.Delete(sExcelFile)
+            End If
+        Catch ex As IOException
+            sExcelFile = Path.Combine(sFolder, Now.Ticks & ".xls")
+        End Try
+        Return sExcelFile
+    End Function
+
     Public Sub setPanelsAfterRuning(ByVal psbp As Object, ByVal lblTypeAnalisis As Windows.Forms.Label)
         Dim psb1 As Object = psbp.Panels.Item(0)
         Dim psb2 As Object = psbp.Panels.Item(1)

@@ -627,11 +627,7 @@ Public Class clsComparisonOfDiff
 
             sHelp = clsFiles.Xml
             sHelp = sHelp.Replace(cFileProperty.ColumnDelimiter, "")
-            arrTemp = Split(sHelp, cFileProperty.RowDelimiter)
-            ' A file ending with a row delimiter leaves an empty last row, which is no profile.
-            If arrTemp.Length > 1 AndAlso arrTemp(arrTemp.Length - 1) = "" Then
-                ReDim Preserve arrTemp(arrTemp.Length - 2)
-            End If
+            arrTemp = clsCommonFunction.getTextRows(sHelp, cFileProperty.RowDelimiter)
         Else
             sHelp = clsCF.getDataCode(cFileProperty)
             arrTemp = Split(sHelp, cFileProperty.RowDelimiter)

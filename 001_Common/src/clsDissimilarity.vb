@@ -77,11 +77,7 @@ Public Class clsDissimilarity
                 cIOFiles.ReadFile()
                 sTemp = cIOFiles.Xml
                 sTemp = sTemp.Replace(.ColumnDelimiter, "")
-                ArrTemp = Split(sTemp, .RowDelimiter)
-                ' A file ending with a row delimiter leaves an empty last row, which is no profile.
-                If ArrTemp.Length > 1 AndAlso ArrTemp(ArrTemp.Length - 1) = "" Then
-                    ReDim Preserve ArrTemp(ArrTemp.Length - 2)
-                End If
+                ArrTemp = clsCommonFunction.getTextRows(sTemp, .RowDelimiter)
             Else
                 sTemp = cCommonFunction.getDataCode(fileProperty)
 

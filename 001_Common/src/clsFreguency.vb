@@ -147,10 +147,7 @@ Public Class clsFreguency
             If .FileType = "txt" Then
                 sXml = ReadFile(.FilePath)
                 sXml = sXml.Replace(.ColumnDelimiter, "")
-                arrTemp = Split(sXml, .RowDelimiter)
-                If arrTemp.Length > 1 AndAlso arrTemp(arrTemp.Length - 1) = "" Then
-                    ReDim Preserve arrTemp(arrTemp.Length - 2)
-                End If
+                arrTemp = clsCommonFunction.getTextRows(sXml, .RowDelimiter)
             Else
                 sXml = oCommonFunction.getDataCode(oFileProperty)
                 arrTemp = Split(sXml, .RowDelimiter)

@@ -218,11 +218,7 @@ Public Class clsWithinPopulationDiversity
             ' Text files: every column delimiter is removed, so each row becomes the bare 0/1
             ' string.
             strContent = strContent.Replace(mvarFileProperty.ColumnDelimiter, "")
-            arrTemp = Split(strContent, mvarFileProperty.RowDelimiter)
-            ' A file ending with a row delimiter leaves an empty last row, which is no profile.
-            If arrTemp.Length > 1 AndAlso arrTemp(arrTemp.Length - 1) = "" Then
-                ReDim Preserve arrTemp(arrTemp.Length - 2)
-            End If
+            arrTemp = clsCommonFunction.getTextRows(strContent, mvarFileProperty.RowDelimiter)
         Else
             strContent = clsCommon.getDataCode(mvarFileProperty)
             arrTemp = Split(strContent, mvarFileProperty.RowDelimiter)

@@ -144,16 +144,8 @@ Partial Public Class clsExcel
         sb.Append("</BODY>").Append(vbCrLf)
         sb.Append("</HTML>").Append(vbCrLf)
 
-        ' The path is fixed, so each export replaces the previous file, unless that one is still
-        ' open and so cannot be deleted: then this export gets a file of its own.
-        Dim filePath As String = Path.Combine(Path.GetTempPath(), "1.xls")
-        Try
-            If System.IO.File.Exists(filePath) Then
-                System.IO.File.Delete(filePath)
-            End If
-        Catch ex As IOException
-            filePath = Path.Combine(Path.GetTempPath(), Now.Ticks & ".xls")
-        End Try
+        ' The path is fixed, so each export replaces the previous file.
+        Dim filePath As String = Common.clsCommonFunction.getExcelExportFile(Path.GetTempPath())
 
         Dim fichier As Common.cIOFiles.clsIOFiles
         fichier = New Common.cIOFiles.clsIOFiles(filePath)

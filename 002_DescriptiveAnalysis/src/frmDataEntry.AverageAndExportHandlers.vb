@@ -171,16 +171,8 @@ Partial Public Class frmDataEntry
         End With
 
         ' Every export writes to 1.xls in the data folder, so the previous export is deleted first
-        ' and then replaced; while it is still open and so cannot be deleted, this export gets a
-        ' file of its own.
-        Dim sExcelFile As String = sFilePath & "1.xls"
-        Try
-            If File.Exists(sExcelFile) Then
-                File.Delete(sExcelFile)
-            End If
-        Catch ex As IOException
-            sExcelFile = sFilePath & Now.Ticks & ".xls"
-        End Try
+        ' and then replaced.
+        Dim sExcelFile As String = clsCommonFunction.getExcelExportFile(sFilePath)
 
         oText = New cIOFiles.clsIOFiles(sExcelFile)
         With oText

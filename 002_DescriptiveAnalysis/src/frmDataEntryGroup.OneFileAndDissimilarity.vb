@@ -465,16 +465,8 @@ Partial Public Class frmDataEntryGroup
         str1 = htmFILE
 
         ' Every export reuses one path in the data folder. The old file is removed first so the
-        ' new content fully replaces it; while it is still open and so cannot be deleted, this
-        ' export gets a file of its own.
-        Dim sExcelFile As String = sFilePath & "1.xls"
-        Try
-            If File.Exists(sExcelFile) Then
-                File.Delete(sExcelFile)
-            End If
-        Catch ex As IOException
-            sExcelFile = sFilePath & Now.Ticks & ".xls"
-        End Try
+        ' new content fully replaces it.
+        Dim sExcelFile As String = clsCommonFunction.getExcelExportFile(sFilePath)
         oIOFiles = New clsIOFiles(sExcelFile)
         With oIOFiles
             .Xml = str1.ToString

@@ -524,16 +524,8 @@ Public Class frmMergeDistanceMatrix
     sb.Append("</HTML>").Append(vbNewLine)
 
     ' The export file in the data folder is cleared first, so each export starts with no file
-    ' there; while the previous one is still open and so cannot be deleted, this export gets a
-    ' file of its own.
-    Dim sExcelFile As String = sFilePath & "1.xls"
-    Try
-      If System.IO.File.Exists(sExcelFile) Then
-        System.IO.File.Delete(sExcelFile)
-      End If
-    Catch ex As System.IO.IOException
-      sExcelFile = sFilePath & Now.Ticks & ".xls"
-    End Try
+    ' there.
+    Dim sExcelFile As String = clsCommonFunction.getExcelExportFile(sFilePath)
 
     cIOFiles = New Common.cIOFiles.clsIOFiles(sExcelFile)
     cIOFiles.Xml = sb.ToString

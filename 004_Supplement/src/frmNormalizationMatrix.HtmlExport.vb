@@ -50,16 +50,8 @@ Partial Public Class frmNormalizationMatrix
 		builder.Append("</BODY>").Append(ControlChars.CrLf)
 		builder.Append("</HTML>")
 
-		' The file 1.xls in the output folder; each export replaces the previous one, unless that
-		' one is still open and so cannot be deleted: then this export gets a file of its own.
-		Dim sExcelFile As String = System.IO.Path.Combine(txtOutputPath.Text, "1.xls")
-		Try
-			If System.IO.File.Exists(sExcelFile) Then
-				System.IO.File.Delete(sExcelFile)
-			End If
-		Catch ex As System.IO.IOException
-			sExcelFile = System.IO.Path.Combine(txtOutputPath.Text, Now.Ticks & ".xls")
-		End Try
+		' The file 1.xls in the output folder; each export replaces the previous one.
+		Dim sExcelFile As String = clsCommonFunction.getExcelExportFile(txtOutputPath.Text)
 		Dim clsFiles As New cIOFiles.clsIOFiles(sExcelFile)
 		With clsFiles
 			.Xml = CType(builder.ToString(), String)

@@ -211,17 +211,9 @@ Public Class frmObdefenMartinov
         sbHtml.Append("</BODY>").Append(ControlChars.NewLine)
         sbHtml.Append("</HTML>").Append(ControlChars.NewLine)
 
-        ' Each export overwrites the same file in the output folder, unless the previous one is
-        ' still open and so cannot be deleted: then this export gets a file of its own. The Excel
-        ' content type in the header makes Excel open this HTML as a workbook.
-        Dim sExcelFile As String = Path.Combine(txtOutputPath.Text, "1.xls")
-        Try
-            If IO.File.Exists(sExcelFile) Then
-                IO.File.Delete(sExcelFile)
-            End If
-        Catch ex As IOException
-            sExcelFile = Path.Combine(txtOutputPath.Text, Now.Ticks & ".xls")
-        End Try
+        ' Each export overwrites the same file in the output folder. The Excel content type in the header makes
+        ' Excel open this HTML as a workbook.
+        Dim sExcelFile As String = clsCommonFunction.getExcelExportFile(txtOutputPath.Text)
         Dim oFile = New cIOFiles.clsIOFiles(sExcelFile)
         oFile.Xml = sbHtml.ToString
         oFile.WriteFile()
